@@ -1,0 +1,173 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Frm人事项目
+    Inherits C1.Win.C1Ribbon.C1RibbonForm
+
+    'Form 重写 Dispose，以清理组件列表。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Windows 窗体设计器所必需的
+    Private components As System.ComponentModel.IContainer
+
+    '注意: 以下过程是 Windows 窗体设计器所必需的
+    '可以使用 Windows 窗体设计器修改它。
+    '不要使用代码编辑器修改它。
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Frm人事项目))
+        Me.C1FlexGrid1 = New C1.Win.C1FlexGrid.C1FlexGrid
+        Me.BtnNew = New C1.Win.C1Input.C1Button
+        Me.BtnModify = New C1.Win.C1Input.C1Button
+        Me.BtnDelete = New C1.Win.C1Input.C1Button
+        Me.BtnCancel = New C1.Win.C1Input.C1Button
+        Me.BtnOK = New C1.Win.C1Input.C1Button
+        Me.BtnDown = New C1.Win.C1Input.C1Button
+        Me.BtnUp = New C1.Win.C1Input.C1Button
+        Me.Panel1 = New System.Windows.Forms.Panel
+        CType(Me.C1FlexGrid1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Panel1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'C1FlexGrid1
+        '
+        Me.C1FlexGrid1.AllowDragging = C1.Win.C1FlexGrid.AllowDraggingEnum.None
+        Me.C1FlexGrid1.AllowEditing = False
+        Me.C1FlexGrid1.AllowSorting = C1.Win.C1FlexGrid.AllowSortingEnum.None
+        Me.C1FlexGrid1.BackColor = System.Drawing.Color.FromArgb(CType(CType(244, Byte), Integer), CType(CType(244, Byte), Integer), CType(CType(244, Byte), Integer))
+        Me.C1FlexGrid1.BorderStyle = C1.Win.C1FlexGrid.Util.BaseControls.BorderStyleEnum.XpThemes
+        Me.C1FlexGrid1.ColumnInfo = resources.GetString("C1FlexGrid1.ColumnInfo")
+        Me.C1FlexGrid1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.C1FlexGrid1.ExtendLastCol = True
+        Me.C1FlexGrid1.FocusRect = C1.Win.C1FlexGrid.FocusRectEnum.None
+        Me.C1FlexGrid1.Location = New System.Drawing.Point(0, 0)
+        Me.C1FlexGrid1.Name = "C1FlexGrid1"
+        Me.C1FlexGrid1.Rows.Count = 1
+        Me.C1FlexGrid1.Rows.DefaultSize = 18
+        Me.C1FlexGrid1.Rows.MaxSize = 20
+        Me.C1FlexGrid1.Rows.MinSize = 20
+        Me.C1FlexGrid1.SelectionMode = C1.Win.C1FlexGrid.SelectionModeEnum.Row
+        Me.C1FlexGrid1.ShowSort = False
+        Me.C1FlexGrid1.ShowThemedHeaders = C1.Win.C1FlexGrid.ShowThemedHeadersEnum.Rows
+        Me.C1FlexGrid1.Size = New System.Drawing.Size(272, 260)
+        Me.C1FlexGrid1.StyleInfo = resources.GetString("C1FlexGrid1.StyleInfo")
+        Me.C1FlexGrid1.TabIndex = 19
+        '
+        'BtnNew
+        '
+        Me.BtnNew.Location = New System.Drawing.Point(336, 23)
+        Me.BtnNew.Name = "BtnNew"
+        Me.BtnNew.Size = New System.Drawing.Size(75, 23)
+        Me.BtnNew.TabIndex = 20
+        Me.BtnNew.Text = "新增"
+        Me.BtnNew.UseVisualStyleBackColor = True
+        Me.BtnNew.VisualStyleBaseStyle = C1.Win.C1Input.VisualStyle.Office2007Blue
+        '
+        'BtnModify
+        '
+        Me.BtnModify.Location = New System.Drawing.Point(336, 70)
+        Me.BtnModify.Name = "BtnModify"
+        Me.BtnModify.Size = New System.Drawing.Size(75, 23)
+        Me.BtnModify.TabIndex = 21
+        Me.BtnModify.Text = "修改"
+        Me.BtnModify.UseVisualStyleBackColor = True
+        Me.BtnModify.VisualStyleBaseStyle = C1.Win.C1Input.VisualStyle.Office2007Blue
+        '
+        'BtnDelete
+        '
+        Me.BtnDelete.Location = New System.Drawing.Point(336, 117)
+        Me.BtnDelete.Name = "BtnDelete"
+        Me.BtnDelete.Size = New System.Drawing.Size(75, 23)
+        Me.BtnDelete.TabIndex = 22
+        Me.BtnDelete.Text = "删除"
+        Me.BtnDelete.UseVisualStyleBackColor = True
+        Me.BtnDelete.VisualStyleBaseStyle = C1.Win.C1Input.VisualStyle.Office2007Blue
+        '
+        'BtnCancel
+        '
+        Me.BtnCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.BtnCancel.Location = New System.Drawing.Point(336, 211)
+        Me.BtnCancel.Name = "BtnCancel"
+        Me.BtnCancel.Size = New System.Drawing.Size(75, 23)
+        Me.BtnCancel.TabIndex = 24
+        Me.BtnCancel.Text = "取消"
+        Me.BtnCancel.UseVisualStyleBackColor = True
+        Me.BtnCancel.VisualStyleBaseStyle = C1.Win.C1Input.VisualStyle.Office2007Blue
+        '
+        'BtnOK
+        '
+        Me.BtnOK.Location = New System.Drawing.Point(336, 164)
+        Me.BtnOK.Name = "BtnOK"
+        Me.BtnOK.Size = New System.Drawing.Size(75, 23)
+        Me.BtnOK.TabIndex = 23
+        Me.BtnOK.Text = "确定"
+        Me.BtnOK.UseVisualStyleBackColor = True
+        Me.BtnOK.VisualStyleBaseStyle = C1.Win.C1Input.VisualStyle.Office2007Blue
+        '
+        'BtnDown
+        '
+        Me.BtnDown.Location = New System.Drawing.Point(290, 241)
+        Me.BtnDown.Name = "BtnDown"
+        Me.BtnDown.Size = New System.Drawing.Size(26, 23)
+        Me.BtnDown.TabIndex = 26
+        Me.BtnDown.Text = "↓"
+        Me.BtnDown.UseVisualStyleBackColor = True
+        Me.BtnDown.VisualStyleBaseStyle = C1.Win.C1Input.VisualStyle.Office2007Blue
+        '
+        'BtnUp
+        '
+        Me.BtnUp.Location = New System.Drawing.Point(290, 212)
+        Me.BtnUp.Name = "BtnUp"
+        Me.BtnUp.Size = New System.Drawing.Size(26, 23)
+        Me.BtnUp.TabIndex = 25
+        Me.BtnUp.Text = "↑"
+        Me.BtnUp.UseVisualStyleBackColor = True
+        Me.BtnUp.VisualStyleBaseStyle = C1.Win.C1Input.VisualStyle.Office2007Blue
+        '
+        'Panel1
+        '
+        Me.Panel1.Controls.Add(Me.C1FlexGrid1)
+        Me.Panel1.Location = New System.Drawing.Point(12, 10)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(272, 260)
+        Me.Panel1.TabIndex = 28
+        '
+        'Frm人事项目
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(234, Byte), Integer), CType(CType(241, Byte), Integer), CType(CType(250, Byte), Integer))
+        Me.ClientSize = New System.Drawing.Size(439, 278)
+        Me.Controls.Add(Me.Panel1)
+        Me.Controls.Add(Me.BtnDown)
+        Me.Controls.Add(Me.BtnUp)
+        Me.Controls.Add(Me.BtnCancel)
+        Me.Controls.Add(Me.BtnOK)
+        Me.Controls.Add(Me.BtnNew)
+        Me.Controls.Add(Me.BtnModify)
+        Me.Controls.Add(Me.BtnDelete)
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "Frm人事项目"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "人事项目"
+        CType(Me.C1FlexGrid1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.Panel1.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents C1FlexGrid1 As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents BtnNew As C1.Win.C1Input.C1Button
+    Friend WithEvents BtnModify As C1.Win.C1Input.C1Button
+    Friend WithEvents BtnDelete As C1.Win.C1Input.C1Button
+    Friend WithEvents BtnCancel As C1.Win.C1Input.C1Button
+    Friend WithEvents BtnOK As C1.Win.C1Input.C1Button
+    Friend WithEvents BtnDown As C1.Win.C1Input.C1Button
+    Friend WithEvents BtnUp As C1.Win.C1Input.C1Button
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+End Class

@@ -1,0 +1,116 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Frm工资项目_子项
+    Inherits C1.Win.C1Ribbon.C1RibbonForm
+
+    'Form 重写 Dispose，以清理组件列表。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Windows 窗体设计器所必需的
+    Private components As System.ComponentModel.IContainer
+
+    '注意: 以下过程是 Windows 窗体设计器所必需的
+    '可以使用 Windows 窗体设计器修改它。
+    '不要使用代码编辑器修改它。
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Frm工资项目_子项))
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.CmbName = New System.Windows.Forms.ComboBox
+        Me.BtnCancel = New C1.Win.C1Input.C1Button
+        Me.BtnOK = New C1.Win.C1Input.C1Button
+        Me.CmbLx = New System.Windows.Forms.ComboBox
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.SuspendLayout()
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(22, 29)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(41, 12)
+        Me.Label1.TabIndex = 0
+        Me.Label1.Text = "名称："
+        '
+        'CmbName
+        '
+        Me.CmbName.FormattingEnabled = True
+        Me.CmbName.Items.AddRange(New Object() {"月份"})
+        Me.CmbName.Location = New System.Drawing.Point(69, 25)
+        Me.CmbName.Name = "CmbName"
+        Me.CmbName.Size = New System.Drawing.Size(155, 20)
+        Me.CmbName.TabIndex = 1
+        '
+        'BtnCancel
+        '
+        Me.BtnCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.BtnCancel.Location = New System.Drawing.Point(247, 63)
+        Me.BtnCancel.Name = "BtnCancel"
+        Me.BtnCancel.Size = New System.Drawing.Size(75, 23)
+        Me.BtnCancel.TabIndex = 4
+        Me.BtnCancel.Text = "取消"
+        Me.BtnCancel.UseVisualStyleBackColor = True
+        Me.BtnCancel.VisualStyleBaseStyle = C1.Win.C1Input.VisualStyle.Office2007Blue
+        '
+        'BtnOK
+        '
+        Me.BtnOK.Location = New System.Drawing.Point(247, 24)
+        Me.BtnOK.Name = "BtnOK"
+        Me.BtnOK.Size = New System.Drawing.Size(75, 23)
+        Me.BtnOK.TabIndex = 3
+        Me.BtnOK.Text = "确定"
+        Me.BtnOK.UseVisualStyleBackColor = True
+        Me.BtnOK.VisualStyleBaseStyle = C1.Win.C1Input.VisualStyle.Office2007Blue
+        '
+        'CmbLx
+        '
+        Me.CmbLx.FormattingEnabled = True
+        Me.CmbLx.Items.AddRange(New Object() {"实数", "整数", "文本", "日期", "是/否"})
+        Me.CmbLx.Location = New System.Drawing.Point(69, 64)
+        Me.CmbLx.Name = "CmbLx"
+        Me.CmbLx.Size = New System.Drawing.Size(155, 20)
+        Me.CmbLx.TabIndex = 6
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Location = New System.Drawing.Point(22, 68)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(41, 12)
+        Me.Label2.TabIndex = 5
+        Me.Label2.Text = "类型："
+        '
+        'Frm工资项目_子项
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(234, Byte), Integer), CType(CType(241, Byte), Integer), CType(CType(250, Byte), Integer))
+        Me.ClientSize = New System.Drawing.Size(343, 112)
+        Me.Controls.Add(Me.CmbLx)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.BtnCancel)
+        Me.Controls.Add(Me.BtnOK)
+        Me.Controls.Add(Me.CmbName)
+        Me.Controls.Add(Me.Label1)
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "Frm工资项目_子项"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "项目设置"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents CmbName As System.Windows.Forms.ComboBox
+    Friend WithEvents BtnCancel As C1.Win.C1Input.C1Button
+    Friend WithEvents BtnOK As C1.Win.C1Input.C1Button
+    Friend WithEvents CmbLx As System.Windows.Forms.ComboBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+End Class
