@@ -1,0 +1,69 @@
+Imports System.IO
+Imports System.Threading
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+' Runs the tests' work on one UI thread with a message loop, so the program's default form instances
+' stay the same across tests, and answers the program's message boxes.
+Public Module Gui
+    Private Ui As Control
+    Public Answers As New Queue(Of DialogResult)
+    Public Boxes As Integer
+
+    Public Sub Run(ByVal work As Action)
+        If Ui Is Nothing Then
+            Dim ready As New ManualResetEvent(False)
+            Dim t As New Thread(Sub()
+                                    Ui = New Control
+                                    Ui.CreateControl()
+                                    Dim tm As New System.Windows.Forms.Timer With {.Interval = 150}
+                                    AddHandler tm.Tick, AddressOf Answer
+                                    tm.Start()
+                                    ready.Set()
+                                    Application.Run()
+                                End Sub)
+            t.SetApartmentState(ApartmentState.STA)
+            t.IsBackground = True
+            t.Start()
+            ready.WaitOne()
+        End If
+        Dim err As Exception = Nothing
+        Ui.Invoke(Sub()
+                      Try
+                          work()
+                      Catch ex As Exception
+                          err = ex
+                      End Try
+                  End Sub)
+        If err IsNot Nothing Then Throw New Exception(err.ToString)
+    End Sub
+
+    ' Closes the message box on screen with the next queued answer (OK when none is queued).
+    Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms
+            If f.Modal AndAlso f.GetType.Name = "MessageBoxForm" Then
+                Boxes += 1
+                f.DialogResult = If(Answers.Count > 0, Answers.Dequeue, DialogResult.OK)
+                Exit For
+            End If
+        Next
+    End Sub
+
+    ' A fresh account from Account.sql in a fresh working folder, logged in as 系统管理员 through FrmLogin.
+    Public Function Login(Optional ByVal Psw As String = "") As Boolean
+        Dim dir As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Directory.CreateDirectory(dir)
+        Directory.SetCurrentDirectory(dir)
+        Dim acc As String = Path.Combine(dir, "Account.HIS")
+        Dim p As Process = Process.Start(New ProcessStartInfo("sh", "-c ""sqlite3 '" & acc & "' < '" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Account.sql") & "'""") With {.UseShellExecute = False})
+        p.WaitForExit()
+        File.WriteAllText(Path.Combine(dir, "Login.ini"), acc)
+        Dim f = fentalix.My.MyProject.Forms.FrmLogin
+        f.Show()
+        f.C1DropDownControl1.Value = acc
+        f.用户名称.Text = "系统管理员"
+        f.TextBox1.Text = Psw
+        f.BtnOK.PerformClick()
+        Application.DoEvents()
+        Return f.MdiOpen
+    End Function
+End Module
