@@ -32,7 +32,7 @@ Public Class Frm人员选择
     ''' back unchanged. An empty string makes Asc throw, so a message is shown and Nothing is
     ''' returned.
     ''' </summary>
-    Function py(ByVal mystr As String) As String
+    Shared Function py(ByVal mystr As String) As String
         Try
             Dim tempchar As Short
             tempchar = Asc(mystr)
@@ -94,7 +94,7 @@ Public Class Frm人员选择
     ''' Joins py over each character, so the result has the same length as str. An empty str returns
     ''' Nothing, because getPY is never assigned.
     ''' </summary>
-    Function getPY(ByVal str As String) As String
+    Shared Function getPY(ByVal str As String) As String
         Try
             Dim i As Short
             For i = 0 To (Len(str) - 1)
@@ -284,6 +284,7 @@ Public Class Frm人员选择
             MyDataView = New DataView
             MyDataView.Table = Me.MyTable
             Me.C1FlexGrid1.DataSource = MyDataView
+            AddHandler ComboBox1.SelectedIndexChanged, AddressOf ComboBox1_SelectedIndexChanged
             FieldSet()
             ' Multi is read only here, so it must be set before the form loads.
             If Multi = False Then

@@ -109,7 +109,7 @@ Partial Public Class Frm工资报表
                     ' the table is still being built. The handler is detached here and attached
                     ' again after Dv1 is bound.
                     RemoveHandler 汇总关键字.TextChanged, AddressOf 汇总关键字_TextChanged
-                    cmd = New OleDbCommand("SELECT 汇总关键字 FROM 工资设置'", FrmLogin.SystemCon)
+                    cmd = New OleDbCommand("SELECT 汇总关键字 FROM 工资设置", FrmLogin.SystemCon)
                     汇总关键字.Text = cmd.ExecuteScalar
                     cmd = New OleDbCommand("SELECT 列名,数据类型 FROM 列属性 WHERE 所属窗体='工资汇总表'AND (数据类型='整数' OR 数据类型='实数') AND 显示=TRUE ORDER BY 排序 ASC", FrmLogin.SystemCon)
                     MyTable = New DataTable
@@ -471,4 +471,47 @@ Partial Public Class Frm工资报表
         End If
         Return "[" & name & "]"
     End Function
+
+    ''' <summary>
+    ''' 工资条 and 银行代发表: ID plus the 列属性 columns of this report (人事项目 from 人事档案, the others
+    ''' from 工资表), one row per employee in payroll for the start month, as the 工资发放表 branch.
+    ''' </summary>
+    Private Sub AddTable()
+        Dim row As DataRow
+        Dim fields As String = ""
+        Dv1 = New DataView
+        MyTable = New DataTable
+        MyTable.TableName = Text
+        cols = MyTable.Columns
+        MyCol = cols.Add("ID", GetType(Integer))
+        cmd = New OleDbCommand("SELECT 列名,数据类型 FROM 列属性 WHERE 所属窗体=? ORDER BY 排序 ASC", FrmLogin.SystemCon)
+        cmd.Parameters.AddWithValue("所属窗体", Text)
+        Myreader = cmd.ExecuteReader
+        While Myreader.Read
+            Select Case Myreader.Item("数据类型")
+                Case "人事项目", "文本" : MyCol = cols.Add(Myreader.Item("列名"), GetType(String))
+                Case "整数" : MyCol = cols.Add(Myreader.Item("列名"), GetType(Integer))
+                Case "实数" : MyCol = cols.Add(Myreader.Item("列名"), GetType(Double))
+                Case "日期" : MyCol = cols.Add(Myreader.Item("列名"), GetType(Date))
+                Case "是/否" : MyCol = cols.Add(Myreader.Item("列名"), GetType(Boolean))
+                Case Else : Continue While
+            End Select
+            ' The month is always the salary row's, as in the 工资发放表 query.
+            fields = fields + If(Myreader.Item("数据类型") = "人事项目" And Myreader.Item("列名") <> "月份", "人事档案.", "工资表.") + Myreader.Item("列名") + ","
+        End While
+        Myreader.Close()
+        cmd = New OleDbCommand("SELECT " & fields & "工资表.ID FROM 工资表 INNER JOIN 人事档案 ON 工资表.人事档案ID=人事档案.ID WHERE 工资表.月份=? AND 人事档案.不参与工资核算=FALSE", FrmLogin.SystemCon)
+        cmd.Parameters.AddWithValue("?", 月份参数值(工资报表_起始月份.Text))
+        Myreader = cmd.ExecuteReader
+        While Myreader.Read
+            row = MyTable.NewRow
+            For Each col As DataColumn In cols
+                If col.ColumnName = "月份" Then row.Item("月份") = Myreader.Item("月份").ToString.Replace(".", "年") & "月" Else row.Item(col.ColumnName) = Myreader.Item(col.ColumnName)
+            Next
+            MyTable.Rows.Add(row)
+        End While
+        Myreader.Close()
+        MyTable.AcceptChanges()
+        Dv1.Table = MyTable
+    End Sub
 End Class

@@ -360,4 +360,126 @@ Partial Public Class Frm工资报表
         End Try
     End Sub
 
+    Private Sub Frm工资报表_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Try
+            ' Both pickers start at the current period; their handlers are joined only after that.
+            工资报表_起始月份.Value = CDate(FrmMdi.当前期间.Text)
+            工资报表_终止月份.Value = CDate(FrmMdi.当前期间.Text)
+            AddHandler 工资报表_起始月份.ValueChanged, AddressOf 工资报表_起始月份_ValueChanged
+            AddHandler 工资报表_终止月份.ValueChanged, AddressOf 工资报表_终止月份_ValueChanged
+            AddFlex()
+        Catch ex As System.Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Applies 列属性 (列宽, 显示, 数据类型) of this report to the grid columns of the same name; ID and
+    ''' columns without a row keep their defaults, and captions are left as they are.
+    ''' </summary>
+    Private Sub FieldSet()
+        Try
+            If C1FlexGrid1.Cols.IndexOf("ID") <> -1 Then C1FlexGrid1.Cols("ID").Visible = False
+            cmd = New OleDbCommand("SELECT 列名,列宽,显示,数据类型 FROM 列属性 WHERE 所属窗体=? ORDER BY 排序 ASC", FrmLogin.SystemCon)
+            cmd.Parameters.AddWithValue("所属窗体", Me.Text)
+            Myreader = cmd.ExecuteReader
+            Do While Myreader.Read
+                If C1FlexGrid1.Cols.IndexOf(CStr(Myreader("列名"))) <> -1 Then
+                    With C1FlexGrid1.Cols(CStr(Myreader("列名")))
+                        .Width = Myreader("列宽")
+                        .Visible = Myreader("显示")
+                        .TextAlignFixed = TextAlignEnum.CenterCenter
+                        Select Case Myreader("数据类型")
+                            Case "日期" : .Format = "yyyy-MM-dd" : .TextAlign = TextAlignEnum.CenterCenter
+                            Case "实数" : .Format = "N2" : .TextAlign = TextAlignEnum.RightCenter
+                            Case "整数" : .TextAlign = TextAlignEnum.RightCenter
+                            Case "是/否" : .TextAlign = TextAlignEnum.CenterCenter
+                            Case Else : .TextAlign = TextAlignEnum.LeftCenter
+                        End Select
+                    End With
+                End If
+            Loop
+            Myreader.Close()
+        Catch ex As System.Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' 工资统计表 layouts: CheckAutoToggle has already flipped the clicked one, the other takes the
+    ''' opposite so that exactly one is checked.
+    ''' </summary>
+    Private Sub 月份_Click(ByVal sender As Object, ByVal e As C1.Win.C1Command.ClickEventArgs) Handles 月份.Click, 项目.Click
+        Try
+            If e.CallerLink.Command.Name = "月份" Then 项目.Checked = Not 月份.Checked Else 月份.Checked = Not 项目.Checked
+            AddFlex()
+        Catch ex As System.Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The settings of each report: the payslip print format (工资条), the cash notes of 工资配款表 in
+    ''' 现金面额 (名称, 面值, 对应工资项目), the bank file format (银行代发表).
+    ''' </summary>
+    Private Sub 设置_Click(ByVal sender As Object, ByVal e As C1.Win.C1Command.ClickEventArgs) Handles 设置.Click, 格式.Click
+        Try
+            Select Case Me.Text
+                Case "工资条"
+                    Dim Frm As New Frm工资条
+                    Frm.ShowDialog()
+                Case "银行代发表"
+                    Dim Frm As New Frm银行文件格式
+                    Frm.ShowDialog()
+                Case "工资配款表"
+                    Dim Table As New DataTable
+                    Dim Adp As New OleDbDataAdapter("SELECT 名称,面值,对应工资项目 FROM 现金面额", FrmLogin.SystemCon)
+                    Adp.Fill(Table)
+                    Dim Frm As New Form, Grid As New DataGridView, BtnOK As New Button
+                    Frm.Text = "现金面额" : Grid.Dock = DockStyle.Fill : Grid.DataSource = Table
+                    BtnOK.Text = "确定" : BtnOK.Dock = DockStyle.Bottom : BtnOK.DialogResult = Windows.Forms.DialogResult.OK
+                    Frm.Controls.Add(Grid) : Frm.Controls.Add(BtnOK)
+                    If Frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                        cmd = New OleDbCommand("DELETE * FROM 现金面额", FrmLogin.SystemCon)
+                        cmd.ExecuteNonQuery()
+                        ' Notes are split in the order they are stored, so they are kept in grid order.
+                        For Each Row As DataRow In Table.Select()
+                            If Not IsDBNull(Row("名称")) Then
+                                cmd = New OleDbCommand("INSERT INTO 现金面额(名称,面值,对应工资项目) VALUES (?,?,?)", FrmLogin.SystemCon)
+                                cmd.Parameters.AddWithValue("名称", Row("名称"))
+                                cmd.Parameters.AddWithValue("面值", Row("面值"))
+                                cmd.Parameters.AddWithValue("对应工资项目", Row("对应工资项目"))
+                                cmd.ExecuteNonQuery()
+                            End If
+                        Next
+                        AddFlex()
+                    End If
+            End Select
+        Catch ex As System.Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
+    Private Sub 过滤_Click(ByVal sender As Object, ByVal e As C1.Win.C1Command.ClickEventArgs) Handles 过滤.Click
+        Try
+            NewFilter.FilterTable = MyTable
+            NewFilter.Text = Me.Text
+            If NewFilter.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                Dv1.RowFilter = NewFilter.SQLresult
+                ' The grid shows a copy of Dv1, so it is rebuilt, as after 排序.
+                SetDataSource()
+            End If
+        Catch ex As System.Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
+    Private Sub 页面设置_Click(ByVal sender As Object, ByVal e As C1.Win.C1Command.ClickEventArgs) Handles 页面设置.Click
+        Try
+            ' The same dialog and 页面设置 row as in Frm人事报表, keyed by this report's title.
+            Frm人事报表.PageSetup(Me.Text)
+        Catch ex As System.Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
 End Class

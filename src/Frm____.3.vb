@@ -53,7 +53,7 @@ Partial Public Class Frm个人信息
         End Try
     End Sub
 
-    Private Sub C1FlexGrid1_AfterEdit(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.RowColEventArgs)
+    Private Sub C1FlexGrid1_AfterEdit(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.RowColEventArgs) Handles C1FlexGrid1.AfterEdit
         Try
             If IsDBNull(Me.C1FlexGrid1.GetData(e.Row, e.Col)) = False Then
                 '循环所有“人事档案”信息数据
@@ -113,7 +113,7 @@ Partial Public Class Frm个人信息
         End Try
     End Sub
 
-    Private Sub C1FlexGrid1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub C1FlexGrid1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles C1FlexGrid1.Click
         Try
             '判断当前列是否为奇数列
             Dim IsOdd As Boolean = Me.C1FlexGrid1.ColSel / 2 <> Me.C1FlexGrid1.ColSel \ 2
@@ -264,4 +264,44 @@ Partial Public Class Frm个人信息
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Fills the value cells (the odd column right of each "列名：" label) from the row selected in
+    ''' Frm人事报表, or blanks them when adding, with the photo and the history tab shown. Loads the
+    ''' 人事项目公式 and colours the cells its "[列名]=…" lines assign, the cells AfterEdit overwrites.
+    ''' </summary>
+    Private Sub AddData()
+        Try
+            Dim IsNew As Boolean = (Me.Text = "新增个人信息")
+            Me.Cmd = New System.Data.OleDb.OleDbCommand("SELECT 人事项目公式 FROM 账套设置", FrmLogin.SystemCon)
+            Me.Formula = Convert.ToString(Me.Cmd.ExecuteScalar)
+            Dim Targets As String = ","
+            For Each Str As String In Me.Formula.Split(vbLf)
+                If Str.IndexOf("=") > 1 Then Targets &= Str.Substring(1, Str.IndexOf("=") - 2) & ","
+            Next
+            For RowIndex As Int16 = 0 To Me.C1FlexGrid1.Rows.Count - 1
+                For ColIndex As Int16 = 0 To 2
+                    Dim ColName As String = Me.C1FlexGrid1.GetDataDisplay(RowIndex, ColIndex * 2).TrimEnd("：")
+                    If ColName <> "" Then
+                        If IsNew Then
+                            Me.C1FlexGrid1.Item(RowIndex, ColIndex * 2 + 1) = DBNull.Value
+                        Else
+                            Me.C1FlexGrid1.Item(RowIndex, ColIndex * 2 + 1) = Frm人事报表.Dv1(Frm人事报表.C1FlexGrid1.Row - 1)(ColName)
+                        End If
+                        If Targets.IndexOf("," & ColName & ",") <> -1 Then Me.C1FlexGrid1.GetCellRange(RowIndex, ColIndex * 2 + 1).StyleNew.BackColor = Color.FromArgb(234, 241, 250)
+                    End If
+                Next
+            Next
+            Me.PictureBox1.BackgroundImage = Nothing
+            If Not IsNew Then
+                Me.Cmd = New System.Data.OleDb.OleDbCommand("SELECT 相片 FROM 人事档案 WHERE ID=?", FrmLogin.SystemCon)
+                Me.Cmd.Parameters.AddWithValue("ID", Frm人事报表.Dv1(Frm人事报表.C1FlexGrid1.Row - 1)("ID"))
+                Dim Photo As Object = Me.Cmd.ExecuteScalar
+                If Not IsNothing(Photo) AndAlso Not IsDBNull(Photo) Then Me.PictureBox1.BackgroundImage = Image.FromStream(New IO.MemoryStream(CType(Photo, Byte())))
+                AddFlex(Me.TabControl1.SelectedTab.Text)
+            End If
+            HasChange = False
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
 End Class

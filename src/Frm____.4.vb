@@ -220,7 +220,7 @@ Partial Public Class Frm个人信息
         End Try
     End Sub
 
-    Private Sub BtnNew1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnNew1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnNew1.Click
         Try
             C1FlexGrid2.Rows.Count += 1
             HasChange = True
@@ -242,7 +242,7 @@ Partial Public Class Frm个人信息
         End Try
     End Sub
 
-    Private Sub BtnNew2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnNew2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnNew2.Click
         Try
             C1FlexGrid3.Rows.Count += 1
             HasChange = True
@@ -251,7 +251,7 @@ Partial Public Class Frm个人信息
         End Try
     End Sub
 
-    Private Sub BtnDel2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnDel2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDel2.Click
         Try
             If C1FlexGrid3.Rows.Count > 1 Then
                 C1FlexGrid3.Rows.Remove(C1FlexGrid3.RowSel)

@@ -36,7 +36,7 @@ Partial Public Class Frm个人信息
         End Try
     End Sub
 
-    Private Sub C1FlexGrid1_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub C1FlexGrid1_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles C1FlexGrid1.LostFocus
         Try
             基础资料.Enabled = False
         Catch ex As Exception
@@ -44,7 +44,7 @@ Partial Public Class Frm个人信息
         End Try
     End Sub
 
-    Private Sub 生成职员档案表_Click(ByVal sender As Object, ByVal e As C1.Win.C1Command.ClickEventArgs)
+    Private Sub 生成职员档案表_Click(ByVal sender As Object, ByVal e As C1.Win.C1Command.ClickEventArgs) Handles 生成职员档案表.Click
         Dim f As Frm档案表
         Dim i As Short
         Try

@@ -158,7 +158,7 @@ Partial Public Class Frm人事报表
                         If RadioButton1.Checked Then
                             ' Starts at 1 to skip the header row.
                             For i As Short = 1 To Me.C1FlexGrid1.Rows.Count - 1
-                                strPY = getPY(Me.C1FlexGrid1.Rows(i).Item("职员姓名"))
+                                strPY = Frm人员选择.getPY(Me.C1FlexGrid1.Rows(i).Item("职员姓名"))
                                 If Not IsNothing(strPY) Then
                                     If Me.FindTextBox.Text.Length <= strPY.Length Then
                                         ' The upper-cased input must equal the start of the getPY
@@ -197,7 +197,7 @@ Partial Public Class Frm人事报表
                         Dim strPY As String
                         If RadioButton1.Checked Then
                             For i As Short = 1 To Me.C1FlexGrid1.Rows.Count - 1
-                                strPY = getPY(Me.C1FlexGrid1.Rows(i).Item("职员姓名"))
+                                strPY = Frm人员选择.getPY(Me.C1FlexGrid1.Rows(i).Item("职员姓名"))
                                 If Me.FindTextBox.Text.Length <= strPY.Length Then
                                     If Me.FindTextBox.Text.ToUpper = strPY.Substring(0, Len(Me.FindTextBox.Text)) Then
                                         Str3 = Str3 & "职员姓名='" & Me.C1FlexGrid1.Rows(i).Item("职员姓名").ToString & "' OR "
@@ -340,5 +340,95 @@ Partial Public Class Frm人事报表
     Private Sub FindTextBox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindTextBox.TextChanged
         ' Every keystroke rebuilds the whole filter.
         SelSplit()
+    End Sub
+
+    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        SelSplit()
+    End Sub
+
+    ''' <summary>
+    ''' Shows the selected employee's 相片 under the department tree; no row or no photo clears it.
+    ''' </summary>
+    Private Sub C1FlexGrid1_SelChange(ByVal sender As Object, ByVal e As System.EventArgs)
+        Try
+            PictureBox1.BackgroundImage = Nothing
+            If C1FlexGrid1.Row > 0 Then
+                Cmd = New OleDbCommand("SELECT 相片 FROM 人事档案 WHERE ID=?", FrmLogin.SystemCon)
+                Cmd.Parameters.AddWithValue("ID", Dv1(C1FlexGrid1.Row - 1)("ID"))
+                Dim Photo As Object = Cmd.ExecuteScalar
+                If Not IsNothing(Photo) AndAlso Not IsDBNull(Photo) Then PictureBox1.BackgroundImage = Image.FromStream(New IO.MemoryStream(CType(Photo, Byte())))
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
+    Private Sub C1FlexGrid1_AfterRowColChange(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.RangeEventArgs) Handles C1FlexGrid1.AfterRowColChange
+        ' The count follows the filters, which move the cursor when they change the rows shown.
+        FrmMdi.Msg.Text = "记录总数：" & C1FlexGrid1.Rows.Count - 1
+    End Sub
+
+    Private Sub C1FlexGrid1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles C1FlexGrid1.DoubleClick
+        修改.PerformClick()
+    End Sub
+
+    Private Sub 排序_Click(ByVal sender As Object, ByVal e As C1.Win.C1Command.ClickEventArgs) Handles 排序.Click
+        Try
+            Dim Frm排序 As New Frm排序
+            Frm排序.Text = Me.Text
+            If Frm排序.ShowDialog = Windows.Forms.DialogResult.OK Then
+                Cmd = New OleDbCommand("SELECT 排序结果 FROM 排序 WHERE 所属窗体=?", FrmLogin.SystemCon) : Cmd.Parameters.AddWithValue("所属窗体", Text)
+                If Not IsNothing(Cmd.ExecuteScalar) Then Dv1.Sort = Cmd.ExecuteScalar
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
+    Private Sub 过滤_Click(ByVal sender As Object, ByVal e As C1.Win.C1Command.ClickEventArgs) Handles 过滤.Click
+        Try
+            NewFilter.FilterTable = MyTable
+            NewFilter.Text = Me.Text
+            If NewFilter.ShowDialog() = Windows.Forms.DialogResult.OK Then Dv1.RowFilter = NewFilter.SQLresult
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
+    Private Sub 导出_Click(ByVal sender As System.Object, ByVal e As C1.Win.C1Command.ClickEventArgs) Handles 导出.Click
+        Try
+            Dim Msd As New SaveFileDialog
+            Msd.Filter = "Microsoft Excel(*.xls)|*.xls|文本文件 (*.txt)|*.txt"
+            Msd.AddExtension = True
+            Msd.FileName = Me.Text
+            If Msd.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                If Msd.FilterIndex = 1 Then
+                    Dim Book1 As New C1.C1Excel.C1XLBook
+                    Dim Sheet1 As C1.C1Excel.XLSheet = Book1.Sheets(0)
+                    Sheet1.Name = Me.Text
+                    ' Grid column 0 is the ID, so grid column i goes to sheet column i - 1.
+                    For i As Short = 1 To C1FlexGrid1.Cols.Count - 1
+                        Sheet1(0, i - 1).Value = C1FlexGrid1.Cols(i).Caption
+                        Sheet1.Columns(i - 1).Width = C1.C1Excel.C1XLBook.PixelsToTwips(C1FlexGrid1.Cols(i).Width)
+                        Sheet1.Columns(i - 1).Visible = C1FlexGrid1.Cols(i).Visible
+                        For j As Short = 1 To C1FlexGrid1.Rows.Count - 1
+                            If C1FlexGrid1.Cols(i).Visible Then
+                                If C1FlexGrid1.Cols(i).DataType Is GetType(Date) And C1FlexGrid1(j, i).ToString <> "" Then
+                                    Sheet1(j, i - 1).Value = Format(C1FlexGrid1(j, i), "d")
+                                Else
+                                    Sheet1(j, i - 1).Value = C1FlexGrid1(j, i)
+                                End If
+                            End If
+                        Next
+                    Next
+                    Book1.Save(Msd.FileName)
+                Else
+                    C1FlexGrid1.SaveGrid(Msd.FileName, C1.Win.C1FlexGrid.FileFormatEnum.TextTab, C1.Win.C1FlexGrid.FileFlags.IncludeFixedCells, System.Text.Encoding.Unicode)
+                End If
+                MsgBox("导出""" & Msd.FileName & """成功！", MsgBoxStyle.Information)
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
     End Sub
 End Class

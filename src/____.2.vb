@@ -155,6 +155,10 @@ Partial Public Class Frm人事报表
             RemoveHandler NewFind.查找下一个.Click, AddressOf 查找下一个_Click
             AddHandler NewFind.查找全部.Click, AddressOf 查找全部_Click
             AddHandler NewFind.查找下一个.Click, AddressOf 查找下一个_Click
+            RemoveHandler NewFind.全部替换.Click, AddressOf 全部替换_Click
+            RemoveHandler NewFind.替换.Click, AddressOf 替换_Click
+            AddHandler NewFind.全部替换.Click, AddressOf 全部替换_Click
+            AddHandler NewFind.替换.Click, AddressOf 替换_Click
             NewFind.R列名.Items.Clear()
             ' Only editable columns from column 1 onward are offered as search columns.
             For i As Integer = 1 To Me.C1FlexGrid1.Cols.Count - 1
@@ -245,4 +249,83 @@ Partial Public Class Frm人事报表
         End Try
     End Sub
 #End Region
+
+    Private Sub 打印预览_Click(ByVal sender As Object, ByVal e As C1.Win.C1Command.ClickEventArgs) Handles 打印预览.Click, 打印.Click
+        Try
+            Frm打印预览 = New Frm打印预览
+            LeftAlign.Alignment = StringAlignment.Near : LeftAlign.LineAlignment = StringAlignment.Center
+            RightAlign.Alignment = StringAlignment.Far : RightAlign.LineAlignment = StringAlignment.Center
+            CenterAlign.Alignment = StringAlignment.Center : CenterAlign.LineAlignment = StringAlignment.Center
+            PageNo = 1 : ColBegin = 0 : RowBegin = 0 : NewPage = False
+            Dim PDoc1 As PrintDocument = PageDoc(Text)
+            AddHandler PDoc1.PrintPage, AddressOf Pd_PrintPage
+            Frm打印预览.PrintPreviewControl1.Document = PDoc1
+            Dim dialog As New PrintDialog()
+            dialog.Document = PDoc1
+            ' Preview and print share this handler, so the command name tells them apart.
+            If e.CallerLink.Command.Name = "打印预览" Then
+                If Frm打印预览.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Try
+                ' Rendering the preview moved the page counters, so they restart for the print.
+                PageNo = 1 : ColBegin = 0 : RowBegin = 0 : NewPage = False
+                dialog.AllowSomePages = True
+                dialog.PrinterSettings.MinimumPage = 1
+                dialog.PrinterSettings.MaximumPage = CInt(Frm打印预览.PageCount.Text)
+                dialog.PrinterSettings.FromPage = 1
+                dialog.PrinterSettings.ToPage = dialog.PrinterSettings.MaximumPage
+            End If
+            If dialog.ShowDialog() = Windows.Forms.DialogResult.OK Then PDoc1.Print()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
+    Private Sub 页面设置_Click(ByVal sender As Object, ByVal e As C1.Win.C1Command.ClickEventArgs) Handles 页面设置.Click
+        Try
+            PageSetup(Text)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A PrintDocument carrying the 页面设置 row of the form Name (sizes in mm), or the printer's
+    ''' defaults when there is none. Frm工资报表 reads the same table in its 预览_Click.
+    ''' </summary>
+    Friend Shared Function PageDoc(ByVal Name As String) As PrintDocument
+        Dim PDoc As New PrintDocument
+        Dim Cmd As New OleDb.OleDbCommand("SELECT 横向,打印机,上,下,左,右,纸张,页宽,页高 FROM 页面设置 WHERE 所属窗体=?", FrmLogin.SystemCon)
+        Cmd.Parameters.AddWithValue("所属窗体", Name)
+        Dim Myreader As OleDb.OleDbDataReader = Cmd.ExecuteReader
+        While Myreader.Read
+            Dim MrPrinters As New PrinterSettings
+            MrPrinters.PrinterName = Myreader("打印机")
+            If MrPrinters.IsValid Then PDoc.PrinterSettings.PrinterName = Myreader("打印机")
+            PDoc.DefaultPageSettings.Landscape = CBool(Myreader("横向"))
+            PDoc.DefaultPageSettings.PaperSize = New PaperSize(Myreader("纸张"), Myreader("页宽") * 3.937, Myreader("页高") * 3.937)
+            PDoc.DefaultPageSettings.Margins = New Margins(Myreader("左") * 3.937, Myreader("右") * 3.937, Myreader("上") * 3.937, Myreader("下") * 3.937)
+        End While
+        Myreader.Close()
+        Return PDoc
+    End Function
+
+    ''' <summary>
+    ''' Page setup for the form Name: shows the stored setting and, on OK, replaces its 页面设置 row
+    ''' (sizes in mm, as PageDoc and Frm工资报表.预览_Click read them).
+    ''' </summary>
+    Friend Shared Sub PageSetup(ByVal Name As String)
+        Dim Psd As New PageSetupDialog
+        Psd.Document = PageDoc(Name)
+        If Psd.ShowDialog = Windows.Forms.DialogResult.OK Then
+            Dim Cmd As New OleDb.OleDbCommand("DELETE * FROM 页面设置 WHERE 所属窗体=?", FrmLogin.SystemCon)
+            Cmd.Parameters.AddWithValue("所属窗体", Name)
+            Cmd.ExecuteNonQuery()
+            Cmd = New OleDb.OleDbCommand("INSERT INTO 页面设置(所属窗体,横向,打印机,上,下,左,右,纸张,页宽,页高) VALUES (?,?,?,?,?,?,?,?,?,?)", FrmLogin.SystemCon)
+            With Psd.PageSettings
+                For Each V As Object In New Object() {Name, .Landscape, .PrinterSettings.PrinterName & "", .Margins.Top / 3.937, .Margins.Bottom / 3.937, .Margins.Left / 3.937, .Margins.Right / 3.937, .PaperSize.PaperName & "", .PaperSize.Width / 3.937, .PaperSize.Height / 3.937}
+                    Cmd.Parameters.AddWithValue("?", V)
+                Next
+            End With
+            Cmd.ExecuteNonQuery()
+        End If
+    End Sub
 End Class
