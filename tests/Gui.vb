@@ -8,6 +8,14 @@ Public Module Gui
     Private Ui As Control
     Public Answers As New Queue(Of DialogResult)
     Public Boxes As Integer
+    Private Pending As New List(Of KeyValuePair(Of Type, Action(Of Form)))
+    Private Errors As New List(Of String)
+    Private Seen As New Dictionary(Of Form, Date)
+
+    ' Runs act on the next form of type T once it is on screen (for the program's modal dialogs).
+    Public Sub OnShow(Of T As Form)(ByVal act As Action(Of T))
+        Pending.Add(New KeyValuePair(Of Type, Action(Of Form))(GetType(T), Sub(f) act(CType(f, T))))
+    End Sub
 
     Public Sub Run(ByVal work As Action)
         If Ui Is Nothing Then
@@ -28,6 +36,8 @@ Public Module Gui
         End If
         Dim err As Exception = Nothing
         Ui.Invoke(Sub()
+                      Pending.Clear()
+                      Errors.Clear()
                       Try
                           work()
                       Catch ex As Exception
@@ -35,11 +45,31 @@ Public Module Gui
                       End Try
                   End Sub)
         If err IsNot Nothing Then Throw New Exception(err.ToString)
+        If Errors.Count > 0 Then Throw New Exception(String.Join(vbLf, Errors))
     End Sub
 
     ' Closes the message box on screen with the next queued answer (OK when none is queued).
     Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms
+            Dim k As Integer = Pending.FindIndex(Function(p) p.Key Is f.GetType)
+            If k >= 0 AndAlso f.Visible Then
+                Dim act As Action(Of Form) = Pending(k).Value
+                Pending.RemoveAt(k)
+                Try
+                    act(f)
+                Catch ex As Exception
+                    Errors.Add(ex.ToString)
+                End Try
+                Exit For
+            End If
+            ' A dialog nobody answers is closed after 30 s, and the test fails.
+            If f.Modal AndAlso f.GetType.Name <> "MessageBoxForm" AndAlso Not Seen.ContainsKey(f) Then Seen(f) = Now
+            If f.Modal AndAlso Seen.ContainsKey(f) AndAlso Now > Seen(f).AddSeconds(30) Then
+                Errors.Add(f.GetType.Name & " left open")
+                Seen.Remove(f)
+                f.Close()
+                Exit For
+            End If
             If f.Modal AndAlso f.GetType.Name = "MessageBoxForm" Then
                 Boxes += 1
                 f.DialogResult = If(Answers.Count > 0, Answers.Dequeue, DialogResult.OK)
