@@ -8,6 +8,7 @@ Public Module Gui
     Private Ui As Control
     Public Answers As New Queue(Of DialogResult)
     Public Boxes As Integer
+    Public Texts As New List(Of String)
     Private Pending As New List(Of KeyValuePair(Of Type, Action(Of Form)))
     Private Errors As New List(Of String)
     Private Seen As New Dictionary(Of Form, Date)
@@ -38,14 +39,16 @@ Public Module Gui
         Ui.Invoke(Sub()
                       Pending.Clear()
                       Errors.Clear()
+                      Texts.Clear()
                       Try
                           work()
                       Catch ex As Exception
                           err = ex
                       End Try
                   End Sub)
-        If err IsNot Nothing Then Throw New Exception(err.ToString)
-        If Errors.Count > 0 Then Throw New Exception(String.Join(vbLf, Errors))
+        ' The message boxes shown are told for a failing test's report.
+        If err IsNot Nothing Then Throw New Exception(err.ToString & vbLf & "boxes: " & String.Join(" | ", Texts))
+        If Errors.Count > 0 Then Throw New Exception(String.Join(vbLf, Errors) & vbLf & "boxes: " & String.Join(" | ", Texts))
     End Sub
 
     ' Closes the message box on screen with the next queued answer (OK when none is queued).
@@ -72,6 +75,7 @@ Public Module Gui
             End If
             If f.Modal AndAlso f.GetType.Name = "MessageBoxForm" Then
                 Boxes += 1
+                Texts.Add(f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
                 f.DialogResult = If(Answers.Count > 0, Answers.Dequeue, DialogResult.OK)
                 Exit For
             End If
