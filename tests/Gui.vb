@@ -100,4 +100,20 @@ Public Module Gui
         Application.DoEvents()
         Return f.MdiOpen
     End Function
+
+    ' Clicks a control as the user does (its OnClick: labels, buttons, grids).
+    Public Sub Click(ByVal c As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
+    End Sub
+
+    ' Runs sql with ? values on the program's connection: ExecuteScalar's value (for SELECT), else the rows changed.
+    Public Function Sql(ByVal text As String, ParamArray values() As Object) As Object
+        Dim con As Object = fentalix.My.MyProject.Forms.FrmLogin.SystemCon
+        Dim cmd As Object = Activator.CreateInstance(con.GetType.Assembly.GetType("System.Data.OleDb.OleDbCommand"), text, con)
+        For Each v As Object In values
+            cmd.Parameters.AddWithValue("?", v)
+        Next
+        If text.StartsWith("SELECT") Then Return cmd.ExecuteScalar
+        Return cmd.ExecuteNonQuery
+    End Function
 End Module

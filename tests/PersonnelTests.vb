@@ -1,0 +1,106 @@
+Imports fentalix
+
+' The personnel jobs (P1-P18) and the list tools (G1-G7) in Frm人事报表, from FrmMain's links.
+Public Class PersonnelTests
+    ' Opens the list window in a mode through FrmMain's link of that name (a fresh window).
+    Friend Shared Function Open(ByVal Mode As String) As Frm人事报表
+        For Each f As Form In Application.OpenForms
+            If TypeOf f Is Frm人事报表 Then f.Close() : Exit For
+        Next
+        Gui.Click(fentalix.My.MyProject.Forms.FrmMain.Controls.Find(Mode, True)(0))
+        Application.DoEvents()
+        Return fentalix.My.MyProject.Forms.Frm人事报表
+    End Function
+
+    ' Runs work from the dialog's own message loop, where the boxes it shows get answered.
+    Friend Shared Sub Later(ByVal f As Form, ByVal work As Action)
+        f.BeginInvoke(work)
+    End Sub
+
+    ' Types Value into the record's value cell right of the label "Name：".
+    Friend Shared Sub SetCell(ByVal f As Frm个人信息, ByVal Name As String, ByVal Value As Object)
+        For r As Integer = 0 To f.C1FlexGrid1.Rows.Count - 1
+            For c As Integer = 0 To 4 Step 2
+                If f.C1FlexGrid1.GetDataDisplay(r, c) = Name & "：" Then f.C1FlexGrid1(r, c + 1) = Value : Exit Sub
+            Next
+        Next
+        Throw New Exception("no cell " & Name)
+    End Sub
+
+    Friend Shared Function GetCell(ByVal f As Frm个人信息, ByVal Name As String) As String
+        For r As Integer = 0 To f.C1FlexGrid1.Rows.Count - 1
+            For c As Integer = 0 To 4 Step 2
+                If f.C1FlexGrid1.GetDataDisplay(r, c) = Name & "：" Then Return f.C1FlexGrid1.GetDataDisplay(r, c + 1)
+            Next
+        Next
+        Return Nothing
+    End Function
+
+    ' Adds employees through 新增 → Frm个人信息 → 保存, one save per (代码, 姓名, 人员类别, 部门).
+    Friend Shared Sub AddPeople(ByVal List As Frm人事报表, ParamArray People()() As String)
+        Gui.OnShow(Of Frm个人信息)(Sub(f) Later(f, Sub()
+                                                          For Each p In People
+                                                              SetCell(f, "职员代码", p(0)) : SetCell(f, "职员姓名", p(1)) : SetCell(f, "人员类别", p(2)) : SetCell(f, "部门", p(3))
+                                                              SetCell(f, "岗位", "职员") : SetCell(f, "出生年月", "1990-05-01")
+                                                              f.保存.PerformClick()
+                                                          Next
+                                                          f.Close()
+                                                      End Sub))
+        List.新增.PerformClick()
+    End Sub
+
+    Friend Shared Function Jpeg() As Byte()
+        Dim m As New IO.MemoryStream
+        Call New Drawing.Bitmap(8, 8).Save(m, Drawing.Imaging.ImageFormat.Jpeg)
+        Return m.ToArray
+    End Function
+
+    Private Shared Sub Depts()
+        Gui.Sql("INSERT INTO 部门(部门代码,部门名称,上级代码) VALUES ('01','总部',''),('0101','财务部','01'),('0102','生产部','01')")
+    End Sub
+
+    ' P1: the department tree, 人员类别 and the pinyin/name search filter the list; the photo follows the row.
+    <Fact>
+    Public Sub P1_FilterByTreeCategoryAndSearch()
+        Gui.Run(Sub()
+                    Assert.True(Gui.Login())
+                    Depts()
+                    Dim L = Open("人事档案")
+                    AddPeople(L, {"001", "张三", "正式员工", "财务部"}, {"002", "李四", "试用员工", "生产部"}, {"003", "张明", "正式员工", "生产部"})
+                    Assert.Equal(3, L.Dv1.Count)
+                    L.TreeView1.SelectedNode = L.TreeView1.Nodes(0).Nodes(0).Nodes(1)
+                    Assert.Equal(2, L.Dv1.Count)
+                    L.ComboBox1.SelectedItem = "正式员工"
+                    Assert.Equal(1, L.Dv1.Count)
+                    L.TreeView1.SelectedNode = L.TreeView1.Nodes(0)
+                    L.FindTextBox.Text = "z"
+                    Assert.Equal(2, L.Dv1.Count)
+                    L.FindTextBox.Text = "zm"
+                    Assert.Equal("003", L.Dv1(0)("职员代码"))
+                    L.RadioButton2.Checked = True
+                    L.ComboBox1.SelectedIndex = 0
+                    L.FindTextBox.Text = "四"
+                    Assert.Equal("002", L.Dv1(0)("职员代码"))
+                    Gui.Sql("UPDATE 人事档案 SET 相片=? WHERE 职员代码='002'", Jpeg())
+                    L.C1FlexGrid1.Row = 1
+                    Assert.NotNull(L.PictureBox1.BackgroundImage)
+                    L.FindTextBox.Text = ""
+                    L.C1FlexGrid1.Row = 1
+                    Assert.Null(L.PictureBox1.BackgroundImage)
+                End Sub)
+    End Sub
+
+    ' P2: two employees added, with their 工资表 rows; a missing name and a taken 职员代码 are refused.
+    <Fact>
+    Public Sub P2_AddEmployees_RefusesMissingFieldAndDuplicateCode()
+        Gui.Run(Sub()
+                    Assert.True(Gui.Login())
+                    Dim L = Open("人事档案")
+                    AddPeople(L, {"001", "张三", "正式员工", "财务部"}, {"002", "李四", "试用员工", "生产部"}, {"001", "王五", "正式员工", "财务部"}, {"004", "", "正式员工", "财务部"})
+                    Assert.Equal(2L, CLng(Gui.Sql("SELECT COUNT(*) FROM 人事档案")))
+                    Assert.Equal(2L, CLng(Gui.Sql("SELECT COUNT(*) FROM 工资表")))
+                    Assert.Equal(2, L.Dv1.Count)
+                    Assert.Equal(#5/1/1990#, CDate(Gui.Sql("SELECT 出生年月 FROM 人事档案 WHERE 职员代码='002'")))
+                End Sub)
+    End Sub
+End Class
