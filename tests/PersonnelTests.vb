@@ -103,4 +103,107 @@ Public Class PersonnelTests
                     Assert.Equal(#5/1/1990#, CDate(Gui.Sql("SELECT 出生年月 FROM 人事档案 WHERE 职员代码='002'")))
                 End Sub)
     End Sub
+
+    ' P3/P5: editing a field, a work-history row, a relation and the photo; the formula cell follows an edit.
+    <Fact>
+    Public Sub P3_EditEmployeeWithHistoryRelationsPhotoAndFormula()
+        Gui.Run(Sub()
+                    Assert.True(Gui.Login())
+                    Gui.Sql("UPDATE 账套设置 SET 人事项目公式='[合同年限]=2+1'")
+                    Dim L = Open("人事档案")
+                    AddPeople(L, {"001", "张三", "正式员工", "财务部"}, {"002", "李四", "试用员工", "生产部"})
+                    L.C1FlexGrid1.Row = 2
+                    Dim Name As String = Nothing, Years As String = Nothing
+                    Gui.OnShow(Of Frm个人信息)(Sub(f) Later(f, Sub()
+                                                               Name = GetCell(f, "职员姓名")
+                                                               SetCell(f, "籍贯", "上海")
+                                                               f.GetType.GetMethod("C1FlexGrid1_AfterEdit", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, New Object() {f.C1FlexGrid1, New C1.Win.C1FlexGrid.RowColEventArgs(0, 1)})
+                                                               Years = GetCell(f, "合同年限")
+                                                               f.BtnNew1.PerformClick() : f.C1FlexGrid2(1, "工作单位") = "甲公司"
+                                                               f.TabControl1.SelectedIndex = 1
+                                                               f.BtnNew2.PerformClick() : f.BtnNew2.PerformClick() : f.C1FlexGrid3(1, "姓名") = "李大" : f.C1FlexGrid3(2, "姓名") = "李二"
+                                                               f.BtnDel2.PerformClick()
+                                                               f.PictureBox1.BackgroundImage = New Drawing.Bitmap(8, 8)
+                                                               f.保存.PerformClick()
+                                                               f.Close()
+                                                           End Sub))
+                    L.修改.PerformClick()
+                    Assert.Equal("李四", Name)
+                    Assert.Equal("3", Years)
+                    Assert.Equal("上海", Gui.Sql("SELECT 籍贯 FROM 人事档案 WHERE 职员代码='002'"))
+                    Assert.Equal(3, CInt(Gui.Sql("SELECT 合同年限 FROM 人事档案 WHERE 职员代码='002'")))
+                    Assert.Equal("上海", L.Dv1(1)("籍贯"))
+                    Assert.Equal("甲公司", Gui.Sql("SELECT 工作单位 FROM 个人经历 WHERE 人事档案ID=2"))
+                    Assert.Equal(1L, CLng(Gui.Sql("SELECT COUNT(*) FROM 社会关系 WHERE 人事档案ID=2")))
+                    Assert.NotNull(Gui.Sql("SELECT 相片 FROM 人事档案 WHERE 职员代码='002'"))
+                End Sub)
+    End Sub
+
+    ' P4: the record's history tabs read the employee's rows.
+    <Fact>
+    Public Sub P4_HistoryTabsShowTheEmployeesRows()
+        Gui.Run(Sub()
+                    Assert.True(Gui.Login())
+                    Dim L = Open("人事档案")
+                    AddPeople(L, {"001", "张三", "正式员工", "财务部"}, {"002", "李四", "试用员工", "生产部"})
+                    For Each r In {2, 2, 1}
+                        Gui.Sql("INSERT INTO 人员变动(人事档案ID,变动日期,变动前部门,变动后部门,变动前岗位,变动后岗位,变动前工资等级,变动后工资等级,经办人ID,变动说明) VALUES (?,#2024-01-05#,'生产部','财务部','职员','职员','','',0,'')", r)
+                    Next
+                    L.C1FlexGrid1.Row = 2
+                    Dim Rows As Integer
+                    Gui.OnShow(Of Frm个人信息)(Sub(f) Later(f, Sub()
+                                                               f.TabControl1.SelectedIndex = 4
+                                                               Rows = f.C1FlexGrid6.Rows.Count
+                                                               f.Close()
+                                                           End Sub))
+                    L.修改.PerformClick()
+                    Assert.Equal(3, Rows)
+                End Sub)
+    End Sub
+
+    ' P6: 删除 removes the selected employee after the confirm and the 工资表 warning (answered No once).
+    <Fact>
+    Public Sub P6_DeleteEmployee_NoAtThePayrollWarningKeepsIt()
+        Gui.Run(Sub()
+                    Assert.True(Gui.Login())
+                    Dim L = Open("人事档案")
+                    AddPeople(L, {"001", "张三", "正式员工", "财务部"}, {"002", "李四", "试用员工", "生产部"})
+                    L.C1FlexGrid1.Row = 1
+                    Gui.Answers.Enqueue(DialogResult.OK) : Gui.Answers.Enqueue(DialogResult.No)
+                    L.删除.PerformClick()
+                    Assert.Equal(2L, CLng(Gui.Sql("SELECT COUNT(*) FROM 人事档案")))
+                    Gui.Answers.Enqueue(DialogResult.OK) : Gui.Answers.Enqueue(DialogResult.Yes)
+                    L.删除.PerformClick()
+                    Assert.Equal("002", Gui.Sql("SELECT 职员代码 FROM 人事档案"))
+                    Assert.Equal(1, L.Dv1.Count)
+                End Sub)
+    End Sub
+
+    ' P11: a transfer for two people picked in Frm人员选择, the new department from the DropDownForm tree.
+    <Fact>
+    Public Sub P11_TransferTwoPeopleWithDepartmentPicker()
+        Gui.Run(Sub()
+                    Assert.True(Gui.Login())
+                    Depts()
+                    AddPeople(Open("人事档案"), {"001", "张三", "正式员工", "财务部"}, {"002", "李四", "试用员工", "生产部"})
+                    Dim L = Open("人员变动")
+                    Gui.OnShow(Of Frm人员变动)(Sub(f) Later(f, Sub()
+                                                               Gui.OnShow(Of Frm人员选择)(Sub(s) Later(s, Sub()
+                                                                                                             s.BtnAllSel.PerformClick()
+                                                                                                             s.BtnOK.PerformClick()
+                                                                                                         End Sub))
+                                                               f.BtnAdd.PerformClick()
+                                                               f.部门变动.Checked = True
+                                                               f.变动后部门.OpenDropDown()
+                                                               Dim d As DropDownForm = f.变动后部门.DropDownForm
+                                                               d.TreeView1.SelectedNode = d.TreeView1.Nodes.Find("财务部", True)(0)
+                                                               GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(d.TreeView1, New Object() {New KeyEventArgs(Keys.Enter)})
+                                                               f.BtnOK.PerformClick()
+                                                           End Sub))
+                    L.新增.PerformClick()
+                    Assert.Equal(2L, CLng(Gui.Sql("SELECT COUNT(*) FROM 人员变动 WHERE 变动后部门='财务部'")))
+                    Assert.Equal(2L, CLng(Gui.Sql("SELECT COUNT(*) FROM 人事档案 WHERE 部门='财务部'")))
+                    Assert.Equal(2, L.Dv1.Count)
+                End Sub)
+    End Sub
 End Class
