@@ -206,4 +206,23 @@ Public Class PersonnelTests
                     Assert.Equal(2, L.Dv1.Count)
                 End Sub)
     End Sub
+
+    ' G5: 排序 in 人事档案 saves the chosen order and sorts the list by it.
+    <Fact>
+    Public Sub G5_SortTheListDescendingByCode()
+        Gui.Run(Sub()
+                    Assert.True(Gui.Login())
+                    Dim L = Open("人事档案")
+                    AddPeople(L, {"001", "张三", "正式员工", "财务部"}, {"002", "李四", "试用员工", "生产部"})
+                    Gui.OnShow(Of Frm排序)(Sub(f) Later(f, Sub()
+                                                           f.C1FlexGrid1.Row = f.C1FlexGrid1.FindRow("职员代码", 0, 0, True, True, True)
+                                                           f.BtnAdd.PerformClick()
+                                                           f.C1FlexGrid2(f.C1FlexGrid2.Rows.Count - 1, "升降序") = "↓降"
+                                                           f.BtnOK.PerformClick()
+                                                       End Sub))
+                    L.排序.PerformClick()
+                    Assert.Equal("职员代码 DESC", Gui.Sql("SELECT 排序结果 FROM 排序 WHERE 所属窗体='人事档案'"))
+                    Assert.Equal("002", L.Dv1(0)("职员代码"))
+                End Sub)
+    End Sub
 End Class
