@@ -58,11 +58,14 @@ Public Module Gui
             If k >= 0 AndAlso f.Visible Then
                 Dim act As Action(Of Form) = Pending(k).Value
                 Pending.RemoveAt(k)
-                Try
-                    act(f)
-                Catch ex As Exception
-                    Errors.Add(ex.ToString)
-                End Try
+                ' Run after this tick, so that the timer answers the message boxes the action raises.
+                f.BeginInvoke(New Action(Sub()
+                                             Try
+                                                 act(f)
+                                             Catch ex As Exception
+                                                 Errors.Add(ex.ToString)
+                                             End Try
+                                         End Sub))
                 Exit For
             End If
             ' A dialog nobody answers is closed after 30 s, and the test fails.
