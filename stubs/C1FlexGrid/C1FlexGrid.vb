@@ -817,6 +817,8 @@ Namespace C1.Win.C1FlexGrid
                         SetSel(_row, _col, r, c)
                     Else
                         SetSel(r, c, r, c)
+                        ' A click on a check box cell toggles it.
+                        If e.Button = MouseButtons.Left AndAlso IsCheck(c) Then StartEdit(" ")
                     End If
                 End If
             End If
@@ -841,7 +843,7 @@ Namespace C1.Win.C1FlexGrid
         Protected Overrides Sub OnDoubleClick(e As EventArgs)
             MyBase.OnDoubleClick(e)
             Dim p = PointToClient(MousePosition), r, c As Integer
-            If HitTest(p.X, p.Y, r, c) AndAlso r = _row AndAlso c = _col Then StartEdit(Nothing)
+            If HitTest(p.X, p.Y, r, c) AndAlso r = _row AndAlso c = _col AndAlso Not IsCheck(c) Then StartEdit(Nothing)
         End Sub
         Protected Overrides Sub OnMouseWheel(e As MouseEventArgs)
             topRow -= Math.Sign(e.Delta) * 3
@@ -921,11 +923,15 @@ Namespace C1.Win.C1FlexGrid
                    Rows.L(r).AllowEditing AndAlso Cols.L(c).AllowEditing AndAlso Cols.L(c).Visible
         End Function
 
+        Private Function IsCheck(c As Integer) As Boolean
+            Return Cols.L(c).Editor Is Nothing AndAlso String.IsNullOrEmpty(Cols.L(c).ComboList) AndAlso Cols.L(c).DataType Is GetType(Boolean)
+        End Function
+
         ' Shows the column's editor (its Editor control, a list for ComboList, or a text box) over the cursor cell.
         Private Sub StartEdit(first As String)
             If edCtl IsNot Nothing OrElse Not CanEdit(_row, _col) Then Return
             Dim r = _row, c = _col, cl = Cols.L(c)
-            If cl.Editor Is Nothing AndAlso String.IsNullOrEmpty(cl.ComboList) AndAlso cl.DataType Is GetType(Boolean) Then
+            If IsCheck(c) Then
                 If first IsNot Nothing AndAlso first <> " " Then Return
                 Dim v = GetData(r, c)
                 SetData(r, c, Not (v IsNot Nothing AndAlso Not IsDBNull(v) AndAlso CBool(v)))
