@@ -1,0 +1,151 @@
+Imports System.Reflection
+
+Public Class StandInJobTests
+    Private Shared Function Sql(ByVal text As String, ByVal ParamArray values() As Object) As Object
+        Dim con As Object = fentalix.My.MyProject.Forms.FrmLogin.SystemCon
+        Dim cmd As Object = Activator.CreateInstance(con.GetType.Assembly.GetType("System.Data.OleDb.OleDbCommand"), text, con)
+        For Each v As Object In values
+            cmd.Parameters.AddWithValue("?", v)
+        Next
+        Return cmd.ExecuteScalar()
+    End Function
+
+    ' A click on a link of one of FrmMain's topic bars, as the user makes it.
+    Private Shared Sub ClickTopic(ByVal bar As Control, ByVal text As String)
+        Dim l As LinkLabel = bar.Controls.OfType(Of LinkLabel).First(Function(x) x.Text = text)
+        GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(l, {New LinkLabelLinkClickedEventArgs(l.Links(0))})
+    End Sub
+
+    ' A key pressed on a control, as the keyboard sends it: dialog keys first, then KeyDown.
+    Private Shared Sub Press(ByVal c As Control, ByVal k As Keys)
+        Dim m As Message = Message.Create(c.Handle, &H100, New IntPtr(k), IntPtr.Zero)
+        If Not c.PreProcessMessage(m) Then GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
+    End Sub
+
+    ' Text typed into a grid cell: the first key starts the cell's editor, the rest goes into it, Enter ends the edit.
+    Private Shared Sub Typing(ByVal g As Control, ByVal s As String)
+        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {New KeyPressEventArgs(s(0))})
+        g.Controls.OfType(Of TextBox).First(Function(t) t.Visible).AppendText(s.Substring(1))
+        Press(g, Keys.Enter)
+    End Sub
+
+    ' A click on a control (a link label of FrmMain), as the mouse gives it.
+    Private Shared Sub Click(ByVal c As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ' An item of a menu or toolbar, found by its text, clicked.
+    Private Shared Sub ClickItem(ByVal items As ToolStripItemCollection, ByVal text As String)
+        items.Cast(Of ToolStripItem).First(Function(x) x.Text.Replace("&", "") = text).PerformClick()
+    End Sub
+
+    Private Shared Sub Shut(ByVal f As Form, ByVal name As String, ByVal opened As List(Of String))
+        opened.Add(name)
+        f.Close()
+    End Sub
+
+    ' Every form of the program opens after login: its designer finds its resources and its Load runs.
+    <Fact>
+    Public Sub EveryFormOpens()
+        Gui.Run(Sub()
+                    Assert.True(Gui.Login())
+                    Dim bad As New List(Of String)
+                    For Each t As Type In GetType(fentalix.FrmMain).Assembly.GetTypes()
+                        If Not GetType(Form).IsAssignableFrom(t) OrElse t.IsAbstract OrElse t.Name.StartsWith("FrmM") OrElse t Is GetType(fentalix.FrmLogin) Then Continue For
+                        Try
+                            Dim f As Form = Activator.CreateInstance(t)
+                            f.Show()
+                            Application.DoEvents()
+                            f.Close()
+                        Catch ex As Exception
+                            bad.Add(t.Name & ": " & ex.GetBaseException.Message)
+                        End Try
+                    Next
+                    Assert.Empty(bad)
+                End Sub)
+    End Sub
+
+    ' 工价: a row added and filled in its cells (产品 and 工序 picked from their trees, 工价 typed) is saved.
+    <Fact>
+    Public Sub PriceRowIsEditedInCellsAndSaved()
+        Gui.Run(Sub()
+                    Assert.True(Gui.Login())
+                    Sql("INSERT INTO 产品(产品代码,产品名称,上级代码,节点位置) VALUES ('1','螺丝','',0)")
+                    Sql("INSERT INTO 工序(工序代码,工序名称,上级代码,节点位置) VALUES ('1','车削','',0)")
+                    Gui.OnShow(Of fentalix.Frm工价设置)(
+                        Sub(f)
+                            f.BtnAdd.PerformClick()
+                            Dim g = f.C1FlexGrid1
+                            For Each c As String In {"产品", "工序"}
+                                g.Row = 1 : g.Col = g.Cols(c).Index
+                                Press(g, Keys.F2)
+                                Dim dd As C1.Win.C1Input.C1DropDownControl = g.Cols(c).Editor
+                                Press(dd, Keys.F4)
+                                Dim tree As TreeView = dd.DropDownForm.Controls.OfType(Of TreeView).First
+                                tree.SelectedNode = tree.Nodes(0)
+                                Press(tree, Keys.Enter)
+                                Press(g, Keys.Enter)
+                            Next
+                            g.Row = 1 : g.Col = g.Cols("工价").Index
+                            Typing(g, "2.5")
+                            f.BeginInvoke(Sub()
+                                              f.BtnSave.PerformClick()
+                                              f.Close()
+                                          End Sub)
+                        End Sub)
+                    ClickTopic(fentalix.My.MyProject.Forms.FrmMain.工资菜单, "工价")
+                    Assert.Equal({"螺丝", "车削", "2.5"}, {Sql("SELECT 产品 FROM 工价"), Sql("SELECT 工序 FROM 工价"), Sql("SELECT 工价 FROM 工价").ToString})
+                End Sub)
+    End Sub
+
+    ' FrmMain's navigator, a link label, a topic-bar link and a menu item, and a form's toolbar, open what their handlers say.
+    <Fact>
+    Public Sub NavigationOpensWhatItsHandlersSay()
+        Gui.Run(Sub()
+                    Assert.True(Gui.Login())
+                    Dim Forms = fentalix.My.MyProject.Forms, m = Forms.FrmMain, opened As New List(Of String)
+                    m.MySelItem.Row = 1
+                    Assert.Equal(0, m.Panel2.Parent.Controls.GetChildIndex(m.Panel2))
+                    Click(m.招聘计划)
+                    Assert.True(Forms.Frm人事报表.Visible)
+                    Assert.Equal("招聘计划", Forms.Frm人事报表.Text)
+                    Assert.Same(Forms.FrmMdi, Forms.Frm人事报表.MdiParent)
+                    Gui.OnShow(Of fentalix.Frm列属性)(Sub(f) Shut(f, "列属性", opened))
+                    ClickItem(Forms.Frm人事报表.C1ToolBar1.Items, "列属性")
+                    Gui.OnShow(Of fentalix.Frm树型项目)(Sub(f) Shut(f, f.Text, opened))
+                    ClickTopic(m.工资菜单, "工序")
+                    Gui.OnShow(Of fentalix.FrmAbout)(Sub(f) Shut(f, "关于", opened))
+                    CType(m.C1MainMenu1.Items(1), ToolStripMenuItem).DropDownItems.Cast(Of ToolStripItem).Last(Function(x) x.Available).PerformClick()
+                    Assert.Equal({"列属性", "工序", "关于"}, opened)
+                End Sub)
+    End Sub
+
+    ' 人员变动: an employee moved to a department picked from the drop-down tree of 变动后部门.
+    <Fact>
+    Public Sub TransferPicksTheNewDepartmentFromTheTree()
+        Gui.Run(Sub()
+                    Assert.True(Gui.Login())
+                    Sql("INSERT INTO 部门(部门代码,部门名称,上级代码,节点位置) VALUES ('01','总部','',0),('0101','生产部','01',0),('0102','销售部','01',1)")
+                    Sql("INSERT INTO 人事档案(职员代码,职员姓名,部门) VALUES ('001','张三','生产部')")
+                    Dim Forms = fentalix.My.MyProject.Forms
+                    Gui.OnShow(Of fentalix.Frm人员选择)(Sub(f)
+                                                        f.C1FlexGrid1.Rows(1)("选中") = True
+                                                        f.BtnOK.PerformClick()
+                                                    End Sub)
+                    Gui.OnShow(Of fentalix.Frm人员变动)(
+                        Sub(f) f.BeginInvoke(Sub()
+                                                 f.BtnAdd.PerformClick()
+                                                 f.部门变动.Checked = True
+                                                 Press(f.变动后部门, Keys.F4)
+                                                 Dim tree As TreeView = f.变动后部门.DropDownForm.Controls.OfType(Of TreeView).First
+                                                 tree.SelectedNode = tree.Nodes.Find("销售部", True)(0)
+                                                 Press(tree, Keys.Enter)
+                                                 f.BtnOK.PerformClick()
+                                             End Sub))
+                    Click(Forms.FrmMain.人员变动)
+                    Forms.Frm人事报表.新增.PerformClick()
+                    Assert.Equal("销售部", Sql("SELECT 部门 FROM 人事档案"))
+                    Assert.Equal("生产部>销售部", Sql("SELECT 变动前部门 FROM 人员变动") & ">" & Sql("SELECT 变动后部门 FROM 人员变动"))
+                End Sub)
+    End Sub
+End Class
