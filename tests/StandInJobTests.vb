@@ -148,4 +148,68 @@ Public Class StandInJobTests
                     Assert.Equal("生产部>销售部", Sql("SELECT 变动前部门 FROM 人员变动") & ">" & Sql("SELECT 变动后部门 FROM 人员变动"))
                 End Sub)
     End Sub
+
+    ' 账套备份 zips the open account into a .HIB and stamps the day (a #date# literal); 账套恢复 unzips it and opens it.
+    <Fact>
+    Public Sub BackupMakesAnArchiveThatRestores()
+        Gui.Run(Sub()
+                    Assert.True(Gui.Login())
+                    Dim m = fentalix.My.MyProject.Forms.FrmMain
+                    Sql("INSERT INTO 部门(部门代码,部门名称) VALUES ('9','备份前')")
+                    Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+                    IO.Directory.CreateDirectory(dir)
+                    Gui.OnFile(IO.Path.Combine(dir, "b.HIB"))
+                    Click(m.账套备份)
+                    Assert.Equal(Date.Today, Sql("SELECT 最后备份日期 FROM 账套设置"))
+                    Gui.OnFile(IO.Path.Combine(dir, "b.HIB"))
+                    Click(m.账套恢复)
+                    Assert.Equal(IO.Path.Combine(dir, "Account.HIS"), fentalix.My.MyProject.Forms.FrmLogin.SystemCon.DataSource)
+                    Assert.Equal("备份前", Sql("SELECT 部门名称 FROM 部门 WHERE 部门代码='9'"))
+                End Sub)
+    End Sub
+
+    ' 基础资料: a value list exported to .xls reads back through the import dialog, one new grid row per sheet row.
+    <Fact>
+    Public Sub ListExportedToXlsReadsBack()
+        Gui.Run(Sub()
+                    Assert.True(Gui.Login())
+                    Dim xls As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName() & ".xls")
+                    Dim before, after As New List(Of String)
+                    Gui.OnShow(Of fentalix.Frm导入)(Sub(f) f.BeginInvoke(Sub()
+                                                                          Gui.OnFile(xls)
+                                                                          f.BtnOpen.PerformClick()
+                                                                          f.BtnOK.PerformClick()
+                                                                      End Sub))
+                    Gui.OnShow(Of fentalix.Frm基础资料)(
+                        Sub(f) f.BeginInvoke(Sub()
+                                                 Dim g = f.C1FlexGrid1
+                                                 For r As Integer = 1 To g.Rows.Count - 1 : before.Add(g(r, 1)) : Next
+                                                 Gui.OnFile(xls)
+                                                 ClickItem(f.C1ToolBar1.Items, "导出")
+                                                 ClickItem(f.C1ToolBar1.Items, "导入")
+                                                 For r As Integer = before.Count + 1 To g.Rows.Count - 1 : after.Add(g(r, 1)) : Next
+                                                 f.Close()
+                                             End Sub))
+                    ClickTopic(fentalix.My.MyProject.Forms.FrmMain.人事管理, "人员类别")
+                    Assert.NotEmpty(before)
+                    Assert.Equal(before, after)
+                End Sub)
+    End Sub
+
+    ' With no dongle the dongle's menu items stay hidden, and activating one from a .cert file licenses nothing.
+    <Fact>
+    Public Sub DongleItemsBehaveAsWithNoDongle()
+        Gui.Run(Sub()
+                    Assert.True(Gui.Login())
+                    Dim Forms = fentalix.My.MyProject.Forms, m = Forms.FrmMain
+                    Dim help = CType(m.C1MainMenu1.Items(1), ToolStripMenuItem).DropDownItems.Cast(Of ToolStripItem)
+                    Assert.DoesNotContain(help, Function(x) x.Available AndAlso (x.Text = "显示产品编号" OrElse x.Text = "激活加密狗"))
+                    Dim cert As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName() & ".cert")
+                    IO.File.WriteAllText(cert, "0123456789ABCDEF")
+                    Gui.OnFile(cert)
+                    m.激活加密狗.PerformClick()
+                    Assert.NotEqual("软件已授权", Forms.FrmMdi.授权状态.Text)
+                    Assert.DoesNotContain(help, Function(x) x.Available AndAlso x.Text = "显示产品编号")
+                End Sub)
+    End Sub
 End Class
