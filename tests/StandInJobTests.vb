@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 Public Class StandInJobTests
-    Private Shared Function Sql(ByVal text As String, ByVal ParamArray values() As Object) As Object
+    Friend Shared Function Sql(ByVal text As String, ByVal ParamArray values() As Object) As Object
         Dim con As Object = fentalix.My.MyProject.Forms.FrmLogin.SystemCon
         Dim cmd As Object = Activator.CreateInstance(con.GetType.Assembly.GetType("System.Data.OleDb.OleDbCommand"), text, con)
         For Each v As Object In values
@@ -11,13 +11,13 @@ Public Class StandInJobTests
     End Function
 
     ' A click on a link of one of FrmMain's topic bars, as the user makes it.
-    Private Shared Sub ClickTopic(ByVal bar As Control, ByVal text As String)
+    Friend Shared Sub ClickTopic(ByVal bar As Control, ByVal text As String)
         Dim l As LinkLabel = bar.Controls.OfType(Of LinkLabel).First(Function(x) x.Text = text)
         GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(l, {New LinkLabelLinkClickedEventArgs(l.Links(0))})
     End Sub
 
     ' A key pressed on a control, as the keyboard sends it: dialog keys first, then KeyDown.
-    Private Shared Sub Press(ByVal c As Control, ByVal k As Keys)
+    Friend Shared Sub Press(ByVal c As Control, ByVal k As Keys)
         Dim m As Message = Message.Create(c.Handle, &H100, New IntPtr(k), IntPtr.Zero)
         If Not c.PreProcessMessage(m) Then GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
     End Sub
@@ -30,7 +30,7 @@ Public Class StandInJobTests
     End Sub
 
     ' A click on a control (a link label of FrmMain), as the mouse gives it.
-    Private Shared Sub Click(ByVal c As Control)
+    Friend Shared Sub Click(ByVal c As Control)
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
 
@@ -210,6 +210,33 @@ Public Class StandInJobTests
                     m.激活加密狗.PerformClick()
                     Assert.NotEqual("软件已授权", Forms.FrmMdi.授权状态.Text)
                     Assert.DoesNotContain(help, Function(x) x.Available AndAlso x.Text = "显示产品编号")
+                End Sub)
+    End Sub
+
+    ' 人事档案: the bound list shows the file in its stored order (DataView.Sort), and 修改 opens the selected employee.
+    <Fact>
+    Public Sub PersonnelListIsSortedAndOpensTheSelectedRow()
+        Gui.Run(Sub()
+                    Assert.True(Gui.Login())
+                    Sql("INSERT INTO 人事档案(职员代码,职员姓名) VALUES ('001','甲'),('002','乙'),('003','丙')")
+                    Sql("INSERT INTO 排序(所属窗体,排序结果) VALUES ('人事档案','职员代码 DESC')")
+                    Dim Forms = fentalix.My.MyProject.Forms, g = Forms.Frm人事报表.C1FlexGrid1
+                    Click(Forms.FrmMain.人事档案)
+                    Forms.Frm人事报表.刷新.PerformClick()
+                    Assert.Equal({"003", "002", "001"}, Enumerable.Range(1, g.Rows.Count - 1).Select(Function(r) g.GetDataDisplay(r, g.Cols("职员代码").Index)))
+                    Dim shown As New List(Of String)
+                    Gui.OnShow(Of fentalix.Frm个人信息)(Sub(f)
+                                                        For r As Integer = 0 To f.C1FlexGrid1.Rows.Count - 1
+                                                            For c As Integer = 0 To f.C1FlexGrid1.Cols.Count - 1
+                                                                shown.Add(f.C1FlexGrid1.GetDataDisplay(r, c))
+                                                            Next
+                                                        Next
+                                                        f.Close()
+                                                    End Sub)
+                    g.Row = 2
+                    Forms.Frm人事报表.修改.PerformClick()
+                    Assert.Contains("乙", shown)
+                    Assert.DoesNotContain("甲", shown)
                 End Sub)
     End Sub
 End Class
