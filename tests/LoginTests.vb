@@ -2,6 +2,7 @@ Public Class LoginTests
     <Fact>
     Public Sub WrongPasswordIsRefusedAndTheRightOneOpensTheMainWindow()
         Gui.Run(Sub()
+                    fentalix.My.MyProject.Forms.FrmLogin.MdiOpen = False   ' as at the program's start, whatever ran before
                     Assert.False(Gui.Login("x"))
                     Assert.True(Gui.Login(""))
                     Dim Forms = fentalix.My.MyProject.Forms
