@@ -102,7 +102,7 @@ Public Module Gui
         Directory.CreateDirectory(dir)
         Directory.SetCurrentDirectory(dir)
         Dim acc As String = Path.Combine(dir, "Account.HIS")
-        Dim p As Process = Process.Start(New ProcessStartInfo("sh", "-c ""sqlite3 '" & acc & "' < '" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Account.sql") & "'""") With {.UseShellExecute = False})
+        Dim p As Process = Process.Start(New ProcessStartInfo("sh", "-c ""sqlite3 '" & acc & "' < '" & Path.Combine(Path.GetDirectoryName(GetType(Gui).Assembly.Location), "Account.sql") & "'""") With {.UseShellExecute = False})
         p.WaitForExit()
         File.WriteAllText(Path.Combine(dir, "Login.ini"), acc)
         Dim f = fentalix.My.MyProject.Forms.FrmLogin
