@@ -225,4 +225,231 @@ Public Class PersonnelTests
                     Assert.Equal("002", L.Dv1(0)("职员代码"))
                 End Sub)
     End Sub
+    ' Picks the employee on row Row of Frm人员选择, opened by the picker's "..." button.
+    Friend Shared Sub Pick(ByVal Picker As Control, ByVal Row As Integer)
+        Gui.OnShow(Of Frm人员选择)(Sub(s)
+                                       s.C1FlexGrid1.Row = Row
+                                       s.BtnOK.PerformClick()
+                                   End Sub)
+        For Each b As Control In Picker.Controls
+            If TypeOf b Is Button AndAlso b.Text = "..." Then CType(b, Button).PerformClick()
+        Next
+    End Sub
+
+    ' The list of Mode with the employees 001 and 002 in 人事档案.
+    Private Shared Function TwoPeople(ByVal Mode As String) As Frm人事报表
+        Assert.True(Gui.Login())
+        AddPeople(Open("人事档案"), {"001", "张三", "正式员工", "财务部"}, {"002", "李四", "试用员工", "生产部"})
+        Return Open(Mode)
+    End Function
+
+    ' Opens the dialog T with the list's command (新增/修改) and acts on it.
+    Private Shared Sub Dialog(Of T As Form)(ByVal Cmd As C1.Win.C1Command.C1Command, ByVal act As Action(Of T))
+        Gui.OnShow(Of T)(act)
+        Cmd.PerformClick()
+    End Sub
+
+    ' Deletes the list's row Row through 删除 (confirm answered OK).
+    Private Shared Sub DeleteRow(ByVal L As Frm人事报表, ByVal Row As Integer)
+        L.C1FlexGrid1.Row = Row
+        L.删除.PerformClick()
+    End Sub
+
+    ' P12: a reward for each of two employees picked in Frm人员选择, one edited, one deleted.
+    <Fact>
+    Public Sub P12_RewardsAddEditDelete()
+        Gui.Run(Sub()
+                    Dim L = TwoPeople("人员奖惩")
+                    For r As Integer = 1 To 2
+                        Dim Row As Integer = r
+                        Dialog(Of Frm人员奖惩)(L.新增, Sub(f)
+                                                         Pick(f.职员代码, Row) : Pick(f.批准人, 1)
+                                                         f.奖惩类型.Text = "奖励" : f.奖惩内容.Text = "全勤" : f.奖励金额.Value = 100
+                                                         f.BtnOK.PerformClick()
+                                                     End Sub)
+                    Next
+                    Assert.Equal(2, L.Dv1.Count)
+                    L.C1FlexGrid1.Row = 2
+                    Dialog(Of Frm人员奖惩)(L.修改, Sub(f)
+                                                     f.奖惩内容.Text = "加班"
+                                                     f.BtnOK.PerformClick()
+                                                 End Sub)
+                    Assert.Equal("加班", Gui.Sql("SELECT 奖惩内容 FROM 人员奖惩 WHERE 人事档案ID=2"))
+                    Assert.Equal(2L, CLng(Gui.Sql("SELECT COUNT(*) FROM 人员奖惩 WHERE 批准人ID=1 AND 奖励金额=100")))
+                    DeleteRow(L, 1)
+                    Assert.Equal(1L, CLng(Gui.Sql("SELECT COUNT(*) FROM 人员奖惩")))
+                    Assert.Equal(1, L.Dv1.Count)
+                End Sub)
+    End Sub
+    ' P13: a title for each of two employees, the 聘用部门 from the department picker; one edited, one deleted.
+    <Fact>
+    Public Sub P13_TitlesAddEditDelete()
+        Gui.Run(Sub()
+                    Dim L = TwoPeople("职称评定")
+                    Depts()
+                    For r As Integer = 1 To 2
+                        Dim Row As Integer = r
+                        Dialog(Of Frm职称评定)(L.新增, Sub(f)
+                                                         Pick(f.职员代码, Row)
+                                                         f.职称.Text = "工程师" : f.取得日期.Checked = True
+                                                         f.聘用部门.OpenDropDown()
+                                                         Dim d As DropDownForm = f.聘用部门.DropDownForm
+                                                         d.TreeView1.SelectedNode = d.TreeView1.Nodes.Find("生产部", True)(0)
+                                                         GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(d.TreeView1, New Object() {New KeyEventArgs(Keys.Enter)})
+                                                         f.BtnOK.PerformClick()
+                                                     End Sub)
+                    Next
+                    Assert.Equal(2L, CLng(Gui.Sql("SELECT COUNT(*) FROM 职称评定 WHERE 聘用部门='生产部' AND 取得日期 IS NOT NULL")))
+                    L.C1FlexGrid1.Row = 1
+                    Dialog(Of Frm职称评定)(L.修改, Sub(f)
+                                                     f.职称.Text = "高级工程师"
+                                                     f.BtnOK.PerformClick()
+                                                 End Sub)
+                    Assert.Equal("高级工程师", Gui.Sql("SELECT 职称 FROM 职称评定 WHERE ID=?", L.Dv1(0)("ID")))
+                    DeleteRow(L, 2)
+                    Assert.Equal(1L, CLng(Gui.Sql("SELECT COUNT(*) FROM 职称评定")))
+                End Sub)
+    End Sub
+
+    ' P14: one course for two people picked at once (费用合计 row summed); an empty 培训名称 is refused first.
+    <Fact>
+    Public Sub P14_TrainingForTwoPeople_RefusesEmptyName()
+        Gui.Run(Sub()
+                    Dim L = TwoPeople("培训管理")
+                    Dim Total As Object = Nothing
+                    Dialog(Of Frm培训管理)(L.新增, Sub(f)
+                                                     Gui.OnShow(Of Frm人员选择)(Sub(s)
+                                                                                    s.BtnAllSel.PerformClick()
+                                                                                    s.BtnOK.PerformClick()
+                                                                                End Sub)
+                                                     f.BtnAdd.PerformClick()
+                                                     For r As Integer = 1 To 2
+                                                         f.C1FlexGrid1(r, "成绩") = 80 + r : f.C1FlexGrid1(r, "培训费用") = 100
+                                                     Next
+                                                     f.C1FlexGrid1.Row = 2
+                                                     Total = f.C1FlexGrid1(3, "培训费用")
+                                                     f.BtnOK.PerformClick()
+                                                     Assert.Equal(0L, CLng(Gui.Sql("SELECT COUNT(*) FROM 培训管理")))
+                                                     f.培训名称.Text = "安全培训"
+                                                     f.BtnOK.PerformClick()
+                                                 End Sub)
+                    Assert.Equal(200.0, CDbl(Total))
+                    Assert.Equal(2L, CLng(Gui.Sql("SELECT COUNT(*) FROM 培训管理 WHERE 培训名称='安全培训'")))
+                    L.C1FlexGrid1.Row = 2
+                    Dialog(Of Frm培训管理)(L.修改, Sub(f)
+                                                     f.培训地点.Text = "二楼"
+                                                     f.BtnOK.PerformClick()
+                                                 End Sub)
+                    Assert.Equal(1L, CLng(Gui.Sql("SELECT COUNT(*) FROM 培训管理 WHERE 培训地点='二楼'")))
+                    DeleteRow(L, 1)
+                    Assert.Equal(1, L.Dv1.Count)
+                End Sub)
+    End Sub
+
+    ' P15: an appraisal for each of two employees with the 考评人 picker; one edited, one deleted.
+    <Fact>
+    Public Sub P15_AppraisalsAddEditDelete()
+        Gui.Run(Sub()
+                    Dim L = TwoPeople("考评管理")
+                    For r As Integer = 1 To 2
+                        Dim Row As Integer = r
+                        Dialog(Of Frm考评管理)(L.新增, Sub(f)
+                                                         Pick(f.职员代码, Row) : Pick(f.考评人, 1)
+                                                         f.考评项目.Text = "年度考评" : f.考评分数.Text = "90"
+                                                         f.BtnOK.PerformClick()
+                                                     End Sub)
+                    Next
+                    Assert.Equal(2L, CLng(Gui.Sql("SELECT COUNT(*) FROM 考评管理 WHERE 考评人ID=1 AND 考评分数=90")))
+                    L.C1FlexGrid1.Row = 2
+                    Dialog(Of Frm考评管理)(L.修改, Sub(f)
+                                                     f.考评分数.Text = "75"
+                                                     f.BtnOK.PerformClick()
+                                                 End Sub)
+                    Assert.Equal(75.0, CDbl(Gui.Sql("SELECT 考评分数 FROM 考评管理 WHERE ID=?", L.Dv1(1)("ID"))))
+                    DeleteRow(L, 1)
+                    Assert.Equal(1L, CLng(Gui.Sql("SELECT COUNT(*) FROM 考评管理")))
+                End Sub)
+    End Sub
+
+    ' P16: contracts for two people picked at once; the term reaches 人事档案; one edited, one deleted.
+    <Fact>
+    Public Sub P16_ContractsForTwoPeopleUpdateTheFile()
+        Gui.Run(Sub()
+                    Dim L = TwoPeople("合同管理")
+                    Dialog(Of Frm合同管理)(L.新增, Sub(f)
+                                                     Gui.OnShow(Of Frm人员选择)(Sub(s)
+                                                                                    s.BtnAllSel.PerformClick()
+                                                                                    s.BtnOK.PerformClick()
+                                                                                End Sub)
+                                                     f.BtnAdd.PerformClick()
+                                                     f.C1FlexGrid1(1, "合同编号") = "HT01" : f.C1FlexGrid1(2, "合同编号") = "HT02"
+                                                     f.合同类型.Text = "固定期限"
+                                                     f.签订日期.Checked = True : f.生效日期.Checked = True : f.终止日期.Checked = True
+                                                     f.生效日期.Value = #1/1/2024# : f.终止日期.Value = #12/31/2026#
+                                                     f.BtnOK.PerformClick()
+                                                 End Sub)
+                    Assert.Equal(2L, CLng(Gui.Sql("SELECT COUNT(*) FROM 合同管理 WHERE 合同状态='已签'")))
+                    Assert.Equal(2L, CLng(Gui.Sql("SELECT COUNT(*) FROM 人事档案 WHERE 合同年限=2 AND 合同到期日=#2026-12-31#")))
+                    L.C1FlexGrid1.Row = 1
+                    Dialog(Of Frm合同管理)(L.修改, Sub(f)
+                                                     f.C1FlexGrid1(1, "合同编号") = "HT09"
+                                                     f.BtnOK.PerformClick()
+                                                 End Sub)
+                    Assert.Equal("HT09", Gui.Sql("SELECT 合同编号 FROM 合同管理 WHERE ID=?", L.Dv1(0)("ID")))
+                    DeleteRow(L, 2)
+                    Assert.Equal(1L, CLng(Gui.Sql("SELECT COUNT(*) FROM 合同管理")))
+                End Sub)
+    End Sub
+
+    ' P17: a certificate for each of two employees; one edited, one deleted.
+    <Fact>
+    Public Sub P17_CertificatesAddEditDelete()
+        Gui.Run(Sub()
+                    Dim L = TwoPeople("证照管理")
+                    For r As Integer = 1 To 2
+                        Dim Row As Integer = r
+                        Dialog(Of Frm证照管理)(L.新增, Sub(f)
+                                                         Pick(f.职员代码, Row)
+                                                         f.证照类型.Text = "驾驶证" : f.证照编号.Text = "Z" & Row : f.取得日期.Checked = True
+                                                         f.BtnOK.PerformClick()
+                                                     End Sub)
+                    Next
+                    Assert.Equal(2L, CLng(Gui.Sql("SELECT COUNT(*) FROM 证照管理 WHERE 证照类型='驾驶证' AND 取得日期 IS NOT NULL")))
+                    L.C1FlexGrid1.Row = 1
+                    Dialog(Of Frm证照管理)(L.修改, Sub(f)
+                                                     f.发证机构.Text = "交管局"
+                                                     f.BtnOK.PerformClick()
+                                                 End Sub)
+                    Assert.Equal("交管局", Gui.Sql("SELECT 发证机构 FROM 证照管理 WHERE ID=?", L.Dv1(0)("ID")))
+                    DeleteRow(L, 2)
+                    Assert.Equal(1L, CLng(Gui.Sql("SELECT COUNT(*) FROM 证照管理")))
+                End Sub)
+    End Sub
+
+    ' P18: two articles issued to one employee, the 总价 worked out; one edited, one deleted.
+    <Fact>
+    Public Sub P18_ArticlesAddEditDelete()
+        Gui.Run(Sub()
+                    Dim L = TwoPeople("物品管理")
+                    Dialog(Of Frm物品管理)(L.新增, Sub(f)
+                                                     Pick(f.职员代码, 2)
+                                                     For r As Integer = 1 To 2
+                                                         f.BtnAdd.PerformClick()
+                                                         f.C1FlexGrid1.Row = r : f.C1FlexGrid1.Col = f.C1FlexGrid1.Cols.IndexOf("单价")
+                                                         f.C1FlexGrid1(r, "物品名称") = "工服" & r : f.C1FlexGrid1(r, "数量") = r : f.C1FlexGrid1(r, "单价") = 50.0
+                                                         f.C1FlexGrid1.Col = 0
+                                                     Next
+                                                     f.BtnOK.PerformClick()
+                                                 End Sub)
+                    Assert.Equal(150.0, CDbl(Gui.Sql("SELECT SUM(总价) FROM 物品管理 WHERE 人事档案ID=2")))
+                    L.C1FlexGrid1.Row = 1
+                    Dialog(Of Frm物品管理)(L.修改, Sub(f)
+                                                     f.C1FlexGrid1(1, "备注") = "已还"
+                                                     f.BtnOK.PerformClick()
+                                                 End Sub)
+                    Assert.Equal("已还", Gui.Sql("SELECT 备注 FROM 物品管理 WHERE ID=?", L.Dv1(0)("ID")))
+                    DeleteRow(L, 2)
+                    Assert.Equal(1L, CLng(Gui.Sql("SELECT COUNT(*) FROM 物品管理")))
+                End Sub)
+    End Sub
 End Class
