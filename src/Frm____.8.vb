@@ -111,7 +111,7 @@ Partial Public Class Frm人事报表
                     ' Inserts at most one row, and none when a record with this 职员代码 already
                     ' exists. The SELECT list is built from the mapping grid in order, so it must
                     ' line up with the target table's non-ID columns.
-                    Cmd = New OleDbCommand("INSERT INTO 人事档案 SELECT TOP 1 " & ColSelect.TrimEnd(",") & " FROM 人事档案 WHERE (SELECT COUNT(*) FROM 人事档案 WHERE 职员代码=?)=0", FrmLogin.SystemCon)
+                    Cmd = New OleDbCommand("INSERT INTO 人事档案 SELECT TOP 1 " & ColSelect.TrimEnd(",") & " FROM 账套设置 WHERE (SELECT COUNT(*) FROM 人事档案 WHERE 职员代码=?)=0", FrmLogin.SystemCon)
                     ' OLE DB parameters are positional. Values go in the order of the ?
                     ' placeholders in ColSelect, and the 职员代码 for the WHERE clause goes last.
                     For Each V As Object In ColValues

@@ -18,6 +18,17 @@ Public Module Gui
         Pending.Add(New KeyValuePair(Of Type, Action(Of Form))(GetType(T), Sub(f) act(CType(f, T))))
     End Sub
 
+    ' Answers the next open/save file dialog with the file name given, as a user types it and presses OK.
+    Public Sub OnFile(ByVal name As String)
+        Pending.Add(New KeyValuePair(Of Type, Action(Of Form))(GetType(Form).Assembly.GetType("System.Windows.Forms.CommonDialog+DialogForm"),
+            Sub(f)
+                Dim any As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+                Dim d As Object = f.GetType.GetField("owner", any).GetValue(f)
+                CType(GetType(FileDialog).GetField("fileNameComboBox", any).GetValue(d), Control).Text = name
+                CType(GetType(FileDialog).GetField("openSaveButton", any).GetValue(d), Button).PerformClick()
+            End Sub))
+    End Sub
+
     Public Sub Run(ByVal work As Action)
         If Ui Is Nothing Then
             Dim ready As New ManualResetEvent(False)

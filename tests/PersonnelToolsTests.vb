@@ -75,4 +75,58 @@ Public Class PersonnelToolsTests
                     Assert.False(L.MyTable.Columns.Contains("车位"))
                 End Sub)
     End Sub
+    ' Imports the sheet File into 人事档案 through 导入 → Frm导入 (打开... and 确定).
+    Private Shared Sub Import(ByVal L As Frm人事报表, ByVal File As String)
+        Gui.OnShow(Of Frm导入)(Sub(f)
+                                   Gui.OnFile(File)
+                                   f.BtnOpen.PerformClick()
+                                   f.BtnOK.PerformClick()
+                               End Sub)
+        L.导入.PerformClick()
+    End Sub
+
+    ' G7/P7: the list exported to .xls is imported into a new account; a second import adds no duplicates.
+    <Fact>
+    Public Sub G7_P7_ExportedSheetImportsIntoANewAccount()
+        Gui.Run(Sub()
+                    Dim L = TwoPeople()
+                    Dim File As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName() & ".xls")
+                    Gui.OnFile(File)
+                    L.导出.PerformClick()
+                    Dim Sheet = New C1.C1Excel.C1XLBook
+                    Sheet.Load(File)
+                    Assert.Equal("李四", Sheet.Sheets(0)(2, L.C1FlexGrid1.Cols.IndexOf("职员姓名") - 1).Value)
+                    Assert.True(Gui.Login())
+                    L = PersonnelTests.Open("人事档案")
+                    Import(L, File)
+                    Import(L, File)
+                    Assert.Equal(2L, CLng(Gui.Sql("SELECT COUNT(*) FROM 人事档案")))
+                    Assert.Equal(#5/1/1990#, CDate(Gui.Sql("SELECT 出生年月 FROM 人事档案 WHERE 职员代码='002'")))
+                    Assert.Equal(2L, CLng(Gui.Sql("SELECT COUNT(*) FROM 工资表")))
+                    Assert.Equal(2, L.Dv1.Count)
+                End Sub)
+    End Sub
+    ' P7: 确定 without a sheet is refused; a sheet whose 出生年月 is not a date imports nothing.
+    <Fact>
+    Public Sub P7_ImportRefusesNoSheetAndABadDate()
+        Gui.Run(Sub()
+                    Assert.True(Gui.Login())
+                    Dim Book As New C1.C1Excel.C1XLBook
+                    Book.Sheets(0)(0, 0).Value = "职员代码" : Book.Sheets(0)(0, 1).Value = "出生年月"
+                    Book.Sheets(0)(1, 0).Value = "009" : Book.Sheets(0)(1, 1).Value = "明年"
+                    Dim File As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName() & ".xls")
+                    Book.Save(File)
+                    Dim L = PersonnelTests.Open("人事档案")
+                    Dim Open As Boolean
+                    Gui.OnShow(Of Frm导入)(Sub(f)
+                                               f.BtnOK.PerformClick()
+                                               Open = f.Visible
+                                               f.Close()
+                                           End Sub)
+                    L.导入.PerformClick()
+                    Assert.True(Open)
+                    Import(L, File)
+                    Assert.Equal(0L, CLng(Gui.Sql("SELECT COUNT(*) FROM 人事档案")))
+                End Sub)
+    End Sub
 End Class
