@@ -29,6 +29,11 @@ Public Module Gui
             End Sub))
     End Sub
 
+    ' Runs act on the next common dialog other than a file dialog (page setup, print) once it is on screen.
+    Public Sub OnCommon(ByVal act As Action(Of Form))
+        Pending.Add(New KeyValuePair(Of Type, Action(Of Form))(GetType(Form).Assembly.GetType("System.Windows.Forms.CommonDialog+DialogForm"), act))
+    End Sub
+
     Public Sub Run(ByVal work As Action)
         If Ui Is Nothing Then
             Dim ready As New ManualResetEvent(False)

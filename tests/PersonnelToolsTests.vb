@@ -129,4 +129,134 @@ Public Class PersonnelToolsTests
                     Assert.Equal(0L, CLng(Gui.Sql("SELECT COUNT(*) FROM 人事档案")))
                 End Sub)
     End Sub
+    ' Answers the next InputBox with Text.
+    Private Shared Sub Typed(ByVal Text As String)
+        Gui.OnShow(Of Form)(Sub(f)
+                                For Each c As Control In f.Controls
+                                    If TypeOf c Is TextBox Then c.Text = Text
+                                Next
+                                f.AcceptButton.PerformClick()
+                            End Sub)
+    End Sub
+
+    ' G1: 列属性 hides a column and moves another first; saved, and the list is laid out again.
+    <Fact>
+    Public Sub G1_ColumnPropertiesHideAndMove()
+        Gui.Run(Sub()
+                    Dim L = TwoPeople()
+                    Gui.OnShow(Of Frm列属性)(Sub(f)
+                                                 Dim r As Integer = f.C1FlexGrid1.FindRow("籍贯", 1, 1, True, True, True)
+                                                 f.C1FlexGrid1(r, 0) = False
+                                                 f.GetType.GetMethod("C1FlexGrid1_AfterEdit", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, New Object() {f.C1FlexGrid1, New C1.Win.C1FlexGrid.RowColEventArgs(r, 0)})
+                                                 f.C1FlexGrid1.Row = f.C1FlexGrid1.FindRow("职员姓名", 1, 1, True, True, True)
+                                                 While f.C1FlexGrid1.Row > 1
+                                                     f.BtnUp.PerformClick()
+                                                     f.C1FlexGrid1.Row -= 1
+                                                 End While
+                                                 f.BtnOK.PerformClick()
+                                             End Sub)
+                    L.列属性.PerformClick()
+                    Assert.False(CBool(Gui.Sql("SELECT 显示 FROM 列属性 WHERE 所属窗体='人事档案' AND 列名='籍贯'")))
+                    Assert.Equal(1, CInt(Gui.Sql("SELECT 排序 FROM 列属性 WHERE 所属窗体='人事档案' AND 列名='职员姓名'")))
+                    Assert.False(L.C1FlexGrid1.Cols("籍贯").Visible)
+                    Assert.True(L.C1FlexGrid1.Cols.IndexOf("职员姓名") < L.C1FlexGrid1.Cols.IndexOf("职员代码"))
+                End Sub)
+    End Sub
+
+    ' G2/G4: 冻结列 takes the count typed in its box; 刷新 shows a row written meanwhile.
+    <Fact>
+    Public Sub G2_G4_FreezeColumnsAndRefresh()
+        Gui.Run(Sub()
+                    Dim L = TwoPeople()
+                    Typed("2")
+                    L.冻结列.PerformClick()
+                    Assert.Equal(3, L.C1FlexGrid1.Cols.Frozen)
+                    Gui.Sql("INSERT INTO 人事档案(职员代码,职员姓名) VALUES ('003','王五')")
+                    L.刷新.PerformClick()
+                    Assert.Equal(3, L.Dv1.Count)
+                End Sub)
+    End Sub
+
+    ' G3: 查找全部 marks the cells holding the text; 查找下一个 marks one at a time.
+    <Fact>
+    Public Sub G3_FindAllAndNext()
+        Gui.Run(Sub()
+                    Dim L = TwoPeople()
+                    Dim Marked As Func(Of Integer) = Function()
+                                                         Dim n As Integer
+                                                         For r As Integer = 1 To L.C1FlexGrid1.Rows.Count - 1
+                                                             For c As Integer = 0 To L.C1FlexGrid1.Cols.Count - 1
+                                                                 If L.C1FlexGrid1.GetCellStyle(r, c) IsNot Nothing AndAlso L.C1FlexGrid1.GetCellStyle(r, c).BackColor = Drawing.Color.FromArgb(222, 239, 199) Then n += 1
+                                                             Next
+                                                         Next
+                                                         Return n
+                                                     End Function
+                    Dim All, One As Integer
+                    Gui.OnShow(Of Frm查找和替换)(Sub(f)
+                                                     f.F查找内容.Text = "部" : f.F突出显示.Checked = True : f.F精确匹配.Checked = False
+                                                     f.查找全部.PerformClick()
+                                                     All = Marked()
+                                                     f.查找下一个.PerformClick()
+                                                     One = Marked()
+                                                     f.Close()
+                                                 End Sub)
+                    L.查找和替换.PerformClick()
+                    Assert.Equal(2, All)
+                    Assert.Equal(1, One)
+                End Sub)
+    End Sub
+
+    ' G6: a filter on 人员类别 narrows the list and is saved as a scheme; a non-number for 合同年限 is refused.
+    <Fact>
+    Public Sub G6_FilterAndSaveScheme_RefusesNonNumber()
+        Gui.Run(Sub()
+                    Dim L = TwoPeople()
+                    Dim Stays As Boolean
+                    Gui.OnShow(Of Frm过滤)(Sub(f)
+                                               f.c0.Text = "合同年限" : f.c2.Text = "大于" : f.c3.Text = "三"
+                                               f.BtnOK.PerformClick()
+                                               Stays = f.DialogResult <> DialogResult.OK
+                                               f.c0.Text = "人员类别" : f.c2.Text = "等于" : f.c3.Text = "正式员工"
+                                               Typed("正式")
+                                               f.BtnSave.PerformClick()
+                                               f.BtnOK.PerformClick()
+                                           End Sub)
+                    L.过滤.PerformClick()
+                    Assert.True(Stays)
+                    Assert.Equal(1, L.Dv1.Count)
+                    Assert.Equal("001", L.Dv1(0)("职员代码"))
+                    Assert.Equal(1L, CLng(Gui.Sql("SELECT COUNT(*) FROM 过滤方案 WHERE 所属窗体='人事档案' AND 方案名称='正式'")))
+                End Sub)
+    End Sub
+
+    ' The number of jobs the printers have had (CUPS).
+    Private Shared Function PrintJobs() As Integer
+        Dim p As Process = Process.Start(New ProcessStartInfo("lpstat", "-W all -o") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim n As Integer = p.StandardOutput.ReadToEnd.Split(New Char() {vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
+        p.WaitForExit()
+        Return n
+    End Function
+
+    ' 页面设置 stores the chosen margins; 打印预览 counts the pages; 打印 prints to the default printer.
+    <Fact>
+    Public Sub G_PageSetupPreviewAndPrint()
+        Gui.Run(Sub()
+                    Dim L = TwoPeople()
+                    Gui.OnCommon(Sub(f) f.AcceptButton.PerformClick())
+                    L.页面设置.PerformClick()
+                    Assert.Equal(1L, CLng(Gui.Sql("SELECT COUNT(*) FROM 页面设置 WHERE 所属窗体='人事档案'")))
+                    Dim Pages As String = Nothing
+                    Gui.OnShow(Of Frm打印预览)(Sub(f)
+                                                   Pages = f.PageCount.Text
+                                                   f.BtnCancel.PerformClick()
+                                               End Sub)
+                    L.打印预览.PerformClick()
+                    ' The wide list is paged across its columns.
+                    Assert.True(CInt(Pages) > 1)
+                    Dim Jobs As Integer = PrintJobs()
+                    Gui.OnCommon(Sub(f) f.AcceptButton.PerformClick())
+                    L.打印.PerformClick()
+                    Assert.Equal(Jobs + 1, PrintJobs())
+                End Sub)
+    End Sub
 End Class
