@@ -182,7 +182,7 @@ Public Class FrmMain
             If Not IsDBNull(Cmd.ExecuteScalar) Then
                 Sfd.InitialDirectory() = Cmd.ExecuteScalar
             End If
-            Sfd.FileName = FrmLogin.SystemCon.DataSource.Substring(FrmLogin.SystemCon.DataSource.LastIndexOf("\") + 1, Len(FrmLogin.SystemCon.DataSource) - FrmLogin.SystemCon.DataSource.LastIndexOf("\") - 5) & "(" & Date.Today.ToShortDateString & ")"
+            Sfd.FileName = FrmLogin.SystemCon.DataSource.Substring(FrmLogin.SystemCon.DataSource.LastIndexOfAny("\/".ToCharArray) + 1, Len(FrmLogin.SystemCon.DataSource) - FrmLogin.SystemCon.DataSource.LastIndexOfAny("\/".ToCharArray) - 5) & "(" & Date.Today.ToShortDateString.Replace("/", "-") & ")"
             If Sfd.ShowDialog() = DialogResult.OK And Sfd.FileName.Length > 0 Then
                 ZipObj.Create(Sfd.FileName)
                 ZipObj.Entries.Add(FrmLogin.SystemCon.DataSource)
