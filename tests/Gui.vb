@@ -18,6 +18,17 @@ Public Module Gui
         Pending.Add(New KeyValuePair(Of Type, Action(Of Form))(GetType(T), Sub(f) act(CType(f, T))))
     End Sub
 
+    ' Answers the next open/save file dialog with the file name given, as a user types it and presses OK.
+    Public Sub OnFile(ByVal name As String)
+        Pending.Add(New KeyValuePair(Of Type, Action(Of Form))(GetType(Form).Assembly.GetType("System.Windows.Forms.CommonDialog+DialogForm"),
+            Sub(f)
+                Dim any As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+                Dim d As Object = f.GetType.GetField("owner", any).GetValue(f)
+                CType(GetType(FileDialog).GetField("fileNameComboBox", any).GetValue(d), Control).Text = name
+                CType(GetType(FileDialog).GetField("openSaveButton", any).GetValue(d), Button).PerformClick()
+            End Sub))
+    End Sub
+
     Public Sub Run(ByVal work As Action)
         If Ui Is Nothing Then
             Dim ready As New ManualResetEvent(False)
@@ -99,5 +110,21 @@ Public Module Gui
         f.BtnOK.PerformClick()
         Application.DoEvents()
         Return f.MdiOpen
+    End Function
+
+    ' Clicks a control as the user does (its OnClick: labels, buttons, grids).
+    Public Sub Click(ByVal c As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
+    End Sub
+
+    ' Runs sql with ? values on the program's connection: ExecuteScalar's value (for SELECT), else the rows changed.
+    Public Function Sql(ByVal text As String, ParamArray values() As Object) As Object
+        Dim con As Object = fentalix.My.MyProject.Forms.FrmLogin.SystemCon
+        Dim cmd As Object = Activator.CreateInstance(con.GetType.Assembly.GetType("System.Data.OleDb.OleDbCommand"), text, con)
+        For Each v As Object In values
+            cmd.Parameters.AddWithValue("?", v)
+        Next
+        If text.StartsWith("SELECT") Then Return cmd.ExecuteScalar
+        Return cmd.ExecuteNonQuery
     End Function
 End Module
