@@ -122,6 +122,7 @@ Namespace C1.Win.C1Input
                 Dim h As New ToolStripControlHost(Me) With {.AutoSize = False, .Size = Size, .Margin = Padding.Empty, .Padding = Padding.Empty, .ControlAlign = ContentAlignment.TopLeft}
                 _host = New ToolStripDropDown With {.Padding = Padding.Empty, .AutoSize = True}
                 _host.Items.Add(h)
+                GC.SuppressFinalize(h)   ' Mono's host disposes its control even from the finalizer thread
             End If
             RaiseEvent Open(Me, EventArgs.Empty)
             _host.Show(owner, New Point(0, owner.Height))

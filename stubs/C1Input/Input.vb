@@ -104,6 +104,7 @@ Namespace C1.Win.C1Input
             Controls.Add(btn)
             _calendar.MaxSelectionCount = 1
             _popup.Items.Add(New ToolStripControlHost(_calendar))
+            GC.SuppressFinalize(_popup.Items(0))   ' Mono's host disposes its control even from the finalizer thread
             AddHandler btn.Click, Sub() ShowCalendar()
             AddHandler _calendar.DateSelected, Sub(s, e)
                                                    Value = e.Start.Date
