@@ -561,6 +561,8 @@ Public Class FrmMain
     Private Sub FrmMain_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Try
             Call Dog()
+            ' Application.Exit in Dog closes this form but does not end this handler.
+            If Me.IsDisposed Then Exit Sub
             Cmd = New OleDb.OleDbCommand("SELECT 自动运行提醒 FROM 账套设置", FrmLogin.SystemCon)
             If Cmd.ExecuteScalar = True Then
                 Dim Frm人事提醒 As New Frm人事提醒

@@ -28,6 +28,8 @@ Public Class FrmMdi
     Dim Myreader As OleDb.OleDbDataReader
     Private Sub FrmMdiParent_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         Try
+            ' Application.Exit raises Closing again on its way out, after MdiOpen is set False.
+            If Not FrmLogin.MdiOpen Then Exit Sub
             ' Every row with exit reminders on may raise its own prompt.
             Cmd = New OleDb.OleDbCommand("SELECT 最后备份日期,备份周期 FROM 账套设置 WHERE 退出提醒备份=TRUE", FrmLogin.SystemCon)
             Myreader = Cmd.ExecuteReader
