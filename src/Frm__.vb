@@ -23,7 +23,7 @@ Public Class Frm图表
 
     End Sub
 
-    Private Sub ComboBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.TextChanged
+    Private Sub ComboBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
         Try
             ' Series are rebuilt on every selection, so the series indices below start at 0.
             Me.C1Chart1.ChartGroups(0).ChartData.SeriesList.Clear()
