@@ -31,6 +31,9 @@ Namespace C1.Win.C1Command
         Public Sub New()
             MyBase.New(New ToolStripItem() {})
             GripStyle = ToolStripGripStyle.Hidden
+            ' Placed in its dock panel where the designer puts it, not docked, so the dock's other
+            ' controls (the report's month pickers) keep their place beside it.
+            Dock = DockStyle.None
             _links = New C1CommandLinks(False, AddressOf Rebuild)
         End Sub
         Public ReadOnly Property CommandLinks() As C1CommandLinks
