@@ -39,6 +39,16 @@ Public Class Frm打印预览
         End Try
     End Sub
 
+    ' Rendering the preview leaves its preview controller on the document, so printing after OK
+    ' would only render the pages again: the document gets a printing controller back.
+    Private Sub BtnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOK.Click
+        Try
+            PrintPreviewControl1.Document.PrintController = New Printing.StandardPrintController
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
     Private Sub Btn整页_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn整页.Click
         Try
             PrintPreviewControl1.AutoZoom = True
