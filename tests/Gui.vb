@@ -12,6 +12,7 @@ Public Module Gui
     Private Pending As New List(Of KeyValuePair(Of Type, Action(Of Form)))
     Private Errors As New List(Of String)
     Private Seen As New Dictionary(Of Form, Date)
+    Private Shown As New HashSet(Of Form)   ' every form seen, disposed before the test domain unloads
 
     ' Runs act on the next form of type T once it is on screen (for the program's modal dialogs).
     Public Sub OnShow(Of T As Form)(ByVal act As Action(Of T))
@@ -50,6 +51,17 @@ Public Module Gui
             t.IsBackground = True
             t.Start()
             ready.WaitOne()
+            ' Before the test domain unloads, the forms are disposed and the loop ends on the UI thread, so
+            ' that Mono's finalizers find no windows left.
+            AddHandler AppDomain.CurrentDomain.DomainUnload, Sub()
+                                                                 Ui.Invoke(Sub()
+                                                                               For Each f As Form In Application.OpenForms.Cast(Of Form).Concat(Shown).ToList
+                                                                                   f.Dispose()
+                                                                               Next
+                                                                               Application.ExitThread()
+                                                                           End Sub)
+                                                                 t.Join()
+                                                             End Sub
         End If
         Dim err As Exception = Nothing
         Ui.Invoke(Sub()
@@ -70,6 +82,7 @@ Public Module Gui
     ' Closes the message box on screen with the next queued answer (OK when none is queued).
     Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms
+            Shown.Add(f)
             Dim k As Integer = Pending.FindIndex(Function(p) p.Key Is f.GetType)
             If k >= 0 AndAlso f.Visible Then
                 Dim act As Action(Of Form) = Pending(k).Value
