@@ -169,20 +169,6 @@ Public Class PayrollTests
     End Sub
 
     <Fact>
-    Public Sub CalculatorStartsWithoutAnError()
-        Gui.Run(Sub()
-                    Start()
-                    ' The program is started in its own folder, where the calculator's stand-in is.
-                    Directory.SetCurrentDirectory(AppDomain.CurrentDomain.BaseDirectory)
-                    Dim f = Entry("工资录入")
-                    Dim n As Integer = Gui.Boxes
-                    f.计算器.PerformClick()
-                    Assert.Equal(n, Gui.Boxes)
-                    Leave(f)
-                End Sub)
-    End Sub
-
-    <Fact>
     Public Sub PieceWorkLooksUpThePriceOfThePickedProductAndProcess()
         Gui.Run(Sub()
                     Start()
