@@ -161,6 +161,31 @@ Public Class PersonnelTests
                 End Sub)
     End Sub
 
+    ' The employee file sheet (生成职员档案表 in the record): the basic data and every history tab.
+    <Fact>
+    Public Sub FileSheetShowsTheRecordAndItsHistory()
+        Gui.Run(Sub()
+                    Assert.True(Gui.Login())
+                    Dim L = Open("人事档案")
+                    AddPeople(L, {"001", "张三", "正式员工", "财务部"}, {"002", "李四", "试用员工", "生产部"})
+                    Gui.Sql("INSERT INTO 人员变动(人事档案ID,变动日期,变动前部门,变动后部门,变动前岗位,变动后岗位,变动前工资等级,变动后工资等级,经办人ID,变动说明) VALUES (2,#2024-01-05#,'生产部','财务部','职员','经理','','',0,'')")
+                    L.C1FlexGrid1.Row = 2
+                    Dim Sheet As String = Nothing
+                    Gui.OnShow(Of Frm个人信息)(Sub(f)
+                                               Gui.OnShow(Of Frm档案表)(Sub(s)
+                                                                         Sheet = s.RichTextBox1.Text
+                                                                         s.Close()
+                                                                     End Sub)
+                                               Gui.Answers.Enqueue(DialogResult.Yes)
+                                               f.生成职员档案表.PerformClick()
+                                               f.Close()
+                                           End Sub)
+                    L.修改.PerformClick()
+                    Assert.Contains("职员姓名：李四", Sheet)
+                    Assert.Contains("经理", Sheet.Substring(Sheet.IndexOf("【变动记录】")))
+                End Sub)
+    End Sub
+
     ' P6: 删除 removes the selected employee after the confirm and the 工资表 warning (answered No once).
     <Fact>
     Public Sub P6_DeleteEmployee_NoAtThePayrollWarningKeepsIt()

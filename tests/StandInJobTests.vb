@@ -1,15 +1,6 @@
 Imports System.Reflection
 
 Public Class StandInJobTests
-    Friend Shared Function Sql(ByVal text As String, ByVal ParamArray values() As Object) As Object
-        Dim con As Object = fentalix.My.MyProject.Forms.FrmLogin.SystemCon
-        Dim cmd As Object = Activator.CreateInstance(con.GetType.Assembly.GetType("System.Data.OleDb.OleDbCommand"), text, con)
-        For Each v As Object In values
-            cmd.Parameters.AddWithValue("?", v)
-        Next
-        Return cmd.ExecuteScalar()
-    End Function
-
     ' A click on a link of one of FrmMain's topic bars, as the user makes it.
     Friend Shared Sub ClickTopic(ByVal bar As Control, ByVal text As String)
         Dim l As LinkLabel = bar.Controls.OfType(Of LinkLabel).First(Function(x) x.Text = text)
@@ -27,11 +18,6 @@ Public Class StandInJobTests
         GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {New KeyPressEventArgs(s(0))})
         g.Controls.OfType(Of TextBox).First(Function(t) t.Visible).AppendText(s.Substring(1))
         Press(g, Keys.Enter)
-    End Sub
-
-    ' A click on a control (a link label of FrmMain), as the mouse gives it.
-    Friend Shared Sub Click(ByVal c As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
 
     ' An item of a menu or toolbar, found by its text, clicked.
