@@ -104,6 +104,33 @@ Public Class PersonnelTests
                 End Sub)
     End Sub
 
+    ' P2: the 部门 cell's in-cell picker (set by the record's cell click): the department picked in its tree
+    ' is the cell's value at once, and 保存 files it in 人事档案.部门.
+    <Fact>
+    Public Sub P2_DepartmentPickedInTheCellIsSaved()
+        Gui.Run(Sub()
+                    Assert.True(Gui.Login())
+                    Depts()
+                    Gui.OnShow(Of Frm个人信息)(Sub(f) Later(f, Sub()
+                                                               SetCell(f, "职员代码", "001") : SetCell(f, "职员姓名", "张三") : SetCell(f, "人员类别", "正式员工")
+                                                               SetCell(f, "岗位", "职员") : SetCell(f, "出生年月", "1990-05-01")
+                                                               Dim g = f.C1FlexGrid1, Key = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                                               g.Focus() : g.Row = 0 : g.Col = 5
+                                                               Gui.Click(g)
+                                                               Key.Invoke(g, New Object() {New KeyEventArgs(Keys.F2)})
+                                                               f.部门.OpenDropDown()
+                                                               Dim d As DropDownForm = f.部门.DropDownForm
+                                                               d.TreeView1.SelectedNode = d.TreeView1.Nodes.Find("生产部", True)(0)
+                                                               Key.Invoke(d.TreeView1, New Object() {New KeyEventArgs(Keys.Enter)})
+                                                               Application.DoEvents()
+                                                               f.保存.PerformClick()
+                                                               f.Close()
+                                                           End Sub))
+                    Open("人事档案").新增.PerformClick()
+                    Assert.Equal("生产部", Gui.Sql("SELECT 部门 FROM 人事档案 WHERE 职员代码='001'"))
+                End Sub)
+    End Sub
+
     ' P3/P5: editing a field, a work-history row, a relation and the photo; the formula cell follows an edit.
     <Fact>
     Public Sub P3_EditEmployeeWithHistoryRelationsPhotoAndFormula()

@@ -978,6 +978,7 @@ Namespace C1.Win.C1FlexGrid
             AddHandler ctl.TextChanged, AddressOf EditorChanged
             AddHandler ctl.Leave, AddressOf EditorLeft
             If cb IsNot Nothing Then AddHandler cb.SelectionChangeCommitted, AddressOf EditorPicked
+            If TypeOf ctl Is C1.Win.C1Input.C1TextBox Then AddHandler DirectCast(ctl, C1.Win.C1Input.C1TextBox).Picked, AddressOf EditorPicked
             ctl.Focus()
             Dim tb = TryCast(ctl, TextBoxBase)
             If tb IsNot Nothing Then
@@ -991,7 +992,7 @@ Namespace C1.Win.C1FlexGrid
         Private Sub EditorPicked(sender As Object, e As EventArgs)
             If sender Is edCtl Then
                 RaiseEvent ChangeEdit(Me, EventArgs.Empty)
-                BeginInvoke(New MethodInvoker(Sub() If sender Is edCtl Then EndEdit(True)))
+                BeginInvoke(New MethodInvoker(Sub() If sender Is edCtl Then EndEdit(True) : Focus()))
             End If
         End Sub
         ' Focus left the editor: commit, unless a pop-up of the editor (drop-down form, dialog) is now active.
@@ -1026,6 +1027,7 @@ Namespace C1.Win.C1FlexGrid
             RemoveHandler ctl.TextChanged, AddressOf EditorChanged
             RemoveHandler ctl.Leave, AddressOf EditorLeft
             If TypeOf ctl Is ComboBox Then RemoveHandler DirectCast(ctl, ComboBox).SelectionChangeCommitted, AddressOf EditorPicked
+            If TypeOf ctl Is C1.Win.C1Input.C1TextBox Then RemoveHandler DirectCast(ctl, C1.Win.C1Input.C1TextBox).Picked, AddressOf EditorPicked
             If commit AndAlso edR < Rows.Count AndAlso edC < Cols.Count Then
                 Try
                     SetData(edR, edC, EditorValue(ctl))

@@ -122,18 +122,26 @@ Namespace C1.Win.C1Input
                 Dim h As New ToolStripControlHost(Me) With {.AutoSize = False, .Size = Size, .Margin = Padding.Empty, .Padding = Padding.Empty, .ControlAlign = ContentAlignment.TopLeft}
                 _host = New ToolStripDropDown With {.Padding = Padding.Empty, .AutoSize = True}
                 _host.Items.Add(h)
+                AddHandler _host.Closed, AddressOf LetKeysGo
                 GC.SuppressFinalize(h)   ' Mono's host disposes its control even from the finalizer thread
             End If
             RaiseEvent Open(Me, EventArgs.Empty)
             _host.Show(owner, New Point(0, owner.Height))
         End Sub
 
+        ' Mono's closed drop-down keeps the keyboard (its KeyboardActive stays set) until the next click, so
+        ' Enter after a pick would reach nothing: it lets go when closed.
+        Friend Shared Sub LetKeysGo(ByVal sender As Object, ByVal e As EventArgs)
+            Dim p As Reflection.PropertyInfo = GetType(ToolStrip).GetProperty("KeyboardActive", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            If p IsNot Nothing Then p.SetValue(sender, False, Nothing)
+        End Sub
+
         ' Closes the drop-down; a value other than Nothing becomes the owner's Value (and Text).
         Public Sub CloseDropDown(ByVal value As Object)
             If _host IsNot Nothing Then _host.Close()
             If _owner Is Nothing Then Return
-            If value IsNot Nothing Then _owner.Value = value
             _owner.Focus()
+            If value IsNot Nothing Then _owner.Pick(value)
         End Sub
 
         Protected Overrides Sub Dispose(ByVal disposing As Boolean)

@@ -47,6 +47,12 @@ Namespace C1.Win.C1Input
         Public Property FormatType As FormatTypeEnum
         Public Property EmptyAsNull As Boolean
         Public Property VisualStyle As VisualStyle
+        ' Raised when the user picks a value from the drop-down (the grid ends its edit with it).
+        Friend Event Picked As EventHandler
+        Friend Sub Pick(ByVal v As Object)
+            Value = v
+            RaiseEvent Picked(Me, EventArgs.Empty)
+        End Sub
 
         ' The value last set, while the text still shows it; else the text (DBNull when empty and EmptyAsNull).
         Public Overridable Property Value() As Object
@@ -105,11 +111,12 @@ Namespace C1.Win.C1Input
             _calendar.MaxSelectionCount = 1
             _popup.Items.Add(New ToolStripControlHost(_calendar))
             GC.SuppressFinalize(_popup.Items(0))   ' Mono's host disposes its control even from the finalizer thread
+            AddHandler _popup.Closed, AddressOf DropDownForm.LetKeysGo
             AddHandler btn.Click, Sub() ShowCalendar()
             AddHandler _calendar.DateSelected, Sub(s, e)
-                                                   Value = e.Start.Date
                                                    _popup.Close()
                                                    Focus()
+                                                   Pick(e.Start.Date)
                                                End Sub
         End Sub
         Public ReadOnly Property Calendar() As DateEditMonthCalendar
