@@ -92,6 +92,30 @@ Public Class OrganisationTests
                 End Sub)
     End Sub
 
+    ' O3: a category is added (an empty name refused), renamed with its values, and deleted.
+    <Fact>
+    Public Sub O3_CategoryAddRenameDelete_RefusesEmptyName()
+        Gui.Run(Sub()
+                    SystemTests.Start()
+                    Dim Counts As New List(Of Integer)
+                    Gui.OnShow(Of Frm基础资料)(Sub(d)
+                                                 For Each Name In {"", "职称等级"}
+                                                     PersonnelToolsTests.Typed(Name)
+                                                     d.新增分类.PerformClick()
+                                                     Counts.Add(CInt(Gui.Sql("SELECT COUNT(*) FROM 基础资料 WHERE 选项卡='职称等级'")))
+                                                 Next
+                                                 PersonnelToolsTests.Typed("技术等级")
+                                                 d.修改分类.PerformClick()
+                                                 Counts.Add(CInt(Gui.Sql("SELECT COUNT(*) FROM 基础资料 WHERE 选项卡='技术等级'")))
+                                                 d.删除分类.PerformClick()
+                                                 Counts.Add(CInt(Gui.Sql("SELECT COUNT(*) FROM 基础资料 WHERE 选项卡='技术等级'")))
+                                                 d.Close()
+                                             End Sub)
+                    Gui.Click(F.FrmMain.基础资料)
+                    Assert.Equal(New Integer() {0, 1, 1, 0}, Counts.ToArray)
+                End Sub)
+    End Sub
+
     ' O4, O5: a list exported to .xls imports back (appended), and saves.
     <Fact>
     Public Sub O4_O5_ExportedListImportsBack()

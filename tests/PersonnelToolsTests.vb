@@ -130,7 +130,7 @@ Public Class PersonnelToolsTests
                 End Sub)
     End Sub
     ' Answers the next InputBox with Text.
-    Private Shared Sub Typed(ByVal Text As String)
+    Friend Shared Sub Typed(ByVal Text As String)
         Gui.OnShow(Of Form)(Sub(f)
                                 For Each c As Control In f.Controls
                                     If TypeOf c Is TextBox Then c.Text = Text
