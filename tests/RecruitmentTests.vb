@@ -156,15 +156,18 @@ Public Class RecruitmentTests
                 End Sub)
     End Sub
 
-    ' R4: the candidates who passed the first interview are passed at the selection.
+    ' R4: the candidates who passed the first interview (甄选 columns still NULL) are passed at the selection;
+    ' each selected row shows its own empty result, not the previous row's.
     <Fact>
     Public Sub R4_SelectionOfThePassedCandidates()
         Gui.Run(Sub()
-                    Seed("")
+                    Seed(Nothing)
+                    Gui.Sql("INSERT INTO 招聘面试(计划编号,待聘岗位,人才储备ID,初试日期,初试结果,初试面试人,初试意见) VALUES ('JH01','职员',1,#2024-03-01#,'通过','',''),('JH01','职员',2,#2024-03-01#,'通过','','')")
                     Gui.OnShow(Of Frm招聘甄选)(Sub(f)
                                                    PickPlan(f.计划编号, f.待聘岗位)
                                                    For r As Integer = 1 To f.C1FlexGrid1.Rows.Count - 1
                                                        f.C1FlexGrid1.Row = r
+                                                       Assert.Equal("", f.甄选结果.Text)
                                                        Leave(f.甄选结果, "通过")
                                                    Next
                                                    f.BtnOK.PerformClick()
