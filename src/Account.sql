@@ -71,10 +71,11 @@ CREATE TABLE 人才储备 (ID INTEGER PRIMARY KEY AUTOINCREMENT, 人才编号 TE
   人才分类 TEXT(255), 人才等级 TEXT(255), 所获证书 TEXT, 教育简历 TEXT, 要求 TEXT, 爱好 TEXT(255), 特长 TEXT(255),
   电子邮件 TEXT(255), 联系地址 TEXT(255), 联系电话 TEXT(255), 邮政编码 TEXT(255), 应聘岗位 TEXT(255),
   招聘来源 TEXT(255), 备注 TEXT);
+-- The later stages' text columns start empty (not NULL): the 甄选 and 录用 windows show them as text.
 CREATE TABLE 招聘面试 (计划编号 TEXT(255), 待聘岗位 TEXT(255), 人才储备ID INTEGER,
-  初试日期 DATE, 初试结果 TEXT(255), 初试面试人 TEXT(255), 初试意见 TEXT,
-  甄选日期 DATE, 甄选结果 TEXT(255), 甄选面试人 TEXT(255), 甄选意见 TEXT,
-  录用日期 DATE, 录用部门 TEXT(255), 录用岗位 TEXT(255), 人员类别 TEXT(255), 是否录用 BIT DEFAULT 0);
+  初试日期 DATE, 初试结果 TEXT(255) DEFAULT '', 初试面试人 TEXT(255) DEFAULT '', 初试意见 TEXT DEFAULT '',
+  甄选日期 DATE, 甄选结果 TEXT(255) DEFAULT '', 甄选面试人 TEXT(255) DEFAULT '', 甄选意见 TEXT DEFAULT '',
+  录用日期 DATE, 录用部门 TEXT(255) DEFAULT '', 录用岗位 TEXT(255) DEFAULT '', 人员类别 TEXT(255) DEFAULT '', 是否录用 BIT DEFAULT 0);
 
 CREATE TABLE 工资项目 (列名 TEXT(255), 数据类型 TEXT(255), 排序 INTEGER DEFAULT 0, 是否复制至下期 BIT DEFAULT 0);
 CREATE TABLE 工资表 (ID INTEGER PRIMARY KEY AUTOINCREMENT, 月份 DOUBLE DEFAULT 0, 人事档案ID INTEGER,

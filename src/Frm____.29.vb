@@ -60,9 +60,9 @@ Public Class Frm招聘甄选
                     ' An unscreened candidate shows today's date, and that date is saved on OK.
                     C1FlexGrid1.Rows(C1FlexGrid1.Rows.Count - 1).Item("甄选日期") = Date.Today.ToShortDateString
                 End If
-                C1FlexGrid1.Rows(C1FlexGrid1.Rows.Count - 1).Item("甄选意见") = Myreader("甄选意见") & ""
-                C1FlexGrid1.Rows(C1FlexGrid1.Rows.Count - 1).Item("甄选结果") = Myreader("甄选结果") & ""
-                C1FlexGrid1.Rows(C1FlexGrid1.Rows.Count - 1).Item("甄选面试人") = Myreader("甄选面试人") & ""
+                C1FlexGrid1.Rows(C1FlexGrid1.Rows.Count - 1).Item("甄选意见") = Myreader("甄选意见")
+                C1FlexGrid1.Rows(C1FlexGrid1.Rows.Count - 1).Item("甄选结果") = Myreader("甄选结果")
+                C1FlexGrid1.Rows(C1FlexGrid1.Rows.Count - 1).Item("甄选面试人") = Myreader("甄选面试人")
             End While
             Myreader.Close()
 
