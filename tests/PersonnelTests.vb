@@ -150,7 +150,12 @@ Public Class PersonnelTests
                                                                f.TabControl1.SelectedIndex = 1
                                                                f.BtnNew2.PerformClick() : f.BtnNew2.PerformClick() : f.C1FlexGrid3(1, "姓名") = "李大" : f.C1FlexGrid3(2, "姓名") = "李二"
                                                                f.BtnDel2.PerformClick()
-                                                               f.PictureBox1.BackgroundImage = New Drawing.Bitmap(8, 8)
+                                                               Dim Jpg As String = IO.Path.GetTempFileName() : IO.File.WriteAllBytes(Jpg, Jpeg()) : Gui.OnFile(Jpg)
+                                                               Dim Photo As ToolStripDropDownItem = Nothing
+                                                               For Each it As ToolStripItem In f.C1ToolBar1.Items
+                                                                   If it.Text = "相片" Then Photo = it
+                                                               Next
+                                                               Photo.DropDownItems(0).PerformClick()   ' 相片 → 添加相片
                                                                f.保存.PerformClick()
                                                                f.Close()
                                                            End Sub))
@@ -162,7 +167,7 @@ Public Class PersonnelTests
                     Assert.Equal("上海", L.Dv1(1)("籍贯"))
                     Assert.Equal("甲公司", Gui.Sql("SELECT 工作单位 FROM 个人经历 WHERE 人事档案ID=2"))
                     Assert.Equal(1L, CLng(Gui.Sql("SELECT COUNT(*) FROM 社会关系 WHERE 人事档案ID=2")))
-                    Assert.NotNull(Gui.Sql("SELECT 相片 FROM 人事档案 WHERE 职员代码='002'"))
+                    Assert.IsType(Of Byte())(Gui.Sql("SELECT 相片 FROM 人事档案 WHERE 职员代码='002'"))
                 End Sub)
     End Sub
 

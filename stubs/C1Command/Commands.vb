@@ -200,6 +200,8 @@ Namespace C1.Win.C1Command
                 If _command IsNot Nothing Then _command.Links.Remove(Me)
                 _command = value
                 If value IsNot Nothing Then value.Links.Add(Me)
+                ' An entry made before its command is known may be of the wrong kind (a button for a submenu).
+                If Item IsNot Nothing AndAlso Owner IsNot Nothing AndAlso Not Owner.IsMenu AndAlso (TypeOf value Is C1CommandMenu) <> (TypeOf Item Is ToolStripDropDownItem) Then Item = Nothing
                 If Owner IsNot Nothing Then Owner.Refresh() Else Sync()
             End Set
         End Property
