@@ -2,7 +2,6 @@
 -- Column types are Jet type names; the OleDb stand-in (stubs/OleDb) reads them back as Jet does:
 -- BIT -> Boolean (True stored as -1), INTEGER -> Int32, DOUBLE -> Double, DATE -> DateTime
 -- (stored as 'yyyy-MM-dd HH:mm:ss' text), TEXT -> String, LONGBINARY -> Byte().
-PRAGMA journal_mode=DELETE;
 BEGIN;
 
 CREATE TABLE 账套设置 (单位名称 TEXT(255) NOT NULL DEFAULT '', 启用期间 TEXT(255), 当前期间 TEXT(255),
