@@ -1,4 +1,4 @@
-' Stand-in for ComponentOne C1.Win.C1Command topic bar (written from how the program calls it): pages with
+﻿' Stand-in for ComponentOne C1.Win.C1Command topic bar (written from how the program calls it): pages with
 ' a caption and a list of links; a click on a link raises LinkClick with e.Link.
 Imports System.Collections.ObjectModel
 Imports System.ComponentModel
@@ -131,8 +131,8 @@ Namespace C1.Win.C1Command
                 For Each l As C1TopicLink In p.Links
                     Dim link As C1TopicLink = l
                     Dim ll As New LinkLabel With {.Text = l.Text, .Tag = l, .Location = New Point(_padding.Left + 8, y), .Size = New Size(w - 8, 20),
-                        .BackColor = Color.Transparent, .Anchor = head.Anchor,
-                        .TextAlign = If(Align = HorizontalAlignment.Center, ContentAlignment.MiddleCenter, If(Align = HorizontalAlignment.Right, ContentAlignment.MiddleRight, ContentAlignment.MiddleLeft))}
+                        .BackColor = Color.Transparent, .Anchor = head.Anchor}
+                    ' Align is not applied: Mono's LinkLabel draws no text when it is centred (招聘菜单).
                     AddHandler ll.LinkClicked, Sub() RaiseEvent LinkClick(Me, New C1TopicBarClickEventArgs(link))
                     Controls.Add(ll)
                     y += 22
