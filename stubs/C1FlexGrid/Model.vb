@@ -486,18 +486,13 @@ Namespace C1.Win.C1FlexGrid
 
     Public Class RangeEventArgs
         Inherits EventArgs
-        Private ReadOnly _old, _new As CellRange
+        Private ReadOnly _old As CellRange
         Public Sub New(oldRange As CellRange, newRange As CellRange)
-            _old = oldRange : _new = newRange
+            _old = oldRange
         End Sub
         Public ReadOnly Property OldRange As CellRange
             Get
                 Return _old
-            End Get
-        End Property
-        Public ReadOnly Property NewRange As CellRange
-            Get
-                Return _new
             End Get
         End Property
     End Class

@@ -159,7 +159,6 @@ Namespace Global.System.Data.OleDb
         Implements IDisposable
         Public Property CommandText As String = ""
         Public Property Connection As OleDbConnection
-        Public Property CommandTimeout As Integer = 30
         Public ReadOnly Property Parameters As New OleDbParameterCollection
 
         Public Sub New()
@@ -245,16 +244,6 @@ Namespace Global.System.Data.OleDb
         Public ReadOnly Property FieldCount As Integer
             Get
                 Return Names.Count
-            End Get
-        End Property
-        Public ReadOnly Property HasRows As Boolean
-            Get
-                Return Rows.Count > 0
-            End Get
-        End Property
-        Public ReadOnly Property IsClosed As Boolean
-            Get
-                Return Shut
             End Get
         End Property
 
