@@ -34,6 +34,7 @@ Public Class Frm过滤
             For i As Short = 0 To 22
                 cbo = BoxFilter.Controls(i)
                 AddHandler cbo.TextChanged, AddressOf Mycmb_TextChanged
+                AddHandler cbo.SelectedIndexChanged, AddressOf Mycmb_TextChanged
                 AddHandler cbo.LostFocus, AddressOf Mycmb_LostFocus
             Next
         Catch ex As Exception

@@ -206,23 +206,36 @@ Public Class PersonnelToolsTests
                 End Sub)
     End Sub
 
-    ' G6: a filter on 人员类别 narrows the list and is saved as a scheme; a non-number for 合同年限 is refused.
+    ' G6: a filter picked as a user picks (a drop-down list raises no TextChanged under Mono) narrows the list
+    ' and is saved as a scheme that loads again; a non-number for 合同年限 is refused; 全部清除 disables the boxes.
     <Fact>
     Public Sub G6_FilterAndSaveScheme_RefusesNonNumber()
         Gui.Run(Sub()
                     Dim L = TwoPeople()
-                    Dim Stays As Boolean
+                    Dim Stays, Picked, Cleared As Boolean
+                    Dim Rows As Integer
                     Gui.OnShow(Of Frm过滤)(Sub(f)
-                                               f.c0.Text = "合同年限" : f.c2.Text = "大于" : f.c3.Text = "三"
+                                               f.c0.Text = "合同年限" : f.c2.SelectedIndex = 1 : f.c3.Text = "三"
                                                f.BtnOK.PerformClick()
                                                Stays = f.DialogResult <> DialogResult.OK
-                                               f.c0.Text = "人员类别" : f.c2.Text = "等于" : f.c3.Text = "正式员工"
+                                               f.c0.Text = "人员类别" : f.c2.SelectedIndex = 0
+                                               Picked = f.c3.Enabled
+                                               f.c3.Text = "正式员工"
                                                Typed("正式")
                                                f.BtnSave.PerformClick()
+                                               f.BtnAllClear.PerformClick()
+                                               Cleared = Not f.c2.Enabled And Not f.c3.Enabled
                                                f.BtnOK.PerformClick()
                                            End Sub)
                     L.过滤.PerformClick()
-                    Assert.True(Stays)
+                    Rows = L.Dv1.Count
+                    Gui.OnShow(Of Frm过滤)(Sub(f)
+                                               f.Planname.SelectedIndex = 0
+                                               f.BtnOK.PerformClick()
+                                           End Sub)
+                    L.过滤.PerformClick()
+                    Assert.True(Stays And Picked And Cleared)
+                    Assert.Equal(2, Rows)
                     Assert.Equal(1, L.Dv1.Count)
                     Assert.Equal("001", L.Dv1(0)("职员代码"))
                     Assert.Equal(1L, CLng(Gui.Sql("SELECT COUNT(*) FROM 过滤方案 WHERE 所属窗体='人事档案' AND 方案名称='正式'")))
