@@ -198,6 +198,7 @@ Public Class Frm人才录用
                     Cmd.Parameters.AddWithValue("@待聘岗位", 待聘岗位.Text)
                     Cmd.Parameters.AddWithValue("@人才储备ID", C1FlexGrid1.Rows(i)("人才储备ID"))
                     Cmd.ExecuteNonQuery()
+                    If Not CBool(C1FlexGrid1.Rows(i)("是否录用")) Then Continue For
                     Cmd = New OleDbCommand("SELECT 姓名,性别,出生年月,婚姻状况,政治面貌,民族,健康状况,籍贯,学历,毕业学校,专业,身份证号,爱好,特长,电子邮件,联系地址,联系电话 FROM 人才储备 WHERE ID=?", FrmLogin.SystemCon)
                     Cmd.Parameters.AddWithValue("@ID", C1FlexGrid1.Rows(i)("人才储备ID"))
                     Myreader = Cmd.ExecuteReader()

@@ -23,6 +23,11 @@ Public Class Frm工价设置
         Try
             ' Keeps the header row 0 from being removed.
             If (C1FlexGrid1.RowSel > 0) Then
+                If Not IsNothing(C1FlexGrid1.Rows(C1FlexGrid1.RowSel).Item("ID")) Then
+                    Cmd = New OleDb.OleDbCommand("DELETE * FROM 工价 WHERE ID=?", FrmLogin.SystemCon)
+                    Cmd.Parameters.AddWithValue("@ID", C1FlexGrid1.Rows(C1FlexGrid1.RowSel).Item("ID").ToString)
+                    Cmd.ExecuteNonQuery()
+                End If
                 C1FlexGrid1.RemoveItem(C1FlexGrid1.RowSel)
             End If
         Catch ex As Exception
@@ -64,6 +69,7 @@ Public Class Frm工价设置
                 ' Each row is its own command. If one fails, the rows before it stay written and
                 ' the loop stops at the message.
                 Cmd.ExecuteNonQuery()
+                If IsNothing(C1FlexGrid1.Rows(i).Item("ID")) Then C1FlexGrid1.Rows(i).Item("ID") = New OleDb.OleDbCommand("SELECT MAX(ID) FROM 工价", FrmLogin.SystemCon).ExecuteScalar
             Next
             MsgBox("保存成功！", MsgBoxStyle.Information)
         Catch ex As Exception

@@ -249,6 +249,37 @@ Public Class PayrollTests
                 End Sub)
     End Sub
 
+    ' 工价: two rows saved twice are stored once each; a stored row deleted is gone when the window opens again.
+    <Fact>
+    Public Sub PricesSavedTwiceAreStoredOnceAndADeletedOneIsGone()
+        Gui.Run(Sub()
+                    Assert.True(Gui.Login())
+                    Gui.OnShow(Of fentalix.Frm工价设置)(Sub(f)
+                                                          Dim g = f.C1FlexGrid1
+                                                          For Each r As Object() In {New Object() {1, "桌子", "切割", 2.5}, New Object() {2, "椅子", "打磨", 1.5}}
+                                                              f.BtnAdd.PerformClick()
+                                                              g(r(0), g.Cols.IndexOf("产品")) = r(1) : g(r(0), g.Cols.IndexOf("工序")) = r(2) : g(r(0), g.Cols.IndexOf("工价")) = r(3)
+                                                          Next
+                                                          f.BtnSave.PerformClick()
+                                                          f.BtnSave.PerformClick()
+                                                          g.Select(2, 1)
+                                                          f.BtnDel.PerformClick()
+                                                          f.BtnSave.PerformClick()
+                                                          f.Close()
+                                                      End Sub)
+                    StandInJobTests.ClickTopic(Forms.FrmMain.工资菜单, "工价")
+                    Dim Shown As Integer
+                    Gui.OnShow(Of fentalix.Frm工价设置)(Sub(f)
+                                                          Shown = f.C1FlexGrid1.Rows.Count - 1
+                                                          f.Close()
+                                                      End Sub)
+                    StandInJobTests.ClickTopic(Forms.FrmMain.工资菜单, "工价")
+                    Assert.Equal(1, Shown)
+                    Assert.Equal(1, CInt(Gui.Sql("SELECT COUNT(*) FROM 工价")))
+                    Assert.Equal(2.5, Gui.Sql("SELECT 工价 FROM 工价 WHERE 产品='桌子' AND 工序='切割'"))
+                End Sub)
+    End Sub
+
     Private Shared Sub MonthEnd(ByVal Close As Boolean)
         Gui.OnShow(Of fentalix.Frm月末结账)(Sub(d) d.BeginInvoke(Sub()
                                                              d.结账.Checked = Close
