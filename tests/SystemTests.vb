@@ -180,7 +180,8 @@ Public Class SystemTests
                 End Sub)
     End Sub
 
-    ' S10 and 文件 → 打开账套: rights cleared in 权限设置 block that user's entry after logging in as that user.
+    ' S10 and 文件 → 打开账套: rights cleared in 权限设置 block that user's entry after logging in as that user,
+    ' picked from the login's user box.
     <Fact>
     Public Sub S10_RightsAreEnforcedAtTheUsersLogin()
         Gui.Run(Sub()
@@ -200,7 +201,7 @@ Public Class SystemTests
                     Assert.False(Gui.Sql("SELECT [张三] FROM 用户权限 WHERE 节点路径='全部权限\系统管理\账套设置'"))
                     Assert.True(Gui.Sql("SELECT [张三] FROM 用户权限 WHERE 节点路径='全部权限\系统管理\账套备份'"))
                     F.FrmMain.打开账套.PerformClick()
-                    F.FrmLogin.用户名称.Text = "张三"
+                    F.FrmLogin.用户名称.SelectedIndex = F.FrmLogin.用户名称.Items.IndexOf("张三")
                     F.FrmLogin.BtnOK.PerformClick()
                     Assert.Equal("张三", F.FrmMdi.操作员.Text)
                     Dim Opened As Integer = 0
@@ -304,7 +305,8 @@ Public Class SystemTests
                                                Title = a.标题.Text
                                                a.Close()
                                            End Sub)
-                    F.FrmMain.关于萨博人事通.PerformClick()
+                    Dim Help = F.FrmMain.C1MainMenu1.Items.OfType(Of ToolStripMenuItem).First(Function(m) m.Text = "帮助(&H)")
+                    Help.DropDownItems.Cast(Of ToolStripItem).First(Function(x) x.Text.StartsWith("关于")).PerformClick()
                     Assert.Equal(F.FrmMdi.Text.Split("-"c)(0).Trim, Title)
                 End Sub)
     End Sub
