@@ -63,6 +63,8 @@ Public Class ReportTests
                     Dim Out As String = Smtp.StandardOutput.ReadToEnd
                     Assert.Contains("zs@example.com", Out)
                     Assert.Contains("ls@example.com", Out)
+                    ' The subject arrives in UTF-8 (with the zh_CN.UTF-8 locale; US-ASCII turns it to "???").
+                    Assert.Contains("Subject: =?utf-8?B?" & Convert.ToBase64String(Text.Encoding.UTF8.GetBytes("工资条")) & "?=", Out)
                     Assert.Equal("127.0.0.1", Gui.Sql("SELECT 邮件服务器 FROM 工资条邮件"))
                 End Sub)
     End Sub
