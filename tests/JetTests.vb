@@ -16,4 +16,17 @@ Public Class JetTests
                     Assert.Equal(2, Forms.Frm工资录入.C1FlexGrid1.Rows.Count - 1)
                 End Sub)
     End Sub
+
+    ' Yes/No: 不参与工资核算 left unticked in 新增 is stored as False, so the people are paid in 工资录入 and 工资发放表.
+    <Fact>
+    Public Sub NewPeopleWithYesNoLeftEmptyArePaid()
+        Gui.Run(Sub()
+                    Dim L = PersonnelToolsTests.TwoPeople()
+                    Dim Forms = fentalix.My.MyProject.Forms
+                    Gui.Click(Forms.FrmMain.工资录入)
+                    Assert.Equal(2, Forms.Frm工资录入.C1FlexGrid1.Rows.Count - 1)
+                    Gui.Answers.Enqueue(DialogResult.No) : Forms.Frm工资录入.Close()
+                    Assert.Equal(4, ReportTests.Open("工资发放表").C1FlexGrid1.Rows.Count)
+                End Sub)
+    End Sub
 End Class

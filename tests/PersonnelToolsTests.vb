@@ -2,7 +2,7 @@ Imports fentalix
 
 ' Import, formulas and custom fields of 人事档案 (P7-P10) and the list tools of Frm人事报表 (G1-G4, G6, G7).
 Public Class PersonnelToolsTests
-    Private Shared Function TwoPeople() As Frm人事报表
+    Friend Shared Function TwoPeople() As Frm人事报表
         Assert.True(Gui.Login())
         Dim L = PersonnelTests.Open("人事档案")
         PersonnelTests.AddPeople(L, {"001", "张三", "正式员工", "财务部"}, {"002", "李四", "试用员工", "生产部"})

@@ -384,7 +384,7 @@ Namespace Global.System.Data.OleDb
                 End If
             End If
             For i As Integer = 2 To t.Count - 1
-                If t(i).Kind = Nothing AndAlso (t(i).K = "S"c OrElse t(i).K = "P"c OrElse t(i).K = "N"c) AndAlso
+                If t(i).Kind = Nothing AndAlso (t(i).K = "S"c OrElse t(i).K = "P"c OrElse t(i).K = "N"c OrElse Is_(t(i), "NULL")) AndAlso
                    Array.IndexOf({"=", "<>", "<", ">", "<=", ">=", "!="}, t(i - 1).T) >= 0 Then t(i).Kind = colKind(t(i - 2))
             Next
             ' Literals written into typed columns: dates, booleans and binaries in the stored form
@@ -420,6 +420,13 @@ Namespace Global.System.Data.OleDb
                 cmd.Parameters.Add(New SqliteParameter(x.T, ToStore(ps(np).Value, k)))
                 np += 1
             Next
+            ' Jet's Yes/No is never NULL: a NULL written to one (INSERT, UPDATE … SET) is stored as False
+            If Is_(first, "INSERT", "UPDATE") Then
+                For Each x As Tok In t
+                    If Is_(x, "WHERE") Then Exit For
+                    If x.Kind = "B"c AndAlso (x.K = "P"c OrElse x.K = "S"c OrElse Is_(x, "NULL")) Then x.T = "IFNULL(" & x.T & ",0)"
+                Next
+            End If
             Dim sb As New StringBuilder
             For Each x As Tok In all : sb.Append(x.T) : Next
             cmd.CommandText = sb.ToString
