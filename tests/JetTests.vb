@@ -29,4 +29,17 @@ Public Class JetTests
                     Assert.Equal(4, ReportTests.Open("工资发放表").C1FlexGrid1.Rows.Count)
                 End Sub)
     End Sub
+
+    ' 导入 (INSERT … SELECT ?,…): the imported dates are stored as dates, as the record window stores them.
+    <Fact>
+    Public Sub ImportedDatesAreStoredAsDates()
+        Gui.Run(Sub()
+                    Dim File As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName() & ".xls")
+                    Gui.OnFile(File)
+                    PersonnelToolsTests.TwoPeople().导出.PerformClick()
+                    Assert.True(Gui.Login())
+                    PersonnelToolsTests.Import(PersonnelTests.Open("人事档案"), File)
+                    Assert.Equal(2L, CLng(Gui.Sql("SELECT COUNT(*) FROM 人事档案 WHERE 出生年月=#1990-05-01#")))
+                End Sub)
+    End Sub
 End Class

@@ -76,7 +76,7 @@ Public Class PersonnelToolsTests
                 End Sub)
     End Sub
     ' Imports the sheet File into 人事档案 through 导入 → Frm导入 (打开... and 确定).
-    Private Shared Sub Import(ByVal L As Frm人事报表, ByVal File As String)
+    Friend Shared Sub Import(ByVal L As Frm人事报表, ByVal File As String)
         Gui.OnShow(Of Frm导入)(Sub(f)
                                    Gui.OnFile(File)
                                    f.BtnOpen.PerformClick()

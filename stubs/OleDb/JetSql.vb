@@ -350,17 +350,21 @@ Namespace Global.System.Data.OleDb
             End If
             ' INSERT INTO t SELECT a AS x, b …  ->  INSERT INTO t (x, b) SELECT …  (Jet matches columns by name)
             If Is_(first, "INSERT") AndAlso t.Count > 3 AndAlso Is_(t(1), "INTO") AndAlso Is_(t(3), "SELECT") Then
-                Dim names As New List(Of String), depth As Integer = 0, last As Tok = Nothing
+                Dim names As New List(Of String), depth As Integer = 0, last As Tok = Nothing, item As New List(Of Tok)
                 For j As Integer = 4 To t.Count
                     Dim x As Tok = If(j < t.Count, t(j), Nothing)
                     If x IsNot Nothing AndAlso x.T = "(" Then depth += 1
                     If x IsNot Nothing AndAlso x.T = ")" Then depth -= 1
                     If x Is Nothing OrElse (depth = 0 AndAlso (x.T = "," OrElse Is_(x, "FROM"))) Then
-                        If last IsNot Nothing Then names.Add("""" & Name(last).Replace("""", """""") & """")
-                        last = Nothing
+                        If last IsNot Nothing Then
+                            names.Add("""" & Name(last).Replace("""", """""") & """")
+                            For Each y As Tok In item : y.Kind = colKind(last) : Next   ' its values go to that column
+                        End If
+                        last = Nothing : item.Clear()
                         If x Is Nothing OrElse Is_(x, "FROM") Then Exit For
-                    ElseIf depth = 0 AndAlso (x.K = "W"c OrElse x.K = "Q"c) AndAlso Not Is_(x, "AS", "DISTINCT", "NULL") Then
-                        last = x
+                    ElseIf depth = 0 Then
+                        item.Add(x)
+                        If (x.K = "W"c OrElse x.K = "Q"c) AndAlso Not Is_(x, "AS", "DISTINCT", "NULL") Then last = x
                     End If
                 Next
                 t(2).T &= " (" & String.Join(",", names) & ")"
