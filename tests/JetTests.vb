@@ -42,4 +42,27 @@ Public Class JetTests
                     Assert.Equal(2L, CLng(Gui.Sql("SELECT COUNT(*) FROM 人事档案 WHERE 出生年月=#1990-05-01#")))
                 End Sub)
     End Sub
+
+    ' 人事提醒: formulas with Jet's date functions are accepted and count the matching people.
+    <Fact>
+    Public Sub RemindersWithJetDateFunctions()
+        Gui.Run(Sub()
+                    Assert.True(Gui.Login())
+                    Gui.Sql("INSERT INTO 人事档案(职员代码,出生年月,合同到期日) VALUES ('001',?,?),('002',?,?)", Date.Today.AddYears(-30), Date.Today.AddDays(20), Date.Today.AddMonths(-6).AddYears(-50), Date.Today.AddDays(40))
+                    Dim Counts As New List(Of String)
+                    Gui.OnShow(Of fentalix.Frm人事提醒)(Sub(r) r.BeginInvoke(Sub()
+                                                                               For Each p As String In {"Month(出生年月)=Month(Date())", "Year(出生年月)<1980", "合同到期日<=DateAdd('d',30,Date())", "DateDiff('yyyy',出生年月,Now())>40 And 职员代码 & 'x'='002x'"}
+                                                                                   Gui.OnShow(Of fentalix.Frm人事提醒_子项)(Sub(s)
+                                                                                                                            s.ItemName.Text = p : s.ItemFormual.Text = p
+                                                                                                                            s.BtnOK.PerformClick()
+                                                                                                                        End Sub)
+                                                                                   r.BtnAdd.PerformClick()
+                                                                                   Counts.Add(r.TreeView1.Nodes(0).Nodes(p).Text)
+                                                                               Next
+                                                                               r.Close()
+                                                                           End Sub))
+                    Gui.Click(fentalix.My.MyProject.Forms.FrmMain.人事提醒)
+                    Assert.Equal({"Month(出生年月)=Month(Date()) 1 人", "Year(出生年月)<1980 1 人", "合同到期日<=DateAdd('d',30,Date()) 1 人", "DateDiff('yyyy',出生年月,Now())>40 And 职员代码 & 'x'='002x' 1 人"}, Counts)
+                End Sub)
+    End Sub
 End Class

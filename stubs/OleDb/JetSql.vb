@@ -1,5 +1,6 @@
 ' Part of the System.Data.OleDb stand-in (Jet 4.0 on SQLite): rewrites Jet SQL for SQLite, binds the "?"
 ' parameters, and turns stored values into the types Jet gives (Boolean, Int32, Double, DateTime, String, Byte()).
+' Jet's date functions (Date, Now, Year, Month, Day, DateAdd, DateDiff) are given to SQLite as SqliteFunction classes.
 ' Types are decided from the declared column type. Dates are stored as 'yyyy-MM-dd HH:mm:ss' text, booleans as -1/0.
 Imports System.Collections.Generic
 Imports System.Globalization
@@ -300,6 +301,7 @@ Namespace Global.System.Data.OleDb
                 Dim x As Tok = t(i), prev As Tok = If(i > 0, t(i - 1), Nothing), nxt As Tok = If(i + 1 < t.Count, t(i + 1), Nothing)
                 If Is_(x, "TRUE") Then x.T = "-1" : x.K = "N"c
                 If Is_(x, "FALSE") Then x.T = "0" : x.K = "N"c
+                If x.T = "&" Then x.T = "||"
                 ' DELETE * FROM
                 If x.T = "*" AndAlso Is_(prev, "DELETE") Then x.T = ""
                 ' SELECT TOP n  ->  ... LIMIT n at the end of that SELECT
@@ -436,5 +438,39 @@ Namespace Global.System.Data.OleDb
             cmd.CommandText = sb.ToString
             Return cmd
         End Function
+
+        ''' <summary>Jet's date functions on stored dates (Null for a Null argument); dates come back in the stored form.</summary>
+        Friend Function DateFunction(ByVal name As String, ByVal a() As Object) As Object
+            Dim d(a.Length - 1) As Object
+            For i As Integer = 0 To a.Length - 1
+                If TypeOf a(i) Is DBNull Then Return DBNull.Value
+                d(i) = ToKind(a(i), "T"c)
+            Next
+            Select Case name
+                Case "Date" : Return Today.ToString(DateFmt, CultureInfo.InvariantCulture)
+                Case "Now" : Return Now.ToString(DateFmt, CultureInfo.InvariantCulture)
+                Case "Year" : Return CDate(d(0)).Year
+                Case "Month" : Return CDate(d(0)).Month
+                Case "Day" : Return CDate(d(0)).Day
+                Case "DateAdd" : Return DateAdd(CStr(a(0)), CDbl(a(1)), CDate(d(2))).ToString(DateFmt, CultureInfo.InvariantCulture)
+            End Select
+            Return DateDiff(CStr(a(0)), CDate(d(1)), CDate(d(2)))
+        End Function
     End Module
+
+    ''' <summary>A Jet function named by its SqliteFunction attribute: Mono.Data.Sqlite finds and registers every such class
+    ''' (Date() takes the place of SQLite's date() without arguments).</summary>
+    Friend MustInherit Class JetFunction
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(ByVal args() As Object) As Object
+            Return JetSql.DateFunction(CType(Me.GetType.GetCustomAttributes(GetType(SqliteFunctionAttribute), False)(0), SqliteFunctionAttribute).Name, args)
+        End Function
+    End Class
+    <SqliteFunction(Name:="Date", Arguments:=0, FuncType:=FunctionType.Scalar)> Friend Class JetDate : Inherits JetFunction : End Class
+    <SqliteFunction(Name:="Now", Arguments:=0, FuncType:=FunctionType.Scalar)> Friend Class JetNow : Inherits JetFunction : End Class
+    <SqliteFunction(Name:="Year", Arguments:=1, FuncType:=FunctionType.Scalar)> Friend Class JetYear : Inherits JetFunction : End Class
+    <SqliteFunction(Name:="Month", Arguments:=1, FuncType:=FunctionType.Scalar)> Friend Class JetMonth : Inherits JetFunction : End Class
+    <SqliteFunction(Name:="Day", Arguments:=1, FuncType:=FunctionType.Scalar)> Friend Class JetDay : Inherits JetFunction : End Class
+    <SqliteFunction(Name:="DateAdd", Arguments:=3, FuncType:=FunctionType.Scalar)> Friend Class JetDateAdd : Inherits JetFunction : End Class
+    <SqliteFunction(Name:="DateDiff", Arguments:=3, FuncType:=FunctionType.Scalar)> Friend Class JetDateDiff : Inherits JetFunction : End Class
 End Namespace
