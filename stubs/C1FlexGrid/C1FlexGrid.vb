@@ -173,12 +173,14 @@ Namespace C1.Win.C1FlexGrid
             End Get
         End Property
         ' A DataTable or DataView; the grid follows its later changes. Grid row r = data row r - Rows.Fixed.
+        ' The source the grid already shows, given again, keeps the columns and refreshes the rows.
         Public Property DataSource As Object
             Get
                 Return bsrc
             End Get
             Set(v As Object)
                 EndEdit(False)
+                Dim same = v IsNot Nothing AndAlso v Is bsrc AndAlso (bview Is Nothing OrElse bview.Table Is btable)
                 If bview IsNot Nothing Then RemoveHandler bview.ListChanged, AddressOf ViewChanged
                 If btable IsNot Nothing AndAlso bview Is Nothing Then
                     RemoveHandler btable.RowChanged, AddressOf TableChanged
@@ -199,7 +201,7 @@ Namespace C1.Win.C1FlexGrid
                 If Rows.L.Count > Rows.Fixed Then Rows.L.RemoveRange(Rows.Fixed, Rows.L.Count - Rows.Fixed)
                 For Each r In Rows.L : r.drow = Nothing : Next
                 If btable IsNot Nothing Then
-                    MakeCols()
+                    If Not same Then MakeCols()
                     Resync()
                 Else
                     Restructure(old)
