@@ -163,6 +163,27 @@ Public Class PersonnelToolsTests
                 End Sub)
     End Sub
 
+    ' G1: after 列属性 moves 性别 up and hides 工资等级, each column shows its own field's values.
+    <Fact>
+    Public Sub G1_ColumnsShowTheirOwnFieldAfterAMove()
+        Gui.Run(Sub()
+                    Assert.True(Gui.Login())
+                    Gui.Sql("INSERT INTO 人事档案(职员代码,职员姓名,工资等级,性别) VALUES ('001','张三','一级','男')")
+                    Dim L = PersonnelTests.Open("人事档案")
+                    Gui.OnShow(Of Frm列属性)(Sub(f)
+                                                 f.C1FlexGrid1.Row = f.C1FlexGrid1.FindRow("性别", 1, 1, True, True, True)
+                                                 f.BtnUp.PerformClick()
+                                                 f.C1FlexGrid1(f.C1FlexGrid1.FindRow("工资等级", 1, 1, True, True, True), 0) = False
+                                                 f.BtnOK.PerformClick()
+                                             End Sub)
+                    L.列属性.PerformClick()
+                    Dim g = L.C1FlexGrid1
+                    Assert.Equal("男", g(1, g.Cols.IndexOf("性别")))
+                    Assert.Equal("一级", g(1, g.Cols.IndexOf("工资等级")))
+                    Assert.False(g.Cols("工资等级").Visible)
+                End Sub)
+    End Sub
+
     ' G2/G4: 冻结列 takes the count typed in its box; 刷新 shows a row written meanwhile.
     <Fact>
     Public Sub G2_G4_FreezeColumnsAndRefresh()

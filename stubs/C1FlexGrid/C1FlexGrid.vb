@@ -172,6 +172,11 @@ Namespace C1.Win.C1FlexGrid
                 Return btable IsNot Nothing OrElse bview IsNot Nothing
             End Get
         End Property
+        Friend ReadOnly Property BoundTable As DataTable
+            Get
+                Return btable
+            End Get
+        End Property
         ' A DataTable or DataView; the grid follows its later changes. Grid row r = data row r - Rows.Fixed.
         ' The source the grid already shows, given again, keeps the columns and refreshes the rows.
         Public Property DataSource As Object

@@ -179,12 +179,14 @@ Namespace C1.Win.C1FlexGrid
         Friend Sub New(grid As C1FlexGrid)
             g = grid
         End Sub
+        ' A bound column named after another field of the data source shows that field.
         Public Property Name As String
             Get
                 Return _name
             End Get
             Set(v As String)
                 _name = If(v, "")
+                If field IsNot Nothing AndAlso g.BoundTable IsNot Nothing AndAlso g.BoundTable.Columns.Contains(_name) Then field = _name
             End Set
         End Property
         ' The text of header cell (0, c).
