@@ -131,6 +131,30 @@ Public Class PersonnelTests
                 End Sub)
     End Sub
 
+    ' P2: characters typed on the record's 职员代码 cell, as the keyboard sends them, start its edit and go in.
+    <Fact>
+    Public Sub P2_TypingOnACellEditsIt()
+        Gui.Run(Sub()
+                    Assert.True(Gui.Login())
+                    Dim Got As String = Nothing
+                    Gui.OnShow(Of Frm个人信息)(Sub(f) Later(f, Sub()
+                                                               Dim g = f.C1FlexGrid1, Proc = GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                                               Dim Ed = Function() CType(If(g.Controls.OfType(Of TextBox).FirstOrDefault(Function(t) t.Visible), g), Control)
+                                                               g.Focus() : g.Row = 0 : g.Col = 1
+                                                               Gui.Click(g)
+                                                               For Each ch In "E001"
+                                                                   Dim m As Message = Message.Create(Ed().Handle, &H102, New IntPtr(AscW(ch)), IntPtr.Zero)
+                                                                   If Not Ed().PreProcessMessage(m) Then Proc.Invoke(Ed(), New Object() {m})
+                                                               Next
+                                                               StandInJobTests.Press(Ed(), Keys.Enter)
+                                                               Got = GetCell(f, "职员代码")
+                                                               f.Close()
+                                                           End Sub))
+                    Open("人事档案").新增.PerformClick()
+                    Assert.Equal("E001", Got)
+                End Sub)
+    End Sub
+
     ' P3/P5: editing a field, a work-history row, a relation and the photo; the formula cell follows an edit.
     <Fact>
     Public Sub P3_EditEmployeeWithHistoryRelationsPhotoAndFormula()

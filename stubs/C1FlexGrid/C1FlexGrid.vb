@@ -916,6 +916,10 @@ Namespace C1.Win.C1FlexGrid
             End If
             e.Handled = True
         End Sub
+        ' A character typed on an editable cell is the grid's (OnKeyPress starts the edit), not a form's mnemonic.
+        Protected Overrides Function IsInputChar(ch As Char) As Boolean
+            Return CanEdit(_row, _col) OrElse MyBase.IsInputChar(ch)
+        End Function
         Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
             MyBase.OnKeyPress(e)
             If Not e.Handled AndAlso edCtl Is Nothing AndAlso (e.KeyChar = " "c OrElse Not Char.IsControl(e.KeyChar)) Then
