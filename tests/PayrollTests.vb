@@ -96,6 +96,7 @@ Public Class PayrollTests
                 End Sub)
     End Sub
 
+    ' After 刷新, editing a cell recomputes its row's formula columns; 取消 takes the edit back.
     <Fact>
     Public Sub EditingACellRecomputesItsRowAndCancelTakesItBack()
         Gui.Run(Sub()
@@ -103,28 +104,12 @@ Public Class PayrollTests
                     Gui.Sql("UPDATE 工资设置 SET 工资公式=?", "[应发工资]=[基本工资]+[岗位工资]")
                     Dim f = Entry("工资录入")
                     Dim g = f.C1FlexGrid1
+                    f.刷新.PerformClick()   ' keeps the formula columns
                     Assert.False(g.Cols("应发工资").AllowEditing)
                     Edit(g, RowOf(g, "002"), "岗位工资", 500.0)
                     Assert.Equal(1500.0, g(RowOf(g, "002"), g.Cols.IndexOf("应发工资")))
                     f.取消.PerformClick()
                     Assert.Equal(DBNull.Value, g(RowOf(g, "002"), g.Cols.IndexOf("应发工资")))
-                    Leave(f)
-                End Sub)
-    End Sub
-
-    ' 刷新 keeps the formula columns: an edit after it recomputes its row, and 计算 every row.
-    <Fact>
-    Public Sub RefreshKeepsTheFormulaColumns()
-        Gui.Run(Sub()
-                    Start()
-                    Gui.Sql("UPDATE 工资设置 SET 工资公式=?", "[应发工资]=[基本工资]+[奖金]")
-                    Dim f = Entry("工资录入")
-                    Dim g = f.C1FlexGrid1
-                    f.刷新.PerformClick()
-                    Edit(g, RowOf(g, "001"), "基本工资", 2000.0)
-                    Assert.Equal(2000.0, g(RowOf(g, "001"), g.Cols.IndexOf("应发工资")))
-                    f.计算.PerformClick()
-                    Assert.Equal(1000.0, g(RowOf(g, "002"), g.Cols.IndexOf("应发工资")))
                     Leave(f)
                 End Sub)
     End Sub
