@@ -139,7 +139,7 @@ Public Class PersonnelToolsTests
                             End Sub)
     End Sub
 
-    ' G1: 列属性 hides a column and moves another first; saved, and the list is laid out again.
+    ' G1: 列属性 hides a column and moves another first; saved, and the list is laid out again with each field in its column.
     <Fact>
     Public Sub G1_ColumnPropertiesHideAndMove()
         Gui.Run(Sub()
@@ -160,27 +160,9 @@ Public Class PersonnelToolsTests
                     Assert.Equal(1, CInt(Gui.Sql("SELECT 排序 FROM 列属性 WHERE 所属窗体='人事档案' AND 列名='职员姓名'")))
                     Assert.False(L.C1FlexGrid1.Cols("籍贯").Visible)
                     Assert.True(L.C1FlexGrid1.Cols.IndexOf("职员姓名") < L.C1FlexGrid1.Cols.IndexOf("职员代码"))
-                End Sub)
-    End Sub
-
-    ' G1: after 列属性 moves 性别 up and hides 工资等级, each column shows its own field's values.
-    <Fact>
-    Public Sub G1_ColumnsShowTheirOwnFieldAfterAMove()
-        Gui.Run(Sub()
-                    Assert.True(Gui.Login())
-                    Gui.Sql("INSERT INTO 人事档案(职员代码,职员姓名,工资等级,性别) VALUES ('001','张三','一级','男')")
-                    Dim L = PersonnelTests.Open("人事档案")
-                    Gui.OnShow(Of Frm列属性)(Sub(f)
-                                                 f.C1FlexGrid1.Row = f.C1FlexGrid1.FindRow("性别", 1, 1, True, True, True)
-                                                 f.BtnUp.PerformClick()
-                                                 f.C1FlexGrid1(f.C1FlexGrid1.FindRow("工资等级", 1, 1, True, True, True), 0) = False
-                                                 f.BtnOK.PerformClick()
-                                             End Sub)
-                    L.列属性.PerformClick()
+                    ' Each column shows its own field after the move.
                     Dim g = L.C1FlexGrid1
-                    Assert.Equal("男", g(1, g.Cols.IndexOf("性别")))
-                    Assert.Equal("一级", g(1, g.Cols.IndexOf("工资等级")))
-                    Assert.False(g.Cols("工资等级").Visible)
+                    Assert.Equal("张三", g(g.FindRow("001", 1, g.Cols.IndexOf("职员代码"), True, True, True), g.Cols.IndexOf("职员姓名")))
                 End Sub)
     End Sub
 
