@@ -29,6 +29,7 @@ Namespace Global.System.Data.OleDb
         Public Property ConnectionString As String = ""
         Friend Sq As SqliteConnection
         Friend Schema As Dictionary(Of String, Dictionary(Of String, String))
+        Friend Pending As OleDbTransaction
 
         Public Sub New()
         End Sub
@@ -66,8 +67,16 @@ Namespace Global.System.Data.OleDb
 
         Public Sub Close()
             If Sq Is Nothing Then Exit Sub
-            Sq.Close() : Sq.Dispose() : Sq = Nothing : Schema = Nothing
+            Sq.Close() : Sq.Dispose() : Sq = Nothing : Schema = Nothing : Pending = Nothing
         End Sub
+
+        ''' <summary>One local transaction at a time; while it is pending every command on the connection must carry it.</summary>
+        Public Function BeginTransaction() As OleDbTransaction
+            If Sq Is Nothing Then Throw New InvalidOperationException("连接未打开。")
+            If Pending IsNot Nothing Then Throw New InvalidOperationException("不支持并行事务。")
+            Pending = New OleDbTransaction(Me)
+            Return Pending
+        End Function
 
         Public Sub Dispose() Implements IDisposable.Dispose
             Close()
@@ -122,6 +131,48 @@ Namespace Global.System.Data.OleDb
         End Function
     End Class
 
+    Public Class OleDbTransaction
+        Implements IDisposable
+        Private Con As OleDbConnection
+
+        Friend Sub New(ByVal connection As OleDbConnection)
+            Con = connection
+            Run("BEGIN")
+        End Sub
+
+        ''' <summary>Nothing once the transaction is committed or rolled back.</summary>
+        Public ReadOnly Property Connection As OleDbConnection
+            Get
+                Return Con
+            End Get
+        End Property
+
+        Public Sub Commit()
+            Finish("COMMIT")
+        End Sub
+        Public Sub Rollback()
+            If Con IsNot Nothing Then Con.Schema = Nothing
+            Finish("ROLLBACK")
+        End Sub
+
+        Private Sub Finish(ByVal sql As String)
+            If Con Is Nothing OrElse Con.Pending IsNot Me Then Throw New InvalidOperationException("该事务已完成，无法再使用。")
+            Run(sql)
+            Con.Pending = Nothing : Con = Nothing
+        End Sub
+
+        Private Sub Run(ByVal sql As String)
+            Using c As SqliteCommand = Con.Sq.CreateCommand()
+                c.CommandText = sql
+                c.ExecuteNonQuery()
+            End Using
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            If Con IsNot Nothing AndAlso Con.Pending Is Me Then Rollback()
+        End Sub
+    End Class
+
     Public Class OleDbParameter
         Public Property ParameterName As String = ""
         Public Property OleDbType As OleDbType = OleDbType.VarWChar
@@ -159,6 +210,7 @@ Namespace Global.System.Data.OleDb
         Implements IDisposable
         Public Property CommandText As String = ""
         Public Property Connection As OleDbConnection
+        Public Property Transaction As OleDbTransaction
         Public ReadOnly Property Parameters As New OleDbParameterCollection
 
         Public Sub New()
@@ -169,9 +221,13 @@ Namespace Global.System.Data.OleDb
         Public Sub New(ByVal cmdText As String, ByVal connection As OleDbConnection)
             CommandText = cmdText : Me.Connection = connection
         End Sub
+        Public Sub New(ByVal cmdText As String, ByVal connection As OleDbConnection, ByVal transaction As OleDbTransaction)
+            CommandText = cmdText : Me.Connection = connection : Me.Transaction = transaction
+        End Sub
 
         Private Function Make() As SqliteCommand
             If Connection Is Nothing OrElse Connection.Sq Is Nothing Then Throw New InvalidOperationException("连接未打开。")
+            If Connection.Pending IsNot Nothing AndAlso Transaction IsNot Connection.Pending Then Throw New InvalidOperationException("连接处于挂起的本地事务中时，命令须带有该事务对象。")
             Return JetSql.Prepare(Connection, CommandText, Parameters)
         End Function
 
@@ -292,6 +348,11 @@ Namespace Global.System.Data.OleDb
         Public Sub Close()
             Shut = True
         End Sub
+        Public ReadOnly Property IsClosed As Boolean
+            Get
+                Return Shut
+            End Get
+        End Property
         Public Sub Dispose() Implements IDisposable.Dispose
             Close()
         End Sub

@@ -5,3 +5,4 @@ int ImmGetOpenStatus(void *himc) { return 0; }
 int ImmSetOpenStatus(void *himc, int open) { return 0; }
 int ImmGetConversionStatus(void *himc, int *conversion, int *sentence) { return 0; }
 int ImmSimulateHotKey(void *hwnd, int hotkey) { return 0; }
+int ImmReleaseContext(void *hwnd, void *himc) { return 1; }
