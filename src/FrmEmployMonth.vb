@@ -15,12 +15,14 @@ Public Class Frm月末结账
             End While
             Myreader.Close()
         Catch Myerror As Exception
+            If Myreader IsNot Nothing AndAlso Not Myreader.IsClosed Then Myreader.Close()
             MsgBox(Myerror.Message)
         End Try
 
     End Sub
 
     Private Sub BtnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOK.Click
+        Dim Tr As OleDbTransaction = Nothing
         Try
             Dim Mydate As Date
             Dim Myentry As String
@@ -77,10 +79,11 @@ Public Class Frm月末结账
                 Next
                 ' The month key is the number CDbl makes of "yyyy.MM", so October 2024 becomes
                 ' 2024.1 and January 2024 becomes 2024.01.
-                Cmd = New OleDbCommand("SELECT 人事档案ID FROM 工资表 WHERE 月份=" & CDbl(Format(Mydate.AddMonths(1), "yyyy.MM")).ToString, FrmLogin.SystemCon)
+                Tr = FrmLogin.SystemCon.BeginTransaction()
+                Cmd = New OleDbCommand("SELECT 人事档案ID FROM 工资表 WHERE 月份=" & CDbl(Format(Mydate.AddMonths(1), "yyyy.MM")).ToString, FrmLogin.SystemCon, Tr)
                 If Not IsNothing(Cmd.ExecuteScalar) Then
                     If MsgBox("系统检测到""" & CDbl(Format(Mydate.AddMonths(1), "yyyy.MM")).ToString & """月份已存在数据，复制本月数据至下期将覆盖下期原来数据，是否继续？", MsgBoxStyle.YesNo + MsgBoxStyle.Information) = MsgBoxResult.Yes Then
-                        Cmd = New OleDbCommand("DELETE * FROM 工资表 WHERE 月份=" & CDbl(Format(Mydate.AddMonths(1), "yyyy.MM")).ToString, FrmLogin.SystemCon)
+                        Cmd = New OleDbCommand("DELETE * FROM 工资表 WHERE 月份=" & CDbl(Format(Mydate.AddMonths(1), "yyyy.MM")).ToString, FrmLogin.SystemCon, Tr)
                         Cmd.ExecuteNonQuery()
                     End If
 
@@ -88,15 +91,15 @@ Public Class Frm月末结账
 
                 ' The period label "2024年10月" becomes the literal 2024.10, which compares equal to
                 ' the stored 2024.1.
-                Cmd = New OleDbCommand("SELECT 人事档案ID FROM 工资表 WHERE 月份=" & FrmMdi.当前期间.Text.Replace("年", ".").Replace("月", ""), FrmLogin.SystemCon)
+                Cmd = New OleDbCommand("SELECT 人事档案ID FROM 工资表 WHERE 月份=" & FrmMdi.当前期间.Text.Replace("年", ".").Replace("月", ""), FrmLogin.SystemCon, Tr)
 
                 Myreader = Cmd.ExecuteReader
                 While Myreader.Read
-                    Cmd = New OleDbCommand("SELECT ID FROM 工资表 WHERE 人事档案ID=" & Myreader("人事档案ID").ToString & " AND 月份=" & CDbl(Format(Mydate.AddMonths(1), "yyyy.MM")).ToString, FrmLogin.SystemCon)
+                    Cmd = New OleDbCommand("SELECT ID FROM 工资表 WHERE 人事档案ID=" & Myreader("人事档案ID").ToString & " AND 月份=" & CDbl(Format(Mydate.AddMonths(1), "yyyy.MM")).ToString, FrmLogin.SystemCon, Tr)
                     ' Employees who already have a row for next month are skipped, for example
                     ' when the user declined the overwrite.
                     If IsNothing(Cmd.ExecuteScalar) Then
-                        Cmd = New OleDbCommand("INSERT INTO 工资表 SELECT " & Myentry & "人事档案ID FROM 工资表 WHERE 人事档案ID=" & Myreader("人事档案ID").ToString & " AND 月份=" & FrmMdi.当前期间.Text.Replace("年", ".").Replace("月", ""), FrmLogin.SystemCon)
+                        Cmd = New OleDbCommand("INSERT INTO 工资表 SELECT " & Myentry & "人事档案ID FROM 工资表 WHERE 人事档案ID=" & Myreader("人事档案ID").ToString & " AND 月份=" & FrmMdi.当前期间.Text.Replace("年", ".").Replace("月", ""), FrmLogin.SystemCon, Tr)
                         Cmd.ExecuteNonQuery()
                     End If
 
@@ -104,10 +107,11 @@ Public Class Frm月末结账
                 Myreader.Close()
                 ' Every row with 月份 0 is stamped as next month. The insert above sets 月份 only if
                 ' it is among the checked items.
-                Cmd = New OleDbCommand("UPDATE 工资表 SET 月份=" & CDbl(Format(Mydate.AddMonths(1), "yyyy.MM")).ToString & " WHERE 月份=0", FrmLogin.SystemCon)
+                Cmd = New OleDbCommand("UPDATE 工资表 SET 月份=" & CDbl(Format(Mydate.AddMonths(1), "yyyy.MM")).ToString & " WHERE 月份=0", FrmLogin.SystemCon, Tr)
                 Cmd.ExecuteNonQuery()
-                Cmd = New OleDbCommand("UPDATE 账套设置 SET 当前期间='" & Format(Mydate.AddMonths(1), "yyyy年MM月").ToString & "'", FrmLogin.SystemCon)
+                Cmd = New OleDbCommand("UPDATE 账套设置 SET 当前期间='" & Format(Mydate.AddMonths(1), "yyyy年MM月").ToString & "'", FrmLogin.SystemCon, Tr)
                 Cmd.ExecuteNonQuery()
+                Tr.Commit()
                 FrmMdi.当前期间.Text = Format(Mydate.AddMonths(1), "yyyy年MM月").ToString
                 MsgBox("结账成功！", MsgBoxStyle.Information)
 
@@ -132,6 +136,8 @@ Public Class Frm月末结账
             Me.DialogResult = Windows.Forms.DialogResult.OK
 
         Catch Myerror As Exception
+            If Myreader IsNot Nothing AndAlso Not Myreader.IsClosed Then Myreader.Close()
+            If Tr IsNot Nothing AndAlso Tr.Connection IsNot Nothing Then Tr.Rollback()
             MsgBox(Myerror.Message)
         End Try
     End Sub
