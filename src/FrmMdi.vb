@@ -8,6 +8,7 @@ Public Class FrmMdi
     Private Declare Function ImmSetOpenStatus Lib "imm32.dll" (ByVal himc As IntPtr, ByVal b As Boolean) As Boolean
     Private Declare Function ImmGetConversionStatus Lib "imm32.dll" (ByVal himc As IntPtr, ByRef lpdw As Int32, ByRef lpdw2 As Int32) As Boolean
     Private Declare Function ImmSimulateHotKey Lib "imm32.dll" (ByVal hwnd As IntPtr, ByVal lngHotkey As Int32) As Int32
+    Private Declare Function ImmReleaseContext Lib "imm32.dll" (ByVal hwnd As IntPtr, ByVal himc As IntPtr) As Boolean
     Public Sub ChangeControlIme(ByVal h As IntPtr)
         Dim himc As IntPtr = ImmGetContext(h)
         ImmSetOpenStatus(himc, True)
@@ -23,6 +24,7 @@ Public Class FrmMdi
                 End If
             End If
         End If
+        ImmReleaseContext(h, himc)
     End Sub
     Dim Cmd As OleDb.OleDbCommand
     Dim Myreader As OleDb.OleDbDataReader
@@ -52,6 +54,7 @@ Public Class FrmMdi
             End If
         Catch ex As Exception
             ' After an error the close is not cancelled.
+            If Myreader IsNot Nothing AndAlso Not Myreader.IsClosed Then Myreader.Close()
             MsgBox(ex.Message)
         End Try
     End Sub
@@ -70,6 +73,7 @@ Public Class FrmMdi
             FrmMain.MdiParent = Me
             FrmMain.Show()
         Catch ex As Exception
+            If Myreader IsNot Nothing AndAlso Not Myreader.IsClosed Then Myreader.Close()
             MsgBox(ex.Message)
         End Try
     End Sub
