@@ -126,14 +126,16 @@ Public Class Frm排序
                 ' Rows.Fixed is 0, so index 0 is the first data row and cannot move up.
                 If I = 0 Then
                     Me.BtnUp.Enabled = False
-                ElseIf I = Me.C1FlexGrid1.Rows.Count - 1 Then
+                End If
+                If I = Me.C1FlexGrid1.Rows.Count - 1 Then
                     Me.BtnDown.Enabled = False
                 End If
             Else
                 I = Me.C1FlexGrid2.RowSel
                 If I = 0 Then
                     Me.BtnUp.Enabled = False
-                ElseIf I = Me.C1FlexGrid2.Rows.Count - 1 Then
+                End If
+                If I = Me.C1FlexGrid2.Rows.Count - 1 Then
                     Me.BtnDown.Enabled = False
                 End If
             End If
