@@ -83,8 +83,8 @@ Public Class Frm过滤
             For i As Short = 2 To 22
                 If (i - 2) / 4 = (i - 2) \ 4 Then
                     If BoxFilter.Controls(i).Text <> "" Then
-                        If i > 2 Then
-                            SQLresult += BoxFilter.Controls(i - 3).Text
+                        If SQLresult <> "" Then
+                            SQLresult += MapOperator(BoxFilter.Controls(i - 3).Text)
                         End If
 
                         cmb = BoxFilter.Controls(i - 2)
@@ -95,25 +95,24 @@ Public Class Frm过滤
                                 If Not IsDate(value) Then
                                     Throw New FormatException("请填入有效日期(年-月-日)！")
                                 End If
-                                SQLresult = SQLresult & BoxFilter.Controls(i - 2).Text & BoxFilter.Controls(i - 1).Text & "#" & value & "#"
+                                SQLresult = SQLresult & BoxFilter.Controls(i - 2).Text & MapOperator(BoxFilter.Controls(i - 1).Text) & "#" & value & "#"
                             ElseIf datatype = "System.Double" Or datatype = "System.Int32" Then
                                 If Not IsNumeric(value) Then
                                     Throw New FormatException("请填入数字！")
                                 End If
-                                SQLresult += BoxFilter.Controls(i - 2).Text & BoxFilter.Controls(i - 1).Text & CDbl(value).ToString(System.Globalization.CultureInfo.InvariantCulture)
+                                SQLresult += BoxFilter.Controls(i - 2).Text & MapOperator(BoxFilter.Controls(i - 1).Text) & CDbl(value).ToString(System.Globalization.CultureInfo.InvariantCulture)
                             Else
-                                SQLresult = SQLresult & BoxFilter.Controls(i - 2).Text & BoxFilter.Controls(i - 1).Text & "'" & value.Replace("'", "''") & "'"
+                                SQLresult = SQLresult & BoxFilter.Controls(i - 2).Text & MapOperator(BoxFilter.Controls(i - 1).Text) & "'" & value.Replace("'", "''") & "'"
                             End If
                         Else
-                            SQLresult = SQLresult & BoxFilter.Controls(i - 2).Text & BoxFilter.Controls(i - 1).Text & "'%" & value.Replace("'", "''") & "%'"
+                            SQLresult = SQLresult & BoxFilter.Controls(i - 2).Text & MapOperator(BoxFilter.Controls(i - 1).Text) & "'%" & value.Replace("'", "''") & "%'"
                         End If
 
 
                     End If
                 End If
             Next
-            SQLresult = SQLresult.Replace("包含", " like ").Replace("且", " and ").Replace("或", " or ").Replace("不等于", " <> ").Replace("大于等于", " >= ").Replace("小于等于", " <= ").Replace("等于", " = ").Replace("大于", " > ").Replace("小于", " < ")
-            If SQLresult.IndexOfAny("and") = 1 Then
+            If SQLresult.StartsWith(" and ") Then
                 SQLresult = SQLresult.Remove(0, 4)
             End If
             Me.DialogResult = Windows.Forms.DialogResult.OK
@@ -122,13 +121,17 @@ Public Class Frm过滤
         End Try
     End Sub
 
+    Private Function MapOperator(ByVal word As String) As String
+        Return word.Replace("包含", " like ").Replace("且", " and ").Replace("或", " or ").Replace("不等于", " <> ").Replace("大于等于", " >= ").Replace("小于等于", " <= ").Replace("等于", " = ").Replace("大于", " > ").Replace("小于", " < ")
+    End Function
+
     Private Sub btnsave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnSave.Click
         Try
             Dim conditionText As String = ""
             For i As Short = 2 To 22
                 If (i - 2) / 4 = (i - 2) \ 4 Then
                     If BoxFilter.Controls(i).Text <> "" Then
-                        If i > 2 Then
+                        If conditionText <> "" Then
                             conditionText += BoxFilter.Controls(i - 3).Text & vbTab
                         End If
                         conditionText += BoxFilter.Controls(i - 2).Text & vbTab & BoxFilter.Controls(i - 1).Text & vbTab & BoxFilter.Controls(i).Text & vbTab
@@ -222,7 +225,7 @@ Public Class Frm过滤
                     cmd.Parameters.AddWithValue("@方案名称", Planname.Text)
                     cmd.Parameters.AddWithValue("@所属窗体", Me.Text)
                     cmd.ExecuteNonQuery()
-                    Me.Planname.Items.RemoveAt(Planname.SelectedIndex)
+                    Me.Planname.Items.Remove(Planname.Text)
                     btnallclear_Click(sender, e)
                 End If
             End If
