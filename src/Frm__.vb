@@ -25,8 +25,11 @@ Public Class Frm图表
 
     Private Sub ComboBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
         Try
-            ' Series are rebuilt on every selection, so the series indices below start at 0.
+            ' Series, point labels and axis value labels are rebuilt on every selection, so the
+            ' series indices below start at 0.
             Me.C1Chart1.ChartGroups(0).ChartData.SeriesList.Clear()
+            Me.C1Chart1.ChartLabels.LabelsCollection.Clear()
+            Me.C1Chart1.ChartArea.AxisX.ValueLabels.Clear()
             ' The form caption picks the table layout and must be exactly "人员结构分析" or "年龄工龄分析"
             ' before the form loads. Any other caption leaves the chart empty, and the caption is
             ' also the default export file name.
