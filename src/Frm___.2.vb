@@ -17,6 +17,8 @@ Public Class Frm工资条
             Myreader.Close()
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            If Myreader IsNot Nothing AndAlso Not Myreader.IsClosed Then Myreader.Close()
         End Try
     End Sub
     Private Function Fontpreview(ByVal a As String) As Font
