@@ -10,6 +10,7 @@ Public Class Frm列属性
                 Select Case MsgBox("是否保存对数据的更改？", MsgBoxStyle.Critical + MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question)
                     Case MsgBoxResult.Yes
                         Save()
+                        If HasChange Then e.Cancel = True
                     Case MsgBoxResult.Cancel
                         ' Cancel keeps the dialog open; No closes it and discards the edits.
                         e.Cancel = True
@@ -39,6 +40,7 @@ Public Class Frm列属性
             Loop
             Myreader.Close()
         Catch ex As Exception
+            If Myreader IsNot Nothing Then Myreader.Close()
             MsgBox(ex.Message)
         End Try
     End Sub
@@ -73,7 +75,7 @@ Public Class Frm列属性
                     BtnDown.Enabled = False
                 Case 1
                     BtnUp.Enabled = False
-                    BtnDown.Enabled = True
+                    BtnDown.Enabled = C1FlexGrid1.Rows.Count > 2
 
                 Case C1FlexGrid1.Rows.Count - 1
                     BtnUp.Enabled = True
