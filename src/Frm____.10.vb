@@ -57,15 +57,15 @@ Partial Public Class Frm人事报表
                 For j As Integer = 1 To C1FlexGrid1.Rows.Count - 1
                     For i As Integer = 0 To C1FlexGrid1.Cols.Count - 1
                         ' And binds tighter than Or, so each match group requires an editable
-                        ' column. A cell is replaced only when 突出显示 is checked.
-                        If ((C1FlexGrid1.GetDataDisplay(j, i) = F_Text) And (NewFind.R精确匹配.Checked = True) And (NewFind.R突出显示.Checked = True) Or _
-                            ((Not C1FlexGrid1.GetDataDisplay(j, i).IndexOf(F_Text) = -1) And (NewFind.R精确匹配.Checked = False) And (NewFind.R突出显示.Checked = True))) And _
+                        ' column. A cell is styled only when 突出显示 is checked.
+                        If ((C1FlexGrid1.GetDataDisplay(j, i) = F_Text) And (NewFind.R精确匹配.Checked = True) Or _
+                            ((Not C1FlexGrid1.GetDataDisplay(j, i).IndexOf(F_Text) = -1) And (NewFind.R精确匹配.Checked = False))) And _
                                     (CType(C1FlexGrid1.Cols(i), C1.Win.C1FlexGrid.RowCol).AllowEditing = True) Or _
-                            ((C1FlexGrid1.GetDataDisplay(j, i) = NewFind.R查找内容.Text) And (NewFind.R精确匹配.Checked = True) And (NewFind.R突出显示.Checked = True) Or _
-                            ((Not C1FlexGrid1.GetDataDisplay(j, i).IndexOf(NewFind.R查找内容.Text) = -1) And (NewFind.R精确匹配.Checked = False) And (NewFind.R突出显示.Checked = True))) And _
+                            ((C1FlexGrid1.GetDataDisplay(j, i) = NewFind.R查找内容.Text) And (NewFind.R精确匹配.Checked = True) Or _
+                            ((Not C1FlexGrid1.GetDataDisplay(j, i).IndexOf(NewFind.R查找内容.Text) = -1) And (NewFind.R精确匹配.Checked = False))) And _
                                     (CType(C1FlexGrid1.Cols(i), C1.Win.C1FlexGrid.RowCol).AllowEditing = True) Then
                             C1FlexGrid1(j, i) = NewFind.R替换内容.Text
-                            C1FlexGrid1.SetCellStyle(j, i, NewStyle)
+                            If NewFind.R突出显示.Checked = True Then C1FlexGrid1.SetCellStyle(j, i, NewStyle)
                         End If
                     Next
                 Next
@@ -92,14 +92,15 @@ Partial Public Class Frm人事报表
             ' the next row.
             For j As Integer = FindRowIndex To C1FlexGrid1.Rows.Count - 1
                 For i As Integer = FindColIndex To C1FlexGrid1.Cols.Count - 1
-                    If ((C1FlexGrid1.GetDataDisplay(j, i) = F_Text) And (NewFind.R精确匹配.Checked = True) And (NewFind.R突出显示.Checked = True) Or _
-                        ((Not C1FlexGrid1.GetDataDisplay(j, i).IndexOf(F_Text) = -1) And (NewFind.R精确匹配.Checked = False) And (NewFind.R突出显示.Checked = True))) And _
+                    If ((C1FlexGrid1.GetDataDisplay(j, i) = F_Text) And (NewFind.R精确匹配.Checked = True) Or _
+                        ((Not C1FlexGrid1.GetDataDisplay(j, i).IndexOf(F_Text) = -1) And (NewFind.R精确匹配.Checked = False))) And _
                                      (CType(C1FlexGrid1.Cols(i), C1.Win.C1FlexGrid.RowCol).AllowEditing = True) Or _
-                            ((C1FlexGrid1.GetDataDisplay(j, i) = NewFind.R查找内容.Text) And (NewFind.R精确匹配.Checked = True) And (NewFind.R突出显示.Checked = True) Or _
-                            ((Not C1FlexGrid1.GetDataDisplay(j, i).IndexOf(NewFind.R查找内容.Text) = -1) And (NewFind.R精确匹配.Checked = False) And (NewFind.R突出显示.Checked = True))) And _
+                            ((C1FlexGrid1.GetDataDisplay(j, i) = NewFind.R查找内容.Text) And (NewFind.R精确匹配.Checked = True) Or _
+                            ((Not C1FlexGrid1.GetDataDisplay(j, i).IndexOf(NewFind.R查找内容.Text) = -1) And (NewFind.R精确匹配.Checked = False))) And _
                                     (CType(C1FlexGrid1.Cols(i), C1.Win.C1FlexGrid.RowCol).AllowEditing = True) Then
                         C1FlexGrid1(j, i) = NewFind.R替换内容.Text
-                        C1FlexGrid1.SetCellStyle(j, i, NewStyle)
+                        HasChange = True
+                        If NewFind.R突出显示.Checked = True Then C1FlexGrid1.SetCellStyle(j, i, NewStyle)
                         ' The next click starts at the column after this hit.
                         FindColIndex = i + 1
                         FindRowIndex = j
@@ -183,7 +184,7 @@ Partial Public Class Frm人事报表
                 If V.ToString = "" Then V = DBNull.Value
                 ' The column name comes from the caption and is built into the SQL text, because
                 ' OLE DB parameters can only carry values.
-                Me.Cmd = New OleDbCommand("UPDATE 人事档案 SET " & C1FlexGrid1.Cols(i).Caption & "=? WHERE ID=?", FrmLogin.SystemCon)
+                Me.Cmd = New OleDbCommand("UPDATE 人事档案 SET [" & C1FlexGrid1.Cols(i).Caption & "]=? WHERE ID=?", FrmLogin.SystemCon)
                 Cmd.Parameters.AddWithValue("@Value", V)
                 ' Grid row 0 is the header, so grid row r matches DataView row r - 1; both must
                 ' keep the same order.
@@ -191,8 +192,14 @@ Partial Public Class Frm人事报表
                 Cmd.ExecuteNonQuery()
             Next
         Catch ex As Exception
-            ' Reports the line, text and description held by the script control's error.
-            MsgBox("第" & AxScriptControl1.Error.Line.ToString & "行""" & AxScriptControl1.Error.Text & """错误！错误类型：" & AxScriptControl1.Error.Description)
+            ' Reports the line, text and description held by the script control's error, or the
+            ' exception message otherwise.
+            If AxScriptControl1.Error.Number <> 0 Then
+                MsgBox("第" & AxScriptControl1.Error.Line.ToString & "行""" & AxScriptControl1.Error.Text & """错误！错误类型：" & AxScriptControl1.Error.Description)
+            Else
+                MsgBox(ex.Message)
+            End If
+            Throw
         End Try
     End Sub
 
@@ -203,12 +210,17 @@ Partial Public Class Frm人事报表
             Formula = CType(Cmd.ExecuteScalar, String)
             FrmMdi.ProgressBar1.Visible = True
             ' Int16 limits this loop to 32767 rows.
-            For r As Int16 = 1 To C1FlexGrid1.Rows.Count - 1
-                Cal(r)
-                ' Example: with 100 grid rows, the last row r = 99 gives 99, so the bar never
-                ' shows 100.
-                FrmMdi.ProgressBar1.Value = CInt(r / C1FlexGrid1.Rows.Count * 100)
-            Next
+            Try
+                For r As Int16 = 1 To C1FlexGrid1.Rows.Count - 1
+                    Cal(r)
+                    ' Example: with 100 grid rows, the last row r = 99 gives 99, so the bar never
+                    ' shows 100.
+                    FrmMdi.ProgressBar1.Value = CInt(r / C1FlexGrid1.Rows.Count * 100)
+                Next
+            Catch
+                FrmMdi.ProgressBar1.Visible = False
+                Exit Sub
+            End Try
             FrmMdi.ProgressBar1.Visible = False
             MsgBox("更新完成！")
         End If
