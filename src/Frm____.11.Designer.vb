@@ -111,7 +111,7 @@ Partial Class Frm培训管理
         '开始时间
         '
         Me.开始时间.CustomFormat = "yyyy-MM-dd HH:mm"
-        Me.开始时间.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.开始时间.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.开始时间.Location = New System.Drawing.Point(70, 89)
         Me.开始时间.Name = "开始时间"
         Me.开始时间.ShowUpDown = True
@@ -121,7 +121,7 @@ Partial Class Frm培训管理
         '结束时间
         '
         Me.结束时间.CustomFormat = "yyyy-MM-dd HH:mm"
-        Me.结束时间.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.结束时间.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.结束时间.Location = New System.Drawing.Point(208, 89)
         Me.结束时间.Name = "结束时间"
         Me.结束时间.ShowUpDown = True
