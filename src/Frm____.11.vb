@@ -14,6 +14,7 @@ Public Class Frm人事提醒
         Try
             Cmd = New OleDbCommand("SELECT 自动运行提醒 FROM 账套设置", FrmLogin.SystemCon)
             CheckBox1.Checked = Cmd.ExecuteScalar
+            RemoveHandler CheckBox1.CheckedChanged, AddressOf CheckBox1_CheckedChanged
             AddHandler CheckBox1.CheckedChanged, AddressOf CheckBox1_CheckedChanged
 
             TreeView1.Nodes.Clear()
@@ -94,6 +95,7 @@ Public Class Frm人事提醒
             End While
             Myreader.Close()
         Catch ex As Exception
+            If Myreader IsNot Nothing AndAlso Not Myreader.IsClosed Then Myreader.Close()
             MsgBox(ex.Message)
         End Try
     End Sub
@@ -117,6 +119,7 @@ Public Class Frm人事提醒
                 Myreader.Close()
             End If
         Catch ex As Exception
+            If Myreader IsNot Nothing AndAlso Not Myreader.IsClosed Then Myreader.Close()
             MsgBox(ex.Message)
         End Try
     End Sub
