@@ -14,7 +14,7 @@ Public Class Frm人员变动
 
   Private Sub BtnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAdd.Click
     Try
-      Dim Frm人员选择 As New Frm人员选择
+      Using Frm人员选择 As New Frm人员选择
       Frm人员选择.Multi = True
       If Frm人员选择.ShowDialog = Windows.Forms.DialogResult.OK Then
         ' Row 0 is the grid header, so data rows start at 1.
@@ -40,6 +40,7 @@ Public Class Frm人员变动
           End If
         Next
       End If
+      End Using
     Catch ex As Exception
       MsgBox(ex.Message)
     End Try
@@ -47,12 +48,13 @@ Public Class Frm人员变动
  
   Private Sub 经办人_ModalButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 经办人.ModalButtonClick
     Try
-      Dim Frm人员选择 As New Frm人员选择
+      Using Frm人员选择 As New Frm人员选择
       Frm人员选择.Multi = False
       If Frm人员选择.ShowDialog = Windows.Forms.DialogResult.OK Then
         Me.经办人.Text = Frm人员选择.C1FlexGrid1.Rows(Frm人员选择.C1FlexGrid1.RowSel).Item("职员姓名")
         Me.经办人ID = Frm人员选择.C1FlexGrid1.Rows(Frm人员选择.C1FlexGrid1.RowSel).Item("ID")
       End If
+      End Using
     Catch ex As Exception
       MsgBox(ex.Message)
     End Try
@@ -164,12 +166,14 @@ Public Class Frm人员变动
   End Sub
 
   Private Sub BtnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOK.Click
+    Dim Tr As OleDbTransaction = Nothing
     Try
+      Tr = FrmLogin.SystemCon.BeginTransaction()
       ' Every employee row gets its own record, and all records share the dialog's after values,
       ' handler, date and notes.
       If Me.ID = "" Then '新增状态
         For i As Int16 = 1 To Me.C1FlexGrid1.Rows.Count - 1
-          Cmd = New OleDbCommand("INSERT INTO 人员变动(人事档案ID,变动日期,变动前部门,变动后部门,变动前岗位,变动后岗位,变动前工资等级,变动后工资等级,经办人ID,变动说明) VALUES (?,?,?,?,?,?,?,?,?,?)", FrmLogin.SystemCon)
+          Cmd = New OleDbCommand("INSERT INTO 人员变动(人事档案ID,变动日期,变动前部门,变动后部门,变动前岗位,变动后岗位,变动前工资等级,变动后工资等级,经办人ID,变动说明) VALUES (?,?,?,?,?,?,?,?,?,?)", FrmLogin.SystemCon, Tr)
           Cmd.Parameters.AddWithValue("@人事档案ID", Me.C1FlexGrid1.Rows(i).Item("人事档案ID"))
           ' Only the date part is kept. The time of day is dropped.
           Cmd.Parameters.Add("@变动日期", OleDbType.Date).Value = Me.变动日期.Value.Date
@@ -185,7 +189,7 @@ Public Class Frm人员变动
         Next
       Else '修改状态
         ' The before values and 人事档案ID are left as first recorded.
-        Cmd = New OleDbCommand("UPDATE 人员变动 SET 变动日期=?,变动后部门=?,变动后岗位=?,变动后工资等级=?,经办人ID=?,变动说明=? WHERE ID=?", FrmLogin.SystemCon)
+        Cmd = New OleDbCommand("UPDATE 人员变动 SET 变动日期=?,变动后部门=?,变动后岗位=?,变动后工资等级=?,经办人ID=?,变动说明=? WHERE ID=?", FrmLogin.SystemCon, Tr)
         Cmd.Parameters.Add("@变动日期", OleDbType.Date).Value = Me.变动日期.Value.Date
         Cmd.Parameters.AddWithValue("@变动后部门", Convert.ToString(Me.变动后部门.Value))
         Cmd.Parameters.AddWithValue("@变动后岗位", Me.变动后岗位.Text)
@@ -196,32 +200,34 @@ Public Class Frm人员变动
         Cmd.ExecuteNonQuery()
       End If
 
-      ' This runs in both modes after the change records are written. Nothing here forms a
-      ' transaction, so a failure partway keeps the earlier writes and leaves the dialog open.
+      ' This runs in both modes after the change records are written. All writes share one
+      ' transaction, so a failure partway undoes the earlier writes and leaves the dialog open.
       For i As Int16 = 1 To Me.C1FlexGrid1.Rows.Count - 1
         '根据是否变动来修改档案
         If 部门变动.Checked Then
-          Cmd = New OleDbCommand("UPDATE 人事档案 SET 部门=? WHERE ID=?", FrmLogin.SystemCon)
+          Cmd = New OleDbCommand("UPDATE 人事档案 SET 部门=? WHERE ID=?", FrmLogin.SystemCon, Tr)
           Cmd.Parameters.AddWithValue("@部门", Convert.ToString(Me.变动后部门.Value))
           Cmd.Parameters.AddWithValue("@ID", Me.C1FlexGrid1.Rows(i).Item("人事档案ID"))
           Cmd.ExecuteNonQuery()
         End If
         If 岗位变动.Checked Then
-          Cmd = New OleDbCommand("UPDATE 人事档案 SET 岗位=? WHERE ID=?", FrmLogin.SystemCon)
+          Cmd = New OleDbCommand("UPDATE 人事档案 SET 岗位=? WHERE ID=?", FrmLogin.SystemCon, Tr)
           Cmd.Parameters.AddWithValue("@岗位", Me.变动后岗位.Text)
           Cmd.Parameters.AddWithValue("@ID", Me.C1FlexGrid1.Rows(i).Item("人事档案ID"))
           Cmd.ExecuteNonQuery()
         End If
         If 工资等级变动.Checked Then
-          Cmd = New OleDbCommand("UPDATE 人事档案 SET 工资等级=? WHERE ID=?", FrmLogin.SystemCon)
+          Cmd = New OleDbCommand("UPDATE 人事档案 SET 工资等级=? WHERE ID=?", FrmLogin.SystemCon, Tr)
           Cmd.Parameters.AddWithValue("@工资等级", Me.变动后工资等级.Text)
           Cmd.Parameters.AddWithValue("@ID", Me.C1FlexGrid1.Rows(i).Item("人事档案ID"))
           Cmd.ExecuteNonQuery()
         End If
       Next
+      Tr.Commit()
       ' The dialog closes as OK only when every write succeeded.
       Me.DialogResult = Windows.Forms.DialogResult.OK
     Catch ex As Exception
+      If Tr IsNot Nothing AndAlso Tr.Connection IsNot Nothing Then Tr.Rollback()
       MsgBox(ex.Message)
     End Try
   End Sub
