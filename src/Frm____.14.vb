@@ -54,6 +54,8 @@ Public Class Frm人员奖惩
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            If Myreader IsNot Nothing AndAlso Not Myreader.IsClosed Then Myreader.Close()
         End Try
     End Sub
 
