@@ -126,7 +126,7 @@ Public Class Frm人员选择
     Private Sub Sub_Tree(ByVal n As TreeNode)
         Try
             If n.SelectedImageIndex = 2 Then
-                Sub_TreeNode = Sub_TreeNode & "部门='" & n.Text & "' OR "
+                Sub_TreeNode = Sub_TreeNode & "部门='" & n.Text.Replace("'", "''") & "' OR "
             End If
             For Each x As TreeNode In n.Nodes
                 Sub_Tree(x)
@@ -145,7 +145,7 @@ Public Class Frm人员选择
             If ComboBox1.Text = "<全部类别人员>" Then
                 TypeQuery = "人员类别 LIKE '%'"
             Else
-                TypeQuery = "人员类别='" & ComboBox1.Text & "'"
+                TypeQuery = "人员类别='" & ComboBox1.Text.Replace("'", "''") & "'"
             End If
             Select Case True
                 Case IsNothing(TreeView1.SelectedNode)
@@ -165,7 +165,7 @@ Public Class Frm人员选择
                         PartsQuery = Sub_TreeNode.Substring(0, Len(Sub_TreeNode) - 4)
                     End If
                 Case TreeView1.SelectedNode.SelectedImageIndex = 2
-                    PartsQuery = "部门='" & TreeView1.SelectedNode.Text & "'"
+                    PartsQuery = "部门='" & TreeView1.SelectedNode.Text.Replace("'", "''") & "'"
                 Case Else
                     PartsQuery = "部门 LIKE '%'"
             End Select
@@ -179,7 +179,7 @@ Public Class Frm人员选择
                     Dim mydata As String = getPY(Me.C1FlexGrid1.Rows(i)("职员姓名"))
                     If Me.FindTextBox.Text.Length <= mydata.Length Then
                         If Me.FindTextBox.Text.ToUpper = mydata.Substring(0, Len(Me.FindTextBox.Text)) Then
-                            Parts = Parts & "职员姓名='" & Me.C1FlexGrid1.Rows(i)("职员姓名").ToString & "' OR "
+                            Parts = Parts & "职员姓名='" & Me.C1FlexGrid1.Rows(i)("职员姓名").ToString.Replace("'", "''") & "' OR "
                         End If
                     End If
                 Next
@@ -339,6 +339,10 @@ Public Class Frm人员选择
             Me.C1FlexGrid1.Cols(Me.C1FlexGrid1.Cols.Count - 1).Visible = False
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            If Me.Myreader IsNot Nothing AndAlso Not Me.Myreader.IsClosed Then
+                Me.Myreader.Close()
+            End If
         End Try
     End Sub
 
