@@ -24,8 +24,8 @@ Public Class Frm合同管理
                     Greader.Close()
                     C1FlexGrid1.Rows(C1FlexGrid1.Rows.Count - 1).Item("合同状态") = Myreader("合同状态")
                     C1FlexGrid1.Rows(C1FlexGrid1.Rows.Count - 1).Item("合同编号") = Myreader("合同编号")
-                    合同类型.Text = Myreader("合同类型")
-                    备注.Text = Myreader("备注")
+                    合同类型.Text = Myreader("合同类型").ToString
+                    备注.Text = Myreader("备注").ToString
                     ' A NULL date leaves the picker unchecked, so saving again keeps it NULL.
                     If Not IsDBNull(Myreader("签订日期")) Then
                         签订日期.Checked = True
@@ -59,6 +59,7 @@ Public Class Frm合同管理
                 日期_ValueChanged(sender, e)
             End If
         Catch ex As Exception
+            If Myreader IsNot Nothing AndAlso Not Myreader.IsClosed Then Myreader.Close()
             MsgBox(ex.Message)
         End Try
     End Sub
@@ -134,6 +135,7 @@ Public Class Frm合同管理
     End Sub
 
     Private Sub BtnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOK.Click
+        Dim Tran As OleDbTransaction = Nothing
         Try
             Dim str签订 As String
             Dim str生效 As String
@@ -152,9 +154,11 @@ Public Class Frm合同管理
 
             ' An empty ID means new contracts. One row is inserted per grid row, all sharing the
             ' type, dates and notes, with status 已签 whatever the grid shows.
+            Tran = FrmLogin.SystemCon.BeginTransaction()
             If ID = "" Then
                 For i As Int16 = 1 To C1FlexGrid1.Rows.Count - 1
                     Cmd = New OleDbCommand("INSERT INTO 合同管理(人事档案ID,合同编号,合同类型,签订日期,生效日期,终止日期,合同状态,备注) VALUES (?,?,?,?,?,?,'已签',?)", FrmLogin.SystemCon)
+                    Cmd.Transaction = Tran
                     Cmd.Parameters.AddWithValue("?", C1FlexGrid1.Rows(i).Item("人事档案ID").ToString)
                     Cmd.Parameters.AddWithValue("?", C1FlexGrid1.Rows(i).Item("合同编号").ToString)
                     Cmd.Parameters.AddWithValue("?", 合同类型.Text)
@@ -168,6 +172,7 @@ Public Class Frm合同管理
             Else
                 ' Editing covers a single contract, so only grid row 1 supplies the number.
                 Cmd = New OleDbCommand("UPDATE 合同管理 SET 签订日期=?,生效日期=?,终止日期=?,合同编号=?,合同类型=?,备注=? WHERE ID=?", FrmLogin.SystemCon)
+                Cmd.Transaction = Tran
                 Cmd.Parameters.AddWithValue("?", 日期参数(str签订))
                 Cmd.Parameters.AddWithValue("?", 日期参数(str生效))
                 Cmd.Parameters.AddWithValue("?", 日期参数(str终止))
@@ -183,6 +188,7 @@ Public Class Frm合同管理
             For i As Int16 = 1 To C1FlexGrid1.Rows.Count - 1
                 If 合同期限.Text <> "" Then
                     Cmd = New OleDbCommand("UPDATE 人事档案 SET 合同年限=? WHERE ID=?", FrmLogin.SystemCon)
+                    Cmd.Transaction = Tran
                     Cmd.Parameters.AddWithValue("?", 合同期限.Text)
                     Cmd.Parameters.AddWithValue("?", C1FlexGrid1.Rows(i).Item("人事档案ID").ToString)
                     Cmd.ExecuteNonQuery()
@@ -190,6 +196,7 @@ Public Class Frm合同管理
 
                 If 签订日期.Checked Then
                     Cmd = New OleDbCommand("UPDATE 人事档案 SET 合同签订日=? WHERE ID=?", FrmLogin.SystemCon)
+                    Cmd.Transaction = Tran
                     Cmd.Parameters.AddWithValue("?", 签订日期.Text)
                     Cmd.Parameters.AddWithValue("?", C1FlexGrid1.Rows(i).Item("人事档案ID").ToString)
                     Cmd.ExecuteNonQuery()
@@ -197,6 +204,7 @@ Public Class Frm合同管理
 
                 If 终止日期.Checked Then
                     Cmd = New OleDbCommand("UPDATE 人事档案 SET 合同到期日=? WHERE ID=?", FrmLogin.SystemCon)
+                    Cmd.Transaction = Tran
                     Cmd.Parameters.AddWithValue("?", 终止日期.Text)
                     Cmd.Parameters.AddWithValue("?", C1FlexGrid1.Rows(i).Item("人事档案ID").ToString)
                     Cmd.ExecuteNonQuery()
@@ -204,8 +212,10 @@ Public Class Frm合同管理
             Next
             ' This is reached only if every statement succeeded. On any error the message shows
             ' and the dialog stays open.
+            Tran.Commit()
             Me.DialogResult = Windows.Forms.DialogResult.OK
         Catch ex As Exception
+            If Tran IsNot Nothing Then Tran.Rollback()
             MsgBox(ex.Message)
         End Try
     End Sub
