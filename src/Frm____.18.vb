@@ -7,16 +7,16 @@ Public Class Frm培训管理
 
     Private Sub BtnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAdd.Click
         Try
-            ' The pale-yellow row is the cost total row. It is removed here so that new employees
-            ' are added above it, and it is rebuilt once the selection is confirmed.
-            If C1FlexGrid1.Rows(C1FlexGrid1.Rows.Count - 1).StyleNew.BackColor = Color.FromArgb(255, 255, 218) Then
-                C1FlexGrid1.Rows.Remove(C1FlexGrid1.Rows.Count - 1)
-            End If
-
             Dim frm As New Frm人员选择
             frm.Multi = True
 
             If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
+                ' The pale-yellow row is the cost total row. It is removed here so that new employees
+                ' are added above it, and it is rebuilt once the selection is confirmed.
+                If C1FlexGrid1.Rows(C1FlexGrid1.Rows.Count - 1).StyleNew.BackColor = Color.FromArgb(255, 255, 218) Then
+                    C1FlexGrid1.Rows.Remove(C1FlexGrid1.Rows.Count - 1)
+                End If
+
                 ' Row 0 is the header, so picked employees start at row 1. Only rows whose 选中 cell
                 ' is checked are copied.
                 For i As Short = 1 To frm.C1FlexGrid1.Rows.Count - 1
@@ -81,8 +81,8 @@ Public Class Frm培训管理
                     培训名称.Text = Myreader("培训名称")
                     培训内容.Text = Myreader("培训内容")
                     培训对象.Text = Myreader("培训对象")
-                    开始时间.Text = Myreader("开始时间")
-                    结束时间.Text = Myreader("结束时间")
+                    If IsDBNull(Myreader("开始时间")) Then 开始时间.Text = "" Else 开始时间.Value = Myreader("开始时间")
+                    If IsDBNull(Myreader("结束时间")) Then 结束时间.Text = "" Else 结束时间.Value = Myreader("结束时间")
                     培训单位.Text = Myreader("培训单位")
                     培训讲师.Text = Myreader("培训讲师")
                     培训地点.Text = Myreader("培训地点")
@@ -111,21 +111,26 @@ Public Class Frm培训管理
             End If
 
         Catch ex As Exception
+            If Myreader IsNot Nothing AndAlso Not Myreader.IsClosed Then Myreader.Close()
             MsgBox(ex.Message)
         End Try
     End Sub
 
     Private Sub BtnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOK.Click
+        Dim Trans As OleDbTransaction = Nothing
         Try
             If 培训名称.Text = "" Then MsgBox("培训名称不能为空！", MsgBoxStyle.Exclamation, Nothing) : Exit Sub
 
             If ID = "" Then
                 ' Each employee row gets its own INSERT repeating the session fields. Stopping at
                 ' Count-2 leaves out the total row.
+                Trans = FrmLogin.SystemCon.BeginTransaction()
                 For i As Short = 1 To C1FlexGrid1.Rows.Count - 2
                     Cmd = New OleDbCommand("INSERT INTO 培训管理(人事档案ID,成绩,培训结果,培训费用,备注,培训名称,培训内容,培训对象,开始时间,结束时间,培训单位,培训讲师,培训地点) VALUES ('" & C1FlexGrid1.Rows(i)("人事档案ID").ToString & "','" & CType(C1FlexGrid1.Rows(i)("成绩"), Double).ToString & "','" & C1FlexGrid1.Rows(i)("培训结果").ToString.Replace("'", "''") & "','" & CType(C1FlexGrid1.Rows(i)("培训费用"), Double).ToString & "','" & C1FlexGrid1.Rows(i)("备注").ToString.Replace("'", "''") & "','" & 培训名称.Text.Replace("'", "''") & "','" & 培训内容.Text.Replace("'", "''") & "','" & 培训对象.Text.Replace("'", "''") & "','" & 开始时间.Text & "','" & 结束时间.Text & "','" & 培训单位.Text.Replace("'", "''") & "','" & 培训讲师.Text.Replace("'", "''") & "','" & 培训地点.Text.Replace("'", "''") & "')", FrmLogin.SystemCon)
+                    Cmd.Transaction = Trans
                     Cmd.ExecuteNonQuery()
                 Next
+                Trans.Commit()
             Else
                 ' An empty date text turns "##" into Null, so the column is cleared instead of
                 ' getting an invalid date literal.
@@ -138,13 +143,16 @@ Public Class Frm培训管理
             Me.DialogResult = Windows.Forms.DialogResult.OK
 
         Catch ex As Exception
+            If Trans IsNot Nothing AndAlso Trans.Connection IsNot Nothing Then Trans.Rollback()
             MsgBox(ex.Message)
         End Try
     End Sub
 
     Private Sub BtnDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDel.Click
         Try
-            C1FlexGrid1.Rows.Remove(C1FlexGrid1.RowSel)
+            If C1FlexGrid1.Rows(C1FlexGrid1.RowSel).Style Is Nothing OrElse C1FlexGrid1.Rows(C1FlexGrid1.RowSel).Style.BackColor <> Color.FromArgb(255, 255, 218) Then
+                C1FlexGrid1.Rows.Remove(C1FlexGrid1.RowSel)
+            End If
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
