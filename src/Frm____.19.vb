@@ -61,6 +61,7 @@ Public Class Frm基础资料
                 下移.Enabled = False
             ElseIf sel = 1 Then
                 上移.Enabled = False
+                下移.Enabled = (sel < C1FlexGrid1.Rows.Count - 1)
             ElseIf sel = C1FlexGrid1.Rows.Count - 1 Then
                 下移.Enabled = False
             End If
@@ -137,6 +138,7 @@ Public Class Frm基础资料
         End Try
     End Sub
     Private Sub 保存_Click(ByVal sender As System.Object, ByVal e As C1.Win.C1Command.ClickEventArgs) Handles 保存.Click
+        Dim tran As OleDb.OleDbTransaction = Nothing
         Try
             If TreeView1.SelectedNode.ImageIndex = 1 Then
                 C1FlexGrid1.Focus()
@@ -144,10 +146,13 @@ Public Class Frm基础资料
                 ' inserted per grid row. If the grid has no rows, the category has no rows left,
                 ' so it disappears from the tree the next time it loads.
                 Cmd = New OleDb.OleDbCommand("DELETE * FROM 基础资料 WHERE 选项卡=?", FrmLogin.SystemCon)
+                tran = FrmLogin.SystemCon.BeginTransaction()
+                Cmd.Transaction = tran
                 Cmd.Parameters.AddWithValue("?", TreeView1.SelectedNode.Text)
                 Cmd.ExecuteNonQuery()
                 For i As Short = 1 To C1FlexGrid1.Rows.Count - 1
                     Cmd = New OleDb.OleDbCommand("INSERT INTO 基础资料(选项卡,项目值,排序) VALUES (?,?,?)", FrmLogin.SystemCon)
+                    Cmd.Transaction = tran
                     Cmd.Parameters.AddWithValue("?", TreeView1.SelectedNode.Text)
                     ' Convert.ToString turns an empty cell (Nothing) into "", so blank values are
                     ' stored as empty strings.
@@ -158,10 +163,12 @@ Public Class Frm基础资料
                     Cmd.Parameters.AddWithValue("?", i.ToString)
                     Cmd.ExecuteNonQuery()
                 Next
+                tran.Commit()
                 HasChange = False
                 MsgBox("保存成功！", MsgBoxStyle.Information)
             End If
         Catch ex As Exception
+            If tran IsNot Nothing AndAlso tran.Connection IsNot Nothing Then tran.Rollback()
             MsgBox(ex.Message)
         End Try
 
@@ -175,7 +182,7 @@ Public Class Frm基础资料
                 sfd.FileName = TreeView1.SelectedNode.Text
                 If sfd.ShowDialog = Windows.Forms.DialogResult.OK Then
                     Select Case sfd.FilterIndex
-                        Case 1
+                        Case 1, 3
                             Dim book As New C1.C1Excel.C1XLBook
                             Dim sheet As C1.C1Excel.XLSheet = book.Sheets(0)
                             sheet.Name = Text
