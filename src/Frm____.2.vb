@@ -120,17 +120,17 @@ Partial Public Class Frm个人信息
                         ' blanked in the grid only, not in the database. Example: 销售部 to 销售部 shows
                         ' two blanks, while 销售部 to 财务部 stays as read. This check reads the cells
                         ' just written, so it must stay after the assignments.
-                        If C1FlexGrid6.Rows(C1FlexGrid6.Rows.Count - 1)("变动前部门") = C1FlexGrid6.Rows(C1FlexGrid6.Rows.Count - 1)("变动后部门") Or C1FlexGrid6.Rows(C1FlexGrid6.Rows.Count - 1)("变动后部门") = "" Then
+                        If C1FlexGrid6.Rows(C1FlexGrid6.Rows.Count - 1)("变动前部门") & "" = C1FlexGrid6.Rows(C1FlexGrid6.Rows.Count - 1)("变动后部门") & "" Or C1FlexGrid6.Rows(C1FlexGrid6.Rows.Count - 1)("变动后部门") & "" = "" Then
                             C1FlexGrid6.Rows(C1FlexGrid6.Rows.Count - 1)("变动前部门") = ""
                             C1FlexGrid6.Rows(C1FlexGrid6.Rows.Count - 1)("变动后部门") = ""
                         End If
                         ' Same rule as for the department, applied to the post.
-                        If C1FlexGrid6.Rows(C1FlexGrid6.Rows.Count - 1)("变动前岗位") = C1FlexGrid6.Rows(C1FlexGrid6.Rows.Count - 1)("变动后岗位") Or C1FlexGrid6.Rows(C1FlexGrid6.Rows.Count - 1)("变动后岗位") = "" Then
+                        If C1FlexGrid6.Rows(C1FlexGrid6.Rows.Count - 1)("变动前岗位") & "" = C1FlexGrid6.Rows(C1FlexGrid6.Rows.Count - 1)("变动后岗位") & "" Or C1FlexGrid6.Rows(C1FlexGrid6.Rows.Count - 1)("变动后岗位") & "" = "" Then
                             C1FlexGrid6.Rows(C1FlexGrid6.Rows.Count - 1)("变动前岗位") = ""
                             C1FlexGrid6.Rows(C1FlexGrid6.Rows.Count - 1)("变动后岗位") = ""
                         End If
                         ' Same rule as for the department, applied to the wage grade.
-                        If C1FlexGrid6.Rows(C1FlexGrid6.Rows.Count - 1)("变动前工资等级") = C1FlexGrid6.Rows(C1FlexGrid6.Rows.Count - 1)("变动后工资等级") Or C1FlexGrid6.Rows(C1FlexGrid6.Rows.Count - 1)("变动后工资等级") = "" Then
+                        If C1FlexGrid6.Rows(C1FlexGrid6.Rows.Count - 1)("变动前工资等级") & "" = C1FlexGrid6.Rows(C1FlexGrid6.Rows.Count - 1)("变动后工资等级") & "" Or C1FlexGrid6.Rows(C1FlexGrid6.Rows.Count - 1)("变动后工资等级") & "" = "" Then
                             C1FlexGrid6.Rows(C1FlexGrid6.Rows.Count - 1)("变动前工资等级") = ""
                             C1FlexGrid6.Rows(C1FlexGrid6.Rows.Count - 1)("变动后工资等级") = ""
                         End If
@@ -239,6 +239,8 @@ Partial Public Class Frm个人信息
             ' Any failure, such as a bad selection index, a failed query or a column-name
             ' mismatch, only shows its message. Rows loaded before the failure stay in the grid.
             MsgBox(ex.Message)
+        Finally
+            If Myreader IsNot Nothing AndAlso Not Myreader.IsClosed Then Myreader.Close()
         End Try
 
     End Sub
