@@ -35,6 +35,7 @@ Public Class Frm工资录入
                 End Select
             End If
         Catch ex As Exception
+            e.Cancel = True
             MsgBox(ex.Message)
         End Try
     End Sub
@@ -388,6 +389,7 @@ Public Class Frm工资录入
             Loop
             Myreader.Close()
         Catch ex As Exception
+            If Myreader IsNot Nothing AndAlso Not Myreader.IsClosed Then Myreader.Close()
             MsgBox(ex.Message)
         End Try
     End Sub
