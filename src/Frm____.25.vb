@@ -141,7 +141,7 @@ Partial Public Class Frm工资报表
                                 Exit For
                             End If
                         End If
-                        If ColX = C1FlexGrid1.Cols.Count - 1 And RowBegin + Height < C1FlexGrid1.Rows.Count - 1 Then '一页容不下，分页
+                        If ColX = C1FlexGrid1.Cols.Count - 1 And RowBegin + Height < C1FlexGrid1.Rows.Count Then '一页容不下，分页
                             ColBegin = 0
                             ' Only Height - 1 data rows were printed, because grid row 0 is the
                             ' header redrawn on every page. This keeps the next page from
@@ -175,13 +175,14 @@ Partial Public Class Frm工资报表
             Else
                 Height = (e.MarginBounds.Height - 140) / C1FlexGrid1.Rows.DefaultSize
             End If
+            Dim CellFont As New Font("宋体", 9, FontStyle.Regular)
             '打印列名
             Dim Col, HRow As Int32
             For Col = ColBegin To C1FlexGrid1.Cols.Count - 1
                 If C1FlexGrid1.Cols(Col).WidthDisplay > 0 Then
                     If Width + (C1FlexGrid1.Cols(Col).WidthDisplay / 0.96) <= e.MarginBounds.Width Then
                         '打印初始行数据
-                        e.Graphics.DrawString(C1FlexGrid1.GetDataDisplay(0, Col), New Font("宋体", 9, FontStyle.Regular), Brushes.Black, New Rectangle(Width + e.PageSettings.Margins.Left + 2, e.PageSettings.Margins.Top + 70, C1FlexGrid1.Cols(Col).WidthDisplay / 0.96, C1FlexGrid1.Rows.DefaultSize), CenterAlign)
+                        e.Graphics.DrawString(C1FlexGrid1.GetDataDisplay(0, Col), CellFont, Brushes.Black, New Rectangle(Width + e.PageSettings.Margins.Left + 2, e.PageSettings.Margins.Top + 70, C1FlexGrid1.Cols(Col).WidthDisplay / 0.96, C1FlexGrid1.Rows.DefaultSize), CenterAlign)
                         e.Graphics.DrawRectangle(LinePen, New Rectangle(Width + e.PageSettings.Margins.Left + 2, e.PageSettings.Margins.Top + 70, C1FlexGrid1.Cols(Col).WidthDisplay / 0.96, C1FlexGrid1.Rows.DefaultSize))
                         ' HRow starts at 1 because row 0 was drawn above. Each data row is taken
                         ' at HRow + RowBegin.
@@ -191,17 +192,17 @@ Partial Public Class Frm工资报表
 
                             Select Case C1FlexGrid1.GetCellStyleDisplay(HRow + RowBegin, Col).TextAlign '定义单元格对齐风格
                                 Case C1.Win.C1FlexGrid.TextAlignEnum.LeftCenter
-                                    e.Graphics.DrawString(C1FlexGrid1.GetDataDisplay(HRow + RowBegin, Col), New Font("宋体", 9, FontStyle.Regular), Brushes.Black, RecR, LeftAlign)
+                                    e.Graphics.DrawString(C1FlexGrid1.GetDataDisplay(HRow + RowBegin, Col), CellFont, Brushes.Black, RecR, LeftAlign)
                                 Case C1.Win.C1FlexGrid.TextAlignEnum.RightCenter
-                                    e.Graphics.DrawString(C1FlexGrid1.GetDataDisplay(HRow + RowBegin, Col), New Font("宋体", 9, FontStyle.Regular), Brushes.Black, RecR, RightAlign)
+                                    e.Graphics.DrawString(C1FlexGrid1.GetDataDisplay(HRow + RowBegin, Col), CellFont, Brushes.Black, RecR, RightAlign)
                                 Case C1.Win.C1FlexGrid.TextAlignEnum.CenterCenter '居中
                                     ' In Boolean columns, True prints as a check mark and False
                                     ' prints nothing.
                                     If C1FlexGrid1.Cols(Col).DataType Is GetType(System.Boolean) And C1FlexGrid1.GetDataDisplay(HRow + RowBegin, Col) = "True" Then
-                                        e.Graphics.DrawString("√", New Font("宋体", 9, FontStyle.Regular), Brushes.Black, RecR, CenterAlign)
+                                        e.Graphics.DrawString("√", CellFont, Brushes.Black, RecR, CenterAlign)
                                     ElseIf C1FlexGrid1.Cols(Col).DataType Is GetType(System.Boolean) And C1FlexGrid1.GetDataDisplay(HRow + RowBegin, Col) = "False" Then
                                     Else
-                                        e.Graphics.DrawString(C1FlexGrid1.GetDataDisplay(HRow + RowBegin, Col), New Font("宋体", 9, FontStyle.Regular), Brushes.Black, RecR, CenterAlign)
+                                        e.Graphics.DrawString(C1FlexGrid1.GetDataDisplay(HRow + RowBegin, Col), CellFont, Brushes.Black, RecR, CenterAlign)
                                     End If
                             End Select
                             e.Graphics.DrawRectangle(LinePen, RecR)
@@ -213,12 +214,13 @@ Partial Public Class Frm工资报表
                         Exit For
                     End If
                 End If
-                If Col = C1FlexGrid1.Cols.Count - 1 And RowBegin + Height < C1FlexGrid1.Rows.Count - 1 Then '一页容不下，分页
+                If Col = C1FlexGrid1.Cols.Count - 1 And RowBegin + Height < C1FlexGrid1.Rows.Count Then '一页容不下，分页
                     ColBegin = 0
                     RowBegin = RowBegin + (Height - 1)
                     NewPage = True
                 End If
             Next
+            CellFont.Dispose()
             ' The outer frame starts 2 units above and left of the cells, which are drawn at +2
             ' and +70, and is 4 units larger so it encloses them.
             e.Graphics.DrawRectangle(LinePen, New Rectangle(e.PageSettings.Margins.Left, e.PageSettings.Margins.Top + 68, Width + 4, Height * C1FlexGrid1.Rows.DefaultSize + 4))
@@ -235,6 +237,7 @@ Partial Public Class Frm工资报表
                     Frm打印预览.PageCount.Text = CStr(PageNo)
                     e.HasMorePages = False
                 Case e.PageSettings.PrinterSettings.PrintRange = PrintRange.SomePages And e.PageSettings.PrinterSettings.ToPage <= PageNo
+                    NewPage = False
                     Frm打印预览.PageCount.Text = CStr(PageNo)
                     e.HasMorePages = False
                 Case NewPage
