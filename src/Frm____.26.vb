@@ -28,13 +28,14 @@ Partial Public Class Frm工资报表
                                 ' WidthDisplay is in screen pixels at 96 per inch. Dividing by
                                 ' 0.96 gives hundredths of an inch, the print units, so a 96-pixel
                                 ' column takes 100 units (one inch).
-                                If TotalWidth + Me.C1FlexGrid1.Cols(ColI).WidthDisplay / 0.96 <= e.MarginBounds.Width Then
+                                If TotalWidth = 0 Or TotalWidth + Me.C1FlexGrid1.Cols(ColI).WidthDisplay / 0.96 <= e.MarginBounds.Width Then
                                     TotalWidth += Me.C1FlexGrid1.Cols(ColI).WidthDisplay / 0.96
                                 Else
                                     ' A column that does not fit starts another header-and-data
                                     ' line pair below, so the record grows by two lines.
                                     IntColCount += 2
                                     TotalWidth = 0
+                                    ColI -= 1
                                 End If
                             End If
                         Next
@@ -48,6 +49,7 @@ Partial Public Class Frm工资报表
                             Top += (IntColCount + 2) * Me.LineHeight + LineSpace * 2
                         End If
                     Next
+                    If RowI > Me.C1FlexGrid1.Rows.Count - 1 Then Exit Do
                     If PageNo > e.PageSettings.PrinterSettings.FromPage - 1 Then Exit Do
                 Loop
             End If
@@ -60,7 +62,7 @@ Partial Public Class Frm工资报表
                 TotalWidth = 0
                 For ColI = 0 To Me.C1FlexGrid1.Cols.Count - 1
                     If Me.C1FlexGrid1.Cols(ColI).WidthDisplay > 0 Then
-                        If TotalWidth + Me.C1FlexGrid1.Cols(ColI).WidthDisplay / 0.96 <= e.MarginBounds.Width Then
+                        If TotalWidth = 0 Or TotalWidth + Me.C1FlexGrid1.Cols(ColI).WidthDisplay / 0.96 <= e.MarginBounds.Width Then
                             e.Graphics.DrawString(Me.C1FlexGrid1.GetDataDisplay(0, ColI), _
                                 ColHeaderFont, Brushes.Black, _
                                 New Rectangle(CInt(TotalWidth) + e.PageSettings.Margins.Left, _
@@ -97,6 +99,7 @@ Partial Public Class Frm工资报表
                         Else
                             IntColCount += 2
                             TotalWidth = 0
+                            ColI -= 1
                         End If
                     End If
                 Next
@@ -107,6 +110,7 @@ Partial Public Class Frm工资报表
                 ' Dotted separator, drawn LineSpace below the record, halfway into the 2 *
                 ' LineSpace gap.
                 e.Graphics.DrawLine(LinePen1, e.PageSettings.Margins.Left, e.PageSettings.Margins.Top + Top + (IntColCount + 2) * Me.LineHeight + Me.LineSpace, e.PageSettings.Margins.Left + e.MarginBounds.Width, e.PageSettings.Margins.Top + Top + (IntColCount + 2) * Me.LineHeight + Me.LineSpace)
+                LinePen1.Dispose()
                 ' Must match the skip loop above exactly, or the skipped pages would not line up
                 ' with the printed ones.
                 If Top + (IntColCount + 2) * Me.LineHeight + LineSpace * 2 > e.MarginBounds.Height And RowI < Me.C1FlexGrid1.Rows.Count - 1 Then
@@ -124,6 +128,7 @@ Partial Public Class Frm工资报表
                     Me.Frm打印预览.PageCount.Text = CType(Me.PageNo, String)
                     e.HasMorePages = False
                 Case e.PageSettings.PrinterSettings.PrintRange = PrintRange.SomePages And e.PageSettings.PrinterSettings.ToPage <= PageNo
+                    NewPage = False
                     Me.Frm打印预览.PageCount.Text = CType(Me.PageNo, String)
                     e.HasMorePages = False
                 Case NewPage
@@ -146,6 +151,7 @@ Partial Public Class Frm工资报表
             Dim TotalWidth As Integer
             If e.PageSettings.PrinterSettings.PrintRange = PrintRange.SomePages And e.PageSettings.PrinterSettings.FromPage > PageNo Then
                 Do
+                    Dim SkipFrom As Integer = PageNo
                     TotalWidth = 0
                     ' Pages go across the columns first, then down. ColBegin = 0 means a new band
                     ' of rows starts here. Otherwise the band from the previous page (SplitRow) is
@@ -189,9 +195,11 @@ Partial Public Class Frm工资报表
                     Next
                     ' This mirrors the drawing pass below. Any change to the layout must be made
                     ' in both places.
+                    If PageNo = SkipFrom Then Exit Do
                     If PageNo > e.PageSettings.PrinterSettings.FromPage - 1 Then Exit Do
                 Loop
             End If
+            Dim CellFont As New Font("宋体", 9, FontStyle.Regular)
             '打印标题和日期
             e.Graphics.DrawString(Me.Text, New Font("黑体", 18, FontStyle.Bold), Brushes.Black, New Rectangle(e.PageSettings.Margins.Left, e.PageSettings.Margins.Top, e.MarginBounds.Width, 30), Me.CenterAlign)
             ' If the end month's text equals the start month's, the " 至 " part is replaced away
@@ -217,27 +225,27 @@ Partial Public Class Frm工资报表
                     If TotalWidth + Me.C1FlexGrid1.Cols(ColI).WidthDisplay / 0.96 <= e.MarginBounds.Width Then
                         ' Cells are shifted 2 units right of the margin to sit inside the outer
                         ' border drawn after the loop.
-                        e.Graphics.DrawString(Me.C1FlexGrid1.GetDataDisplay(0, ColI), New Font("宋体", 9, FontStyle.Regular), Brushes.Black, New Rectangle(CInt(TotalWidth + e.PageSettings.Margins.Left + 2), CInt(e.PageSettings.Margins.Top) + 70, CInt(Me.C1FlexGrid1.Cols(ColI).WidthDisplay / 0.96), 20), CenterAlign)
+                        e.Graphics.DrawString(Me.C1FlexGrid1.GetDataDisplay(0, ColI), CellFont, Brushes.Black, New Rectangle(CInt(TotalWidth + e.PageSettings.Margins.Left + 2), CInt(e.PageSettings.Margins.Top) + 70, CInt(Me.C1FlexGrid1.Cols(ColI).WidthDisplay / 0.96), 20), CenterAlign)
                         e.Graphics.DrawRectangle(LinePen, New Rectangle(CInt(TotalWidth + e.PageSettings.Margins.Left + 2), CInt(e.PageSettings.Margins.Top) + 70, CInt(Me.C1FlexGrid1.Cols(ColI).WidthDisplay / 0.96), 20))
                         For ColJ = 1 To RowCount - 1
                             Dim rect As New Rectangle(CInt(TotalWidth + e.PageSettings.Margins.Left + 2), CInt(ColJ * 20 + e.PageSettings.Margins.Top) + 70, CInt(Me.C1FlexGrid1.Cols(ColI).WidthDisplay / 0.96), 20)
                             Select Case Me.C1FlexGrid1.GetCellStyleDisplay(ColJ + RowBegin, ColI).TextAlign
                                 Case TextAlignEnum.LeftCenter
                                     e.Graphics.DrawString(Me.C1FlexGrid1.GetDataDisplay(ColJ + RowBegin, ColI), _
-                                        New Font("宋体", 9, FontStyle.Regular), Brushes.Black, rect, Me.LeftAlign)
+                                        CellFont, Brushes.Black, rect, Me.LeftAlign)
                                 Case TextAlignEnum.RightCenter
                                     e.Graphics.DrawString(Me.C1FlexGrid1.GetDataDisplay(ColJ + RowBegin, ColI), _
-                                        New Font("宋体", 9, FontStyle.Regular), Brushes.Black, rect, Me.RightAlign)
+                                        CellFont, Brushes.Black, rect, Me.RightAlign)
                                 Case TextAlignEnum.CenterCenter
                                     Select Case True
                                         ' Boolean cells print a check mark for True and nothing
                                         ' for False.
                                         Case Me.C1FlexGrid1.Cols(ColI).DataType Is GetType(Boolean) And Me.C1FlexGrid1.GetDataDisplay(ColJ + RowBegin, ColI) = "True"
-                                            e.Graphics.DrawString("√", New Font("宋体", 9, FontStyle.Regular), Brushes.Black, rect, Me.CenterAlign)
+                                            e.Graphics.DrawString("√", CellFont, Brushes.Black, rect, Me.CenterAlign)
                                         Case Me.C1FlexGrid1.Cols(ColI).DataType Is GetType(Boolean) And Me.C1FlexGrid1.GetDataDisplay(ColJ + RowBegin, ColI) = "False"
                                         Case Else
                                             e.Graphics.DrawString(Me.C1FlexGrid1.GetDataDisplay(ColJ + RowBegin, ColI), _
-                                                   New Font("宋体", 9, FontStyle.Regular), Brushes.Black, rect, Me.CenterAlign)
+                                                   CellFont, Brushes.Black, rect, Me.CenterAlign)
                                     End Select
                             End Select
                             e.Graphics.DrawRectangle(LinePen, rect)
@@ -257,6 +265,7 @@ Partial Public Class Frm工资报表
                     NewPage = True
                 End If
             Next
+            CellFont.Dispose()
             ' The outer border starts 2 units above the header and adds 4 units to the width and
             ' height, to frame the 2-unit inset.
             e.Graphics.DrawRectangle(LinePen, New Rectangle(e.PageSettings.Margins.Left, e.PageSettings.Margins.Top + 68, TotalWidth + 4, RowCount * 20 + 4))
@@ -270,6 +279,7 @@ Partial Public Class Frm工资报表
                     Me.Frm打印预览.PageCount.Text = CType(Me.PageNo, String)
                     e.HasMorePages = False
                 Case e.PageSettings.PrinterSettings.PrintRange = PrintRange.SomePages And e.PageSettings.PrinterSettings.ToPage <= PageNo
+                    NewPage = False
                     Me.Frm打印预览.PageCount.Text = CType(Me.PageNo, String)
                     e.HasMorePages = False
                 Case NewPage
