@@ -132,6 +132,7 @@ Partial Public Class Frm工资报表
                 Case "最前"
                     RowSel = 0
                     最前.Enabled = False : 上一.Enabled = False
+                    If RowSel >= Dv1.Count - 1 Then 下一.Enabled = False : 最后.Enabled = False
                 Case "上一"
                     RowSel -= 1
                     If RowSel = 0 Then 最前.Enabled = False : 上一.Enabled = False
@@ -143,6 +144,7 @@ Partial Public Class Frm工资报表
                 Case "最后"
                     RowSel = Dv1.Count - 1
                     下一.Enabled = False : 最后.Enabled = False
+                    If RowSel <= 0 Then 最前.Enabled = False : 上一.Enabled = False
             End Select
             SetDataSource()
         Catch ex As Exception
@@ -152,7 +154,7 @@ Partial Public Class Frm工资报表
 
     Private Sub 邮件_Click(ByVal sender As System.Object, ByVal e As C1.Win.C1Command.ClickEventArgs) Handles 邮件.Click
         Try
-            Dim FrmYouj As New Frm工资条邮件
+            Using FrmYouj As New Frm工资条邮件
             If FrmYouj.ShowDialog = Windows.Forms.DialogResult.OK Then
                 FrmMdi.Msg.Text = "正在群发邮件,请稍候..."
                 FrmMdi.ProgressBar1.Visible = True
@@ -177,9 +179,9 @@ Partial Public Class Frm工资报表
                     FrmMdi.ProgressBar1.Value = i / Dv1.Count * 100
                     cmd = New OleDbCommand("SELECT " & 邮件列 & " FROM 人事档案 WHERE 职员代码=?", FrmLogin.SystemCon)
                     cmd.Parameters.AddWithValue("@职员代码", Dv1(i)("职员代码").ToString)
-                    ' Records with no matching row or an empty address are skipped and not counted
-                    ' in s.
-                    If Not IsNothing(cmd.ExecuteScalar) Then
+                    ' Records with no matching row, a null or an empty address are skipped and not
+                    ' counted in s.
+                    If Not IsNothing(cmd.ExecuteScalar) AndAlso Not IsDBNull(cmd.ExecuteScalar) Then
                         If cmd.ExecuteScalar <> "" Then
                             Dim msg As String = ""
                             For j As Short = 0 To Me.C1FlexGrid1.Cols.Count - 1
@@ -198,6 +200,7 @@ Partial Public Class Frm工资报表
                 FrmMdi.Msg.Text = "就绪"
                 FrmMdi.ProgressBar1.Visible = False
             End If
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
