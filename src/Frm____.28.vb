@@ -129,12 +129,16 @@ Public Class Frm工资项目
                     ' The new column is added and filled before the old one is dropped, so the
                     ' values survive the rename. 工资项目 is updated last, after 工资表 holds the new
                     ' column.
-                    Cmd = New OleDbCommand("ALTER TABLE 工资表 ADD COLUMN " & ColumnName(Mypicl.CmbName.Text) & " " & ColumnType(Mypicl.CmbLx.Text), FrmLogin.SystemCon)
-                    Cmd.ExecuteNonQuery()
-                    Cmd = New OleDbCommand("UPDATE 工资表 SET " & ColumnName(Mypicl.CmbName.Text) & "=" & ColumnName(C1FlexGrid1(C1FlexGrid1.RowSel, 0).ToString), FrmLogin.SystemCon)
-                    Cmd.ExecuteNonQuery()
-                    Cmd = New OleDbCommand("ALTER TABLE 工资表 DROP " & ColumnName(C1FlexGrid1(C1FlexGrid1.RowSel, 0).ToString), FrmLogin.SystemCon)
-                    Cmd.ExecuteNonQuery()
+                    ' A 人事项目 item has no column and may only take the name of another 人事档案 field;
+                    ' any other name still fails in ColumnType.
+                    If Mypicl.CmbLx.Text <> "人事项目" Or Mypicl.CmbName.FindStringExact(Mypicl.CmbName.Text) = -1 Then
+                        Cmd = New OleDbCommand("ALTER TABLE 工资表 ADD COLUMN " & ColumnName(Mypicl.CmbName.Text) & " " & ColumnType(Mypicl.CmbLx.Text), FrmLogin.SystemCon)
+                        Cmd.ExecuteNonQuery()
+                        Cmd = New OleDbCommand("UPDATE 工资表 SET " & ColumnName(Mypicl.CmbName.Text) & "=" & ColumnName(C1FlexGrid1(C1FlexGrid1.RowSel, 0).ToString), FrmLogin.SystemCon)
+                        Cmd.ExecuteNonQuery()
+                        Cmd = New OleDbCommand("ALTER TABLE 工资表 DROP " & ColumnName(C1FlexGrid1(C1FlexGrid1.RowSel, 0).ToString), FrmLogin.SystemCon)
+                        Cmd.ExecuteNonQuery()
+                    End If
                     Cmd = New OleDbCommand("UPDATE 工资项目 SET 列名=?,数据类型=? WHERE 列名=?", FrmLogin.SystemCon)
                     Cmd.Parameters.AddWithValue("列名", Mypicl.CmbName.Text)
                     Cmd.Parameters.AddWithValue("数据类型", Mypicl.CmbLx.Text)
@@ -154,7 +158,7 @@ Public Class Frm工资项目
         Try
             If MsgBox("确定删除项目""" + C1FlexGrid1(C1FlexGrid1.RowSel, 0) + """吗？", MsgBoxStyle.Information + MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
                 If C1FlexGrid1(C1FlexGrid1.RowSel, 1) <> "人事项目" Then
-                    Cmd = New OleDbCommand("SELECT " & ColumnName(C1FlexGrid1(C1FlexGrid1.RowSel, 0).ToString) & " FROM 工资表 WHERE " & ColumnName(C1FlexGrid1(C1FlexGrid1.RowSel, 0).ToString) & "<>Null", FrmLogin.SystemCon)
+                    Cmd = New OleDbCommand("SELECT " & ColumnName(C1FlexGrid1(C1FlexGrid1.RowSel, 0).ToString) & " FROM 工资表 WHERE " & ColumnName(C1FlexGrid1(C1FlexGrid1.RowSel, 0).ToString) & " IS NOT NULL", FrmLogin.SystemCon)
                     ' ExecuteScalar returns Nothing when no row matches. A returned row means the
                     ' column holds data, and a second confirmation is asked.
                     If Not IsNothing(Cmd.ExecuteScalar) Then
@@ -269,7 +273,8 @@ Public Class Frm工资项目
             Dim i As Integer = C1FlexGrid1.RowSel
             If i = 1 Then
                 BtnUp.Enabled = False
-            ElseIf i = C1FlexGrid1.Rows.Count - 1 Then
+            End If
+            If i = C1FlexGrid1.Rows.Count - 1 Then
                 BtnDown.Enabled = False
             End If
         Catch ex As Exception
