@@ -72,6 +72,8 @@ Public Class Frm招聘甄选
             AddHandler C1FlexGrid1.RowColChange, AddressOf C1FlexGrid1_RowColChange
         Catch ex As Exception
             MsgBox(ex.Message)
+            RemoveHandler C1FlexGrid1.RowColChange, AddressOf C1FlexGrid1_RowColChange
+            AddHandler C1FlexGrid1.RowColChange, AddressOf C1FlexGrid1_RowColChange
         End Try
     End Sub
 
@@ -93,11 +95,12 @@ Public Class Frm招聘甄选
                 Myreader.Close()
 
                 甄选日期.Value = C1FlexGrid1.Rows(C1FlexGrid1.RowSel).Item("甄选日期")
-                甄选意见.Text = C1FlexGrid1.Rows(C1FlexGrid1.RowSel).Item("甄选意见")
-                甄选结果.Text = C1FlexGrid1.Rows(C1FlexGrid1.RowSel).Item("甄选结果")
-                甄选面试人.Text = C1FlexGrid1.Rows(C1FlexGrid1.RowSel).Item("甄选面试人")
+                甄选意见.Text = Convert.ToString(C1FlexGrid1.Rows(C1FlexGrid1.RowSel).Item("甄选意见"))
+                甄选结果.Text = Convert.ToString(C1FlexGrid1.Rows(C1FlexGrid1.RowSel).Item("甄选结果"))
+                甄选面试人.Text = Convert.ToString(C1FlexGrid1.Rows(C1FlexGrid1.RowSel).Item("甄选面试人"))
             End If
         Catch ex As Exception
+            If Myreader IsNot Nothing AndAlso Not Myreader.IsClosed Then Myreader.Close()
             MsgBox(ex.Message)
         End Try
     End Sub
