@@ -178,7 +178,9 @@ Partial Public Class Frm个人信息
             OpenFileDialog.Filter = "JPEG(*.jpg)|*.jpg|All files (*.*)|*.*"
             If (OpenFileDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK) And (OpenFileDialog.FileName.Length > 0) Then
                 ' Image.FromFile keeps the file open for as long as the image is in use.
+                Dim OldImage As System.Drawing.Image = Me.PictureBox1.BackgroundImage
                 Me.PictureBox1.BackgroundImage = System.Drawing.Image.FromFile(OpenFileDialog.FileName)
+                If OldImage IsNot Nothing Then OldImage.Dispose()
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -188,7 +190,9 @@ Partial Public Class Frm个人信息
     Private Sub 删除相片_Click(ByVal sender As System.Object, ByVal e As C1.Win.C1Command.ClickEventArgs) Handles 删除相片.Click
         Try
             If MsgBox("确定删除相片吗？", vbOKCancel + vbInformation) = vbOK Then
+                Dim OldImage As System.Drawing.Image = Me.PictureBox1.BackgroundImage
                 Me.PictureBox1.BackgroundImage = Nothing
+                If OldImage IsNot Nothing Then OldImage.Dispose()
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -291,6 +295,7 @@ Partial Public Class Frm个人信息
                     End If
                 Next
             Next
+            If Me.PictureBox1.BackgroundImage IsNot Nothing Then Me.PictureBox1.BackgroundImage.Dispose()
             Me.PictureBox1.BackgroundImage = Nothing
             If Not IsNew Then
                 Me.Cmd = New System.Data.OleDb.OleDbCommand("SELECT 相片 FROM 人事档案 WHERE ID=?", FrmLogin.SystemCon)
