@@ -109,6 +109,7 @@ Public Class Frm招聘计划
     End Sub
 
     Private Sub BtnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOK.Click
+        Dim Tran As OleDbTransaction = Nothing
         Try
             Dim StrSD As String, StrED As String, StrRD As String
             If 计划编号.Text = "" = True Then MsgBox("计划编号不能为空！", MsgBoxStyle.Exclamation) : Exit Sub
@@ -128,9 +129,11 @@ Public Class Frm招聘计划
             If 开始日期.Checked Then StrSD = 开始日期.Value.ToShortDateString()
             If 完成日期.Checked Then StrED = 完成日期.Value.ToShortDateString()
             If 登记日期.Checked Then StrRD = 登记日期.Value.ToShortDateString()
+            Tran = FrmLogin.SystemCon.BeginTransaction()
             If ID = "" Then
                 Cmd = New OleDbCommand("INSERT INTO 招聘计划(计划编号,计划名称,招聘方式,招聘事由,招聘说明,备注,招聘地址,实际费用,招聘分类,登记人,费用预算,开始日期,完成日期,登记日期) VALUES (?,?,?,?,?,?,?,?,?,?,?,?,?,?)", _
                                        FrmLogin.SystemCon)
+                Cmd.Transaction = Tran
                 Cmd.Parameters.AddWithValue("?", 计划编号.Text)
                 Cmd.Parameters.AddWithValue("?", 计划名称.Text)
                 Cmd.Parameters.AddWithValue("?", 招聘方式.Text)
@@ -149,6 +152,7 @@ Public Class Frm招聘计划
             Else
                 Cmd = New OleDbCommand("UPDATE 招聘计划 SET 计划编号=?,计划名称=?,招聘方式=?,招聘事由=?,招聘说明=?,备注=?,完成计划=?,招聘地址=?,招聘分类=?,登记人=?,费用预算=?,实际费用=?,开始日期=?,完成日期=?,登记日期=? WHERE ID=?", _
                                        FrmLogin.SystemCon)
+                Cmd.Transaction = Tran
                 Cmd.Parameters.AddWithValue("?", 计划编号.Text)
                 Cmd.Parameters.AddWithValue("?", 计划名称.Text)
                 Cmd.Parameters.AddWithValue("?", 招聘方式.Text)
@@ -166,16 +170,18 @@ Public Class Frm招聘计划
                 Cmd.Parameters.AddWithValue("?", NullIfEmpty(StrRD))
                 Cmd.Parameters.AddWithValue("?", ID)
                 Cmd.ExecuteNonQuery()
-                ' The positions are rewritten. Rows under the current number are deleted here, and
-                ' every grid row is inserted again below.
+                ' The positions are rewritten. Rows under the previously loaded number are deleted
+                ' here, and every grid row is inserted again below.
                 Cmd = New OleDbCommand("DELETE * FROM 待聘岗位 WHERE 计划编号=?", FrmLogin.SystemCon)
-                Cmd.Parameters.AddWithValue("?", 计划编号.Text)
+                Cmd.Transaction = Tran
+                Cmd.Parameters.AddWithValue("?", Me.OldNo & "")
                 Cmd.ExecuteNonQuery()
             End If
             ' Starts at 1 to skip the header. A Short counter caps the loop at 32767 rows.
             For I As Short = 1 To C1FlexGrid1.Rows.Count - 1
                 Cmd = New OleDbCommand("INSERT INTO 待聘岗位(计划编号,用工部门,待聘岗位,招聘人数,用工日期,岗位要求,备注) VALUES (?,?,?,?,?,?,?)", _
                                        FrmLogin.SystemCon)
+                Cmd.Transaction = Tran
                 Cmd.Parameters.AddWithValue("?", 计划编号.Text)
                 Cmd.Parameters.AddWithValue("?", C1FlexGrid1.Rows(I).Item("用工部门") & "")
                 Cmd.Parameters.AddWithValue("?", C1FlexGrid1.Rows(I).Item("待聘岗位") & "")
@@ -186,10 +192,12 @@ Public Class Frm招聘计划
                 Cmd.Parameters.AddWithValue("?", C1FlexGrid1.Rows(I).Item("备注") & "")
                 Cmd.ExecuteNonQuery()
             Next
-            ' Each statement commits on its own. An error partway through leaves the earlier
-            ' writes in place and keeps the form open.
+            ' The statements commit together. An error partway through rolls back the earlier
+            ' writes and keeps the form open.
+            Tran.Commit()
             Me.DialogResult = Windows.Forms.DialogResult.OK
         Catch ex As Exception
+            If Tran IsNot Nothing AndAlso Tran.Connection IsNot Nothing Then Tran.Rollback()
             MsgBox(ex.Message)
         End Try
     End Sub
