@@ -72,6 +72,8 @@ Public Class Frm招聘面试
             AddHandler C1FlexGrid1.RowColChange, AddressOf C1FlexGrid1_RowColChange
         Catch ex As Exception
             MsgBox(ex.Message)
+            RemoveHandler C1FlexGrid1.RowColChange, AddressOf C1FlexGrid1_RowColChange
+            AddHandler C1FlexGrid1.RowColChange, AddressOf C1FlexGrid1_RowColChange
         End Try
     End Sub
     Private Sub BtnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAdd.Click
@@ -86,6 +88,7 @@ Public Class Frm招聘面试
 
             If Frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                 RemoveHandler C1FlexGrid1.RowColChange, AddressOf C1FlexGrid1_RowColChange
+                Try
                 ' Row 0 of the picker grid is its header; only rows ticked 选中 are taken.
                 For I As Int16 = 1 To Frm.C1FlexGrid1.Rows.Count - 1
                     If Frm.C1FlexGrid1.Rows(I).Item("选中") = True Then
@@ -124,7 +127,9 @@ Public Class Frm招聘面试
                         End If
                     End If
                 Next
-                AddHandler C1FlexGrid1.RowColChange, AddressOf C1FlexGrid1_RowColChange
+                Finally
+                    AddHandler C1FlexGrid1.RowColChange, AddressOf C1FlexGrid1_RowColChange
+                End Try
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -196,9 +201,9 @@ Public Class Frm招聘面试
         Try
             If Me.C1FlexGrid1.RowSel > 0 Then
                 Me.初试日期.Value = Me.C1FlexGrid1.Rows(Me.C1FlexGrid1.RowSel).Item("初试日期")
-                Me.初试意见.Text = Me.C1FlexGrid1.Rows(Me.C1FlexGrid1.RowSel).Item("初试意见")
-                Me.初试结果.Text = Me.C1FlexGrid1.Rows(Me.C1FlexGrid1.RowSel).Item("初试结果")
-                Me.初试面试人.Text = Me.C1FlexGrid1.Rows(Me.C1FlexGrid1.RowSel).Item("初试面试人")
+                Me.初试意见.Text = Me.C1FlexGrid1.Rows(Me.C1FlexGrid1.RowSel).Item("初试意见").ToString
+                Me.初试结果.Text = Me.C1FlexGrid1.Rows(Me.C1FlexGrid1.RowSel).Item("初试结果").ToString
+                Me.初试面试人.Text = Me.C1FlexGrid1.Rows(Me.C1FlexGrid1.RowSel).Item("初试面试人").ToString
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -209,7 +214,7 @@ Public Class Frm招聘面试
         Try
             ' The user is asked to confirm only when a result is recorded. An empty result deletes
             ' without a prompt.
-            If Me.C1FlexGrid1.Rows(Me.C1FlexGrid1.RowSel).Item("初试结果") <> "" Then
+            If Me.C1FlexGrid1.Rows(Me.C1FlexGrid1.RowSel).Item("初试结果").ToString <> "" Then
                 If MsgBox("该用户初试结果为""" + Me.C1FlexGrid1.Rows(Me.C1FlexGrid1.RowSel).Item("初试结果") + """,是否确定删除?", MsgBoxStyle.Information Or MsgBoxStyle.OkCancel) = MsgBoxResult.Cancel Then
                     Exit Sub
                 End If
