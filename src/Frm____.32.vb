@@ -109,7 +109,7 @@ Public Class Frm树型项目
             End If
             If Fzd_Sub.ShowDialog = Windows.Forms.DialogResult.OK Then
                 TreeView1.SelectedNode.Text = Fzd_Sub.TextBox1.Text & Space(10 - Len(Fzd_Sub.TextBox1.Text)) & Fzd_Sub.TextBox2.Text
-                If Fzd_Sub.ComboBox1.SelectedIndex = 0 Then
+                If Fzd_Sub.ComboBox1.SelectedIndex = 0 And Not (TreeView1.SelectedNode.Parent Is Nothing) Then
                     ' Choosing "<无>" makes the node a root: the clone, with its subtree, goes to
                     ' the end of the roots and the original is removed.
                     TreeView1.Nodes.Insert(TreeView1.Nodes.Count, TreeView1.SelectedNode.Clone)
@@ -156,6 +156,7 @@ Public Class Frm树型项目
             If Not (IsNothing(Cmd.ExecuteScalar)) Then
                 If MsgBox("" & Me.Text & """" & TreeView1.SelectedNode.Text.Substring(10, Len(TreeView1.SelectedNode.Text) - 10) & """存在下级,删除将同步删除所属下级" & Me.Text & ",确定删除吗？", MsgBoxStyle.OkCancel + MsgBoxStyle.Information) = MsgBoxResult.Ok Then
                     ' Children are deleted before the node itself.
+                    Call DelSub(TreeView1.SelectedNode)
                     Cmd = New OleDbCommand("DELETE * FROM " & Me.Text & " WHERE 上级代码=?", FrmLogin.SystemCon)
                     Cmd.Parameters.AddWithValue("?", TreeView1.SelectedNode.Text.Substring(0, 10).TrimEnd(" "))
                     Cmd.ExecuteNonQuery()
@@ -181,6 +182,14 @@ Public Class Frm树型项目
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
+    End Sub
+    Private Sub DelSub(ByVal n As TreeNode)
+        For Each nd As TreeNode In n.Nodes
+            DelSub(nd)
+            Cmd = New OleDbCommand("DELETE * FROM " & Me.Text & " WHERE 上级代码=?", FrmLogin.SystemCon)
+            Cmd.Parameters.AddWithValue("?", nd.Text.Substring(0, 10).TrimEnd(" "))
+            Cmd.ExecuteNonQuery()
+        Next
     End Sub
     '    上移
     Private Sub BtnUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnUp.Click
@@ -248,7 +257,7 @@ Public Class Frm树型项目
             ' A non-zero node count converts to True.
             BtnModify.Enabled = TreeView1.Nodes.Count
             BtnDel.Enabled = TreeView1.Nodes.Count
-            If e.Node Is TreeView1.TopNode Then BtnUp.Enabled = False
+            If e.Node Is TreeView1.Nodes.Item(0) Then BtnUp.Enabled = False
             ' Down is disabled only on the last root.
             If e.Node.NextNode Is Nothing = True And e.Node.Parent Is Nothing = True Then BtnDown.Enabled = False
         Catch ex As Exception
@@ -283,6 +292,12 @@ Public Class Frm树型项目
                 Dim pt As Point = CType(sender, TreeView).PointToClient(New Point(e.X, e.Y))
                 Dim targetNode As TreeNode = CType(sender, TreeView).GetNodeAt(pt)
                 Dim draggedNode As TreeNode = e.Data.GetData("System.Windows.Forms.TreeNode")
+                If targetNode Is Nothing Then Exit Sub
+                Dim p As TreeNode = targetNode
+                Do While Not (p Is Nothing)
+                    If p Is draggedNode Then Exit Sub
+                    p = p.Parent
+                Loop
                 ' The dragged subtree is cloned under the target and the original removed, then
                 ' the tree is saved.
                 targetNode.Nodes.Add(draggedNode.Clone)
