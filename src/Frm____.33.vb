@@ -36,8 +36,8 @@ Public Class Frm物品管理
                 While Myreader.Read()
                     ' The row is added first, and then the new last row is filled.
                     C1FlexGrid1.Rows.Count += 1
-                    职员代码.Text = Myreader("职员代码")
-                    职员姓名.Text = Myreader("职员姓名")
+                    职员代码.Text = Myreader("职员代码").ToString
+                    职员姓名.Text = Myreader("职员姓名").ToString
                     人事档案ID = Myreader("人事档案ID")
                     C1FlexGrid1.Rows(C1FlexGrid1.Rows.Count - 1)("物品名称") = Myreader("物品名称")
                     C1FlexGrid1.Rows(C1FlexGrid1.Rows.Count - 1)("领用日期") = Myreader("领用日期")
@@ -116,6 +116,10 @@ Public Class Frm物品管理
         Try
 
             If ID = "" Then
+                If 人事档案ID = 0 Then
+                    MsgBox("请选择职员！", MsgBoxStyle.Exclamation)
+                    Exit Sub
+                End If
                 ' Row 0 is the header. Each data row is inserted as its own record for the same
                 ' employee, and rows before a failing row stay saved.
                 For I As Short = 1 To C1FlexGrid1.Rows.Count - 1
@@ -123,7 +127,7 @@ Public Class Frm物品管理
                     Cmd = New System.Data.OleDb.OleDbCommand("INSERT INTO 物品管理(人事档案ID,物品名称,领用日期,归还日期,数量,单价,总价,备注) VALUES ('" & 人事档案ID.ToString & "',?,?,?,'" _
         & CInt(C1FlexGrid1.Rows(I)("数量")).ToString & "','" _
         & CDbl(C1FlexGrid1.Rows(I)("单价")).ToString & "','" _
-        & CDbl(C1FlexGrid1.Rows(I)("总价")).ToString & "',?)", FrmLogin.SystemCon)
+        & (CInt(C1FlexGrid1.Rows(I)("数量")) * CDbl(C1FlexGrid1.Rows(I)("单价"))).ToString & "',?)", FrmLogin.SystemCon)
                     Cmd.Parameters.AddWithValue("@物品名称", C1FlexGrid1.GetDataDisplay(I, C1FlexGrid1.Cols.IndexOf("物品名称")))
                     Cmd.Parameters.AddWithValue("@领用日期", 日期参数(C1FlexGrid1.GetDataDisplay(I, C1FlexGrid1.Cols.IndexOf("领用日期"))))
                     Cmd.Parameters.AddWithValue("@归还日期", 日期参数(C1FlexGrid1.GetDataDisplay(I, C1FlexGrid1.Cols.IndexOf("归还日期"))))
@@ -134,7 +138,7 @@ Public Class Frm物品管理
                 Cmd = New System.Data.OleDb.OleDbCommand("UPDATE 物品管理 SET 人事档案ID='" & 人事档案ID.ToString & "',物品名称=?,领用日期=?,归还日期=?,数量=" _
         & CInt(C1FlexGrid1.Rows(1)("数量")).ToString & ",单价=" _
         & CDbl(C1FlexGrid1.Rows(1)("单价")).ToString & ",总价=" _
-        & CDbl(C1FlexGrid1.Rows(1)("总价")).ToString & ",备注=? WHERE ID=" & ID, FrmLogin.SystemCon)
+        & (CInt(C1FlexGrid1.Rows(1)("数量")) * CDbl(C1FlexGrid1.Rows(1)("单价"))).ToString & ",备注=? WHERE ID=" & ID, FrmLogin.SystemCon)
                 Cmd.Parameters.AddWithValue("@物品名称", C1FlexGrid1.Rows(1)("物品名称").ToString)
                 Cmd.Parameters.AddWithValue("@领用日期", 日期参数(C1FlexGrid1.GetDataDisplay(1, C1FlexGrid1.Cols.IndexOf("领用日期"))))
                 Cmd.Parameters.AddWithValue("@归还日期", 日期参数(C1FlexGrid1.GetDataDisplay(1, C1FlexGrid1.Cols.IndexOf("归还日期"))))
