@@ -18,12 +18,12 @@ Public Class Frm证照管理
                 Myreader = Cmd.ExecuteReader
                 Do While Myreader.Read
                     人事档案ID = Myreader("人事档案ID")
-                    职员代码.Text = Myreader("职员代码")
-                    职员姓名.Text = Myreader("职员姓名")
-                    部门.Text = Myreader("部门")
-                    证照类型.Text = Myreader("证照类型")
-                    证照名称.Text = Myreader("证照名称")
-                    证照编号.Text = Myreader("证照编号")
+                    职员代码.Text = Myreader("职员代码").ToString()
+                    职员姓名.Text = Myreader("职员姓名").ToString()
+                    部门.Text = Myreader("部门").ToString()
+                    证照类型.Text = Myreader("证照类型").ToString()
+                    证照名称.Text = Myreader("证照名称").ToString()
+                    证照编号.Text = Myreader("证照编号").ToString()
                     ' A NULL date leaves the picker unchecked, so saving writes NULL back.
                     If Not IsDBNull(Myreader("取得日期")) Then
                         取得日期.Checked = True
@@ -33,8 +33,8 @@ Public Class Frm证照管理
                         失效日期.Checked = True
                         失效日期.Value = Myreader("失效日期")
                     End If
-                    发证机构.Text = Myreader("发证机构")
-                    图片路径.Text = Myreader("图片路径")
+                    发证机构.Text = Myreader("发证机构").ToString()
+                    图片路径.Text = Myreader("图片路径").ToString()
                     If File.Exists(图片路径.Text) Then PictureBox1.BackgroundImage = Image.FromFile(图片路径.Text)
                 Loop
                 Myreader.Close()
@@ -104,6 +104,10 @@ Public Class Frm证照管理
                 结束时间 = 失效日期.Value.ToShortDateString
             End If
             If ID = "" Then
+                If 人事档案ID = 0 Then
+                    MsgBox("请选择职员！", MsgBoxStyle.Exclamation)
+                    Exit Sub
+                End If
                 Cmd = New OleDbCommand("INSERT INTO 证照管理(人事档案ID,证照类型,证照名称,证照编号,取得日期,失效日期,发证机构,图片路径) VALUES (?,?,?,?,?,?,?,?)", FrmLogin.SystemCon)
             Else
                 Cmd = New OleDbCommand("UPDATE 证照管理 SET 人事档案ID=?,证照类型=?,证照名称=?,证照编号=?,取得日期=?,失效日期=?,发证机构=?,图片路径=? WHERE ID=?", FrmLogin.SystemCon)
