@@ -42,6 +42,7 @@ Public Class Frm账套设置
                 Next
             End If
         Catch ex As Exception
+            If Myreader IsNot Nothing AndAlso Not Myreader.IsClosed Then Myreader.Close()
             MsgBox(ex.Message)
         End Try
     End Sub
