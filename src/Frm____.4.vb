@@ -78,7 +78,7 @@ Partial Public Class Frm个人信息
                     Cmd = New OleDbCommand("UPDATE 人事档案 SET 相片=? WHERE 职员代码=?", FrmLogin.SystemCon)
                     Dim MyStream1 As New MemoryStream
                     PictureBox1.BackgroundImage.Save(MyStream1, ImageFormat.Jpeg)
-                    Dim MyBuff1() As Byte = MyStream1.GetBuffer
+                    Dim MyBuff1() As Byte = MyStream1.ToArray
                     MyStream1.Close()
                     Cmd.Parameters.Add(New OleDbParameter("相片", OleDbType.VarBinary, MyBuff1.Length, "相片")).Value = MyBuff1
                     Cmd.Parameters.Add("职员代码", OleDbType.VarWChar).Value = tempzgdm
@@ -202,8 +202,8 @@ Partial Public Class Frm个人信息
             Cmd.Parameters.Add("联系电话", OleDbType.VarWChar).Value = FlexText(C1FlexGrid3.Rows(i)("联系电话"))
             Cmd.Parameters.Add("备注", OleDbType.VarWChar).Value = FlexText(C1FlexGrid3.Rows(i)("备注"))
             Cmd.ExecuteNonQuery()
-            HasChange = False
         Next
+        HasChange = False
     End Sub
 
     Private Sub 人事项目公式_Click(ByVal sender As Object, ByVal e As C1.Win.C1Command.ClickEventArgs) Handles 人事项目公式.Click
