@@ -137,6 +137,7 @@ Partial Public Class Frm人事报表
         Catch ex As Exception
             ' On any error the message is shown, and the form keeps whatever had loaded before the
             ' failure.
+            If Myreader IsNot Nothing AndAlso Not Myreader.IsClosed Then Myreader.Close()
             MsgBox(ex.Message)
         End Try
     End Sub
