@@ -59,7 +59,7 @@ Partial Public Class Frm人事报表
                             Cmd = New OleDb.OleDbCommand("SELECT 人事档案ID FROM 工资表 WHERE 人事档案ID=?", Frmlogin.SystemCon)
                             ' The DataView index is the grid row minus the header row, so grid row
                             ' 1 is Dv1 item 0.
-                            Cmd.Parameters.AddWithValue("@ID", Dv1.Item(Me.C1FlexGrid1.Row - 1).Item("ID"))
+                            Cmd.Parameters.AddWithValue("@ID", Dv1.Item(Me.C1FlexGrid1.RowSel - 1).Item("ID"))
                             If Not IsNothing(Cmd.ExecuteScalar) Then
                                 If MsgBox("职员代码为""" & Me.C1FlexGrid1.Rows(Me.C1FlexGrid1.RowSel).Item("职员代码").ToString & """的员工已存在工资数据,是否继续？", MsgBoxStyle.Information + MsgBoxStyle.YesNo) = MsgBoxResult.No Then
                                     Exit Sub
@@ -67,7 +67,7 @@ Partial Public Class Frm人事报表
                             End If
                             '修改数据集时,调用删除指令语句删除数据表数据
                             Cmd = New OleDbCommand("DELETE * FROM 人事档案 WHERE ID=?", Frmlogin.SystemCon)
-                            Cmd.Parameters.AddWithValue("@ID", Dv1.Item(Me.C1FlexGrid1.Row - 1).Item("ID"))
+                            Cmd.Parameters.AddWithValue("@ID", Dv1.Item(Me.C1FlexGrid1.RowSel - 1).Item("ID"))
                             Cmd.ExecuteNonQuery()
                             ' Deleting through the view removes the row from the grid without a
                             ' reload.
@@ -145,6 +145,8 @@ Partial Public Class Frm人事报表
                             ' Substring then drops the trailing " OR " (4 characters).
                             If Sub_TreeNode.Length > 4 Then
                                 Str2 = Sub_TreeNode.Substring(0, Len(Sub_TreeNode) - 4)
+                            Else
+                                Str2 = "部门=''"
                             End If
                         Case TreeView1.SelectedNode.SelectedImageIndex = 2
                             Str2 = "部门='" & TreeView1.SelectedNode.Text & "'"
@@ -180,7 +182,7 @@ Partial Public Class Frm人事报表
                             End If
                         Else
                             ' Without the pinyin option, the input matches anywhere in the name.
-                            Str4 = "职员姓名 Like '%" & Me.FindTextBox.Text & "%'"
+                            Str4 = "职员姓名 Like '%" & Me.FindTextBox.Text.Replace("'", "''") & "%'"
                         End If
                     End If
                     ' Each part is wrapped in brackets so that the ORs inside Str2 or Str4 stay
