@@ -244,7 +244,7 @@ Public Class Frm银行文件格式
                         ElseIf a = "空格" Then
                             RichTextBox1.Text &= " "
                         ElseIf a = "制表符" Then
-                            RichTextBox1.Text &= "    "
+                            RichTextBox1.Text &= vbTab
                         Else
                             RichTextBox1.Text &= 分隔符.Text
                         End If
@@ -261,15 +261,17 @@ Public Class Frm银行文件格式
         End Try
     End Sub
     Private Sub BtnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOK.Click
+        Dim tr As OleDbTransaction = Nothing
         Try
             ' Replaces the whole layout with one row per current tab. The header and flags are
             ' copied onto every row.
-            Cmd = New OleDbCommand("DELETE * FROM 银行格式", FrmLogin.SystemCon)
+            tr = FrmLogin.SystemCon.BeginTransaction()
+            Cmd = New OleDbCommand("DELETE * FROM 银行格式", FrmLogin.SystemCon, tr)
             Cmd.ExecuteNonQuery()
             For i As Int16 = 0 To TabControl1.TabCount - 1
                 ' OLE DB parameters are positional, so the AddWithValue order must match this
                 ' column list.
-                Cmd = New OleDbCommand("INSERT INTO 银行格式(表头,列数,分隔符,项目,前缀,后缀,宽度类型,总字符数,前加,后加,显示表头,千分符,小数点) VALUES (?,?,?,?,?,?,?,?,?,?,?,?,?)", FrmLogin.SystemCon)
+                Cmd = New OleDbCommand("INSERT INTO 银行格式(表头,列数,分隔符,项目,前缀,后缀,宽度类型,总字符数,前加,后加,显示表头,千分符,小数点) VALUES (?,?,?,?,?,?,?,?,?,?,?,?,?)", FrmLogin.SystemCon, tr)
                 Cmd.Parameters.AddWithValue("@表头", "" & 表头.Text)
                 Cmd.Parameters.AddWithValue("@列数", "" & 列数.Text)
                 Cmd.Parameters.AddWithValue("@分隔符", "" & 分隔符.Text)
@@ -286,8 +288,10 @@ Public Class Frm银行文件格式
                 Cmd.Parameters.AddWithValue("@小数点", CInt(小数点.Checked).ToString)
                 Cmd.ExecuteNonQuery()
             Next
+            tr.Commit()
             Me.DialogResult = Windows.Forms.DialogResult.OK
         Catch ex As Exception
+            If tr IsNot Nothing AndAlso tr.Connection IsNot Nothing Then tr.Rollback()
             MsgBox(ex.Message)
         End Try
     End Sub
