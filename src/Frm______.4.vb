@@ -63,6 +63,8 @@ Public Class Frm面试人员选择
             Myreader.Close()
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            If Myreader IsNot Nothing AndAlso Not Myreader.IsClosed Then Myreader.Close()
         End Try
     End Sub
 
