@@ -47,7 +47,7 @@ Public Class Frm工资项目_子项
                 Case CmbName.FindStringExact(CmbName.Text) = -1 And CmbName.Text <> ""
                     CmbLx.Enabled = True
                     ' A new name gets the first type by default.
-                    If CmbLx.Text = "" Then CmbLx.SelectedIndex = 0
+                    If CmbLx.Text = "" Or CmbLx.FindStringExact(CmbLx.Text) = -1 Then CmbLx.SelectedIndex = 0
                 Case CmbName.FindStringExact(CmbName.Text) <> -1 And CmbName.Text <> ""
                     CmbLx.Enabled = False
                     ' This label is not among the type items, so it only displays; the OK check
