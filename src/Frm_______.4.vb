@@ -14,22 +14,21 @@ Public Class Frm用户管理_子项
     Private Sub Txtnewpsw_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Txtnewpsw.TextChanged
         Try
             If Len(Txtnewpsw.Text) >= 5 Then
+                Dim hasDigit As Boolean = False, hasLetter As Boolean = False, hasOther As Boolean = False
                 For i As Int16 = 0 To Len(Txtnewpsw.Text) - 1
                     Dim ascCode As Integer = Asc(Txtnewpsw.Text.Substring(i, 1))
                     If ascCode >= 48 AndAlso ascCode <= 57 Then
-                        L.BackColor = Color.Red
-                        M.BackColor = Color.Transparent
-                        H.BackColor = Color.Transparent
+                        hasDigit = True
                     ElseIf (ascCode >= 65 AndAlso ascCode <= 90) OrElse (ascCode >= 97 AndAlso ascCode <= 122) Then
-                        L.BackColor = Color.Transparent
-                        M.BackColor = Color.Yellow
-                        H.BackColor = Color.Transparent
+                        hasLetter = True
                     Else
-                        L.BackColor = Color.Transparent
-                        M.BackColor = Color.Transparent
-                        H.BackColor = Color.Green
+                        hasOther = True
                     End If
                 Next
+                Dim kinds As Integer = If(hasDigit, 1, 0) + If(hasLetter, 1, 0) + If(hasOther, 1, 0)
+                L.BackColor = If(kinds <= 1, Color.Red, Color.Transparent)
+                M.BackColor = If(kinds = 2, Color.Yellow, Color.Transparent)
+                H.BackColor = If(kinds >= 3, Color.Green, Color.Transparent)
             Else
                 L.BackColor = Color.Red
                 M.BackColor = Color.Transparent
@@ -66,14 +65,16 @@ Public Class Frm用户管理_子项
                                 MsgBox("用户" & ControlChars.Quote & Txtname.Text & ControlChars.Quote & "已经存在！", MsgBoxStyle.Exclamation)
                                 Return
                             Else
-                                cmd = New OleDbCommand("UPDATE 用户管理 SET 用户名称='" & SqlText(Txtname.Text) & "' WHERE 用户名称='" & SqlText(Me.Text.Substring(7, Len(Me.Text) - 7)) & "'", FrmLogin.SystemCon)
-                                cmd.ExecuteNonQuery()
-                                cmd = New OleDbCommand("ALTER TABLE 用户权限 ADD COLUMN " & QuoteName(Txtname.Text) & " BIT DEFAULT TRUE", FrmLogin.SystemCon)
-                                cmd.ExecuteNonQuery()
-                                cmd = New OleDbCommand("UPDATE 用户权限 SET " & QuoteName(Txtname.Text) & "=" & QuoteName(Me.Text.Substring(7, Len(Me.Text) - 7)), FrmLogin.SystemCon)
-                                cmd.ExecuteNonQuery()
-                                cmd = New OleDbCommand("ALTER TABLE 用户权限 DROP " & QuoteName(Me.Text.Substring(7, Len(Me.Text) - 7)), FrmLogin.SystemCon)
-                                cmd.ExecuteNonQuery()
+                                If Txtname.Text <> Me.Text.Substring(7, Len(Me.Text) - 7) Then
+                                    cmd = New OleDbCommand("ALTER TABLE 用户权限 ADD COLUMN " & QuoteName(Txtname.Text) & " BIT DEFAULT TRUE", FrmLogin.SystemCon)
+                                    cmd.ExecuteNonQuery()
+                                    cmd = New OleDbCommand("UPDATE 用户权限 SET " & QuoteName(Txtname.Text) & "=" & QuoteName(Me.Text.Substring(7, Len(Me.Text) - 7)), FrmLogin.SystemCon)
+                                    cmd.ExecuteNonQuery()
+                                    cmd = New OleDbCommand("UPDATE 用户管理 SET 用户名称='" & SqlText(Txtname.Text) & "' WHERE 用户名称='" & SqlText(Me.Text.Substring(7, Len(Me.Text) - 7)) & "'", FrmLogin.SystemCon)
+                                    cmd.ExecuteNonQuery()
+                                    cmd = New OleDbCommand("ALTER TABLE 用户权限 DROP " & QuoteName(Me.Text.Substring(7, Len(Me.Text) - 7)), FrmLogin.SystemCon)
+                                    cmd.ExecuteNonQuery()
+                                End If
                             End If
                         End If
                         Me.DialogResult = System.Windows.Forms.DialogResult.OK
