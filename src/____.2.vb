@@ -35,7 +35,7 @@ Partial Public Class Frm人事报表
                         End If
                         ' Pages go across the columns first. Only after the last column do they
                         ' return to column 0 and move down to the next band of rows.
-                        If i = Me.C1FlexGrid1.Cols.Count - 1 And RowBegin + j < Me.C1FlexGrid1.Rows.Count - 1 Then
+                        If i = Me.C1FlexGrid1.Cols.Count - 1 And RowBegin + j < Me.C1FlexGrid1.Rows.Count Then
                             ColBegin = 0
                             ' Slot 0 on each page is the header row, so a page holds j-1 data rows
                             ' and RowBegin moves on by that many.
@@ -61,10 +61,11 @@ Partial Public Class Frm人事报表
             Else
                 l = (e.MarginBounds.Height - 140) / Me.C1FlexGrid1.Rows.DefaultSize '计算一页中的总行数
             End If
+            Dim CellFont As New Font("宋体", 9, FontStyle.Regular)
             For m = Me.ColBegin To Me.C1FlexGrid1.Cols.Count - 1 '开始循环打印每列
                 If Me.C1FlexGrid1.Cols(m).WidthDisplay > 0 Then
                     If width1 + Me.C1FlexGrid1.Cols(m).WidthDisplay / 0.96 <= e.MarginBounds.Width Then
-                        e.Graphics.DrawString(Me.C1FlexGrid1.GetDataDisplay(0, m), New Font("宋体", 9, FontStyle.Regular), Brushes.Black, New Rectangle(width1 + e.PageSettings.Margins.Left + 2, e.PageSettings.Margins.Top + 70, Me.C1FlexGrid1.Cols(m).WidthDisplay / 0.96, Me.C1FlexGrid1.Rows.DefaultSize), CenterAlign)
+                        e.Graphics.DrawString(Me.C1FlexGrid1.GetDataDisplay(0, m), CellFont, Brushes.Black, New Rectangle(width1 + e.PageSettings.Margins.Left + 2, e.PageSettings.Margins.Top + 70, Me.C1FlexGrid1.Cols(m).WidthDisplay / 0.96, Me.C1FlexGrid1.Rows.DefaultSize), CenterAlign)
                         e.Graphics.DrawRectangle(LinePen, New Rectangle(width1 + e.PageSettings.Margins.Left + 2, e.PageSettings.Margins.Top + 70, Me.C1FlexGrid1.Cols(m).WidthDisplay / 0.96, Me.C1FlexGrid1.Rows.DefaultSize))
                         ' Row 0 is printed above as the column header, so the data rows start at
                         ' slot 1 and show grid row n+RowBegin.
@@ -72,18 +73,18 @@ Partial Public Class Frm人事报表
                             Dim realrect As New Rectangle(width1 + e.PageSettings.Margins.Left + 2, n * Me.C1FlexGrid1.Rows.DefaultSize + e.PageSettings.Margins.Top + 70, Me.C1FlexGrid1.Cols(m).WidthDisplay / 0.96, Me.C1FlexGrid1.Rows.DefaultSize)
                             Select Case Me.C1FlexGrid1.GetCellStyleDisplay(n + RowBegin, m).TextAlign
                                 Case C1.Win.C1FlexGrid.TextAlignEnum.LeftCenter
-                                    e.Graphics.DrawString(Me.C1FlexGrid1.GetDataDisplay(n + RowBegin, m), New Font("宋体", 9, FontStyle.Regular), Brushes.Black, realrect, LeftAlign)
+                                    e.Graphics.DrawString(Me.C1FlexGrid1.GetDataDisplay(n + RowBegin, m), CellFont, Brushes.Black, realrect, LeftAlign)
                                 Case C1.Win.C1FlexGrid.TextAlignEnum.RightCenter
-                                    e.Graphics.DrawString(Me.C1FlexGrid1.GetDataDisplay(n + RowBegin, m), New Font("宋体", 9, FontStyle.Regular), Brushes.Black, realrect, RightAlign)
+                                    e.Graphics.DrawString(Me.C1FlexGrid1.GetDataDisplay(n + RowBegin, m), CellFont, Brushes.Black, realrect, RightAlign)
                                 Case C1.Win.C1FlexGrid.TextAlignEnum.CenterCenter
                                     ' A True in a Boolean column prints as a check mark, and a
                                     ' False prints as an empty cell.
                                     If ((Me.C1FlexGrid1.Cols(m).DataType Is GetType(Boolean)) And Me.C1FlexGrid1.GetDataDisplay(n + RowBegin, m) = "True") Then
-                                        e.Graphics.DrawString("√", New Font("宋体", 9, FontStyle.Regular), Brushes.Black, realrect, CenterAlign)
+                                        e.Graphics.DrawString("√", CellFont, Brushes.Black, realrect, CenterAlign)
                                     ElseIf ((Me.C1FlexGrid1.Cols(m).DataType Is GetType(Boolean)) And Me.C1FlexGrid1.GetDataDisplay(n + RowBegin, m) = "False") Then
                                         '逻辑上的布尔型为空
                                     Else
-                                        e.Graphics.DrawString(Me.C1FlexGrid1.GetDataDisplay(n + RowBegin, m), New Font("宋体", 9, FontStyle.Regular), Brushes.Black, realrect, CenterAlign)
+                                        e.Graphics.DrawString(Me.C1FlexGrid1.GetDataDisplay(n + RowBegin, m), CellFont, Brushes.Black, realrect, CenterAlign)
                                     End If
                             End Select
                             e.Graphics.DrawRectangle(LinePen, realrect)
@@ -97,12 +98,13 @@ Partial Public Class Frm人事报表
                 End If
                 ' When the last column is drawn and more rows remain, the next page starts at
                 ' column 0 of the next row band.
-                If m = Me.C1FlexGrid1.Cols.Count - 1 And RowBegin + l < Me.C1FlexGrid1.Rows.Count - 1 Then
+                If m = Me.C1FlexGrid1.Cols.Count - 1 And RowBegin + l < Me.C1FlexGrid1.Rows.Count Then
                     ColBegin = 0
                     RowBegin += l - 1
                     NewPage = True
                 End If
             Next m
+            CellFont.Dispose()
             ' The outer border starts 2 units before the cells, which begin at Top+70 and Left+2,
             ' and is 4 units larger, so it frames the whole table.
             e.Graphics.DrawRectangle(LinePen, New Rectangle(e.PageSettings.Margins.Left, e.PageSettings.Margins.Top + 68, width1 + 4, l * Me.C1FlexGrid1.Rows.DefaultSize + 4))
