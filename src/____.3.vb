@@ -58,6 +58,8 @@ Public Class Frm人才信息
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            If Myreader IsNot Nothing AndAlso Not Myreader.IsClosed Then Myreader.Close()
         End Try
     End Sub
 
@@ -215,6 +217,8 @@ Public Class Frm人才信息
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            If Myreader IsNot Nothing AndAlso Not Myreader.IsClosed Then Myreader.Close()
         End Try
     End Sub
 End Class
