@@ -404,6 +404,9 @@ Public Class PersonnelTests
                                                                                     s.BtnOK.PerformClick()
                                                                                 End Sub)
                                                      f.BtnAdd.PerformClick()
+                                                     ' A second 添加 cancelled in the picker keeps the 费用合计 row (else the last person is not saved).
+                                                     Gui.OnShow(Of Frm人员选择)(Sub(s) s.BtnCancel.PerformClick())
+                                                     f.BtnAdd.PerformClick()
                                                      For r As Integer = 1 To 2
                                                          f.C1FlexGrid1(r, "成绩") = 80 + r : f.C1FlexGrid1(r, "培训费用") = 100
                                                      Next
