@@ -412,6 +412,8 @@ Public Class PersonnelTests
                                                      Next
                                                      f.C1FlexGrid1.Row = 2
                                                      Total = f.C1FlexGrid1(3, "培训费用")
+                                                     ' 删除 on the 费用合计 row removes nothing.
+                                                     f.C1FlexGrid1.Row = 3 : f.BtnDel.PerformClick()
                                                      f.BtnOK.PerformClick()
                                                      Assert.Equal(0L, CLng(Gui.Sql("SELECT COUNT(*) FROM 培训管理")))
                                                      f.培训名称.Text = "安全培训"
