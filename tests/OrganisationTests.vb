@@ -28,6 +28,7 @@ Public Class OrganisationTests
                     Gui.OnShow(Of Frm树型项目)(Sub(t) t.BeginInvoke(Sub()
                                                                       AddDept(t, "01", "总部")
                                                                       AddDept(t, "0101", "财务部")
+                                                                      AddDept(t, "010101", "出纳")
                                                                       AddDept(t, "02", "生产部", True)
                                                                       t.BtnUp.PerformClick()
                                                                       Parent = Gui.Sql("SELECT 上级代码 FROM 部门 WHERE 部门代码='02'")

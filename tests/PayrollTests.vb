@@ -53,6 +53,16 @@ Public Class PayrollTests
                     Assert.Equal(0, CInt(Gui.Sql("SELECT COUNT(*) FROM 工资项目 WHERE 列名='津贴'")))
                     Assert.ThrowsAny(Of Exception)(Function() Gui.Sql("SELECT 津贴 FROM 工资表"))
                     Assert.Null(Gui.Sql("SELECT 列名 FROM 列属性 WHERE 列名='津贴'"))
+                    ' Deleting an item whose column holds pay asks a second time; Cancel there keeps the column and its pay.
+                    Gui.OnShow(Of fentalix.Frm工资项目)(Sub(f) f.BeginInvoke(Sub()
+                                                                             Gui.Answers.Enqueue(DialogResult.OK) : Gui.Answers.Enqueue(DialogResult.Cancel)
+                                                                             f.C1FlexGrid1.Select(f.C1FlexGrid1.FindRow("基本工资", 1, 0, True, True, True), 0)
+                                                                             f.BtnDelete.PerformClick()
+                                                                             Gui.Answers.Clear()
+                                                                             f.Close()
+                                                                         End Sub))
+                    Gui.Click(Forms.FrmMain.工资项目)
+                    Assert.Equal(1000.0, CDbl(Gui.Sql("SELECT 基本工资 FROM 工资表")))
                 End Sub)
     End Sub
 

@@ -93,11 +93,14 @@ Public Class RecruitmentTests
                     Assert.Equal(4L, CLng(Gui.Sql("SELECT COUNT(*) FROM 待聘岗位")))
                     L.C1FlexGrid1.Row = 1
                     Gui.OnShow(Of Frm招聘计划)(Sub(f)
-                                                   f.计划名称.Text = "秋季招聘"
+                                                   f.计划名称.Text = "秋季招聘" : f.计划编号.Text = "JH03"
                                                    f.BtnOK.PerformClick()
                                                End Sub)
                     L.修改.PerformClick()
-                    Assert.Equal("秋季招聘", Gui.Sql("SELECT 计划名称 FROM 招聘计划 WHERE 计划编号=?", L.Dv1(0)("计划编号")))
+                    Assert.Equal("秋季招聘", Gui.Sql("SELECT 计划名称 FROM 招聘计划 WHERE 计划编号='JH03'"))
+                    ' A changed number takes the plan's posts along.
+                    Assert.Equal(2L, CLng(Gui.Sql("SELECT COUNT(*) FROM 待聘岗位 WHERE 计划编号='JH03'")))
+                    Assert.Equal(4L, CLng(Gui.Sql("SELECT COUNT(*) FROM 待聘岗位")))
                     L.C1FlexGrid1.Row = 2
                     L.删除.PerformClick()
                     Assert.Equal(1L, CLng(Gui.Sql("SELECT COUNT(*) FROM 招聘计划")))
