@@ -61,7 +61,7 @@ Public Class Frm人员奖惩
 
     Private Sub 职员代码_ModalButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 职员代码.ModalButtonClick
         Try
-            Dim Frm As New Frm人员选择
+            Using Frm As New Frm人员选择
             Frm.Multi = False
             If Frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 人事档案ID = Frm.C1FlexGrid1.Rows(Frm.C1FlexGrid1.RowSel)("ID")
@@ -69,6 +69,7 @@ Public Class Frm人员奖惩
                 部门.Text = Frm.C1FlexGrid1.Rows(Frm.C1FlexGrid1.RowSel)("部门")
                 职员姓名.Text = Frm.C1FlexGrid1.Rows(Frm.C1FlexGrid1.RowSel)("职员姓名")
             End If
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -77,13 +78,14 @@ Public Class Frm人员奖惩
 
     Private Sub 批准人_ModalButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 批准人.ModalButtonClick
         Try
-            Dim Frm As New Frm人员选择
+            Using Frm As New Frm人员选择
             Frm.Multi = False
             If Frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 批准人ID = Frm.C1FlexGrid1.Rows(Frm.C1FlexGrid1.RowSel)("ID")
                 批准人.Text = Frm.C1FlexGrid1.Rows(Frm.C1FlexGrid1.RowSel)("职员姓名")
                 批准部门.Text = Frm.C1FlexGrid1.Rows(Frm.C1FlexGrid1.RowSel)("部门")
             End If
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

@@ -66,7 +66,7 @@ Public Class Frm合同管理
 
     Private Sub BtnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAdd.Click
         Try
-            Dim Dlg As New Frm人员选择
+            Using Dlg As New Frm人员选择
             Dlg.Multi = True
             If Dlg.ShowDialog = Windows.Forms.DialogResult.OK Then
                 ' Row 0 is the fixed header, so data rows start at 1. The bound is Int16, so more
@@ -86,6 +86,7 @@ Public Class Frm合同管理
                     End If
                 Next
             End If
+            End Using
             C1FlexGrid1.Cols("合同编号").StyleNew.BackColor = Color.White
 
         Catch ex As Exception

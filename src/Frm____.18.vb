@@ -7,7 +7,7 @@ Public Class Frm培训管理
 
     Private Sub BtnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAdd.Click
         Try
-            Dim frm As New Frm人员选择
+            Using frm As New Frm人员选择
             frm.Multi = True
 
             If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -54,6 +54,7 @@ Public Class Frm培训管理
                 ' costs in rows 1 to 3.
                 C1FlexGrid1.Rows(C1FlexGrid1.Rows.Count - 1)("培训费用") = C1FlexGrid1.Aggregate(C1.Win.C1FlexGrid.AggregateEnum.Sum, 1, C1FlexGrid1.Cols.IndexOf("培训费用"), C1FlexGrid1.Rows.Count - 2, C1FlexGrid1.Cols.IndexOf("培训费用"))
             End If
+            End Using
 
         Catch ex As Exception
             MsgBox(ex.Message)

@@ -280,10 +280,9 @@ Public Class Frm工资录入
     End Sub
 
     Private Sub 新增_Click(ByVal sender As System.Object, ByVal e As C1.Win.C1Command.ClickEventArgs) Handles 新增.Click
-        Dim SelectFrm As Frm人员选择
         Dim i As Int16
         Try
-            SelectFrm = New Frm人员选择
+            Using SelectFrm As New Frm人员选择
             SelectFrm.Multi = True
             If SelectFrm.ShowDialog = Windows.Forms.DialogResult.OK Then
                 For i = 1 To SelectFrm.C1FlexGrid1.Rows.Count - 1
@@ -294,6 +293,7 @@ Public Class Frm工资录入
                     End If
                 Next
             End If
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

@@ -107,12 +107,13 @@ Public Class Frm招聘甄选
 
     Private Sub 面试人_ModalButtonClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles 甄选面试人.ModalButtonClick
         Try
-            Dim Frm As New Frm人员选择
+            Using Frm As New Frm人员选择
             ' Single selection, so RowSel gives the chosen person.
             Frm.Multi = False
             If Frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                 甄选面试人.Text = Frm.C1FlexGrid1.Rows(Frm.C1FlexGrid1.RowSel).Item("职员姓名")
             End If
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

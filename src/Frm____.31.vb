@@ -138,11 +138,12 @@ Public Class Frm招聘面试
 
     Private Sub 面试人_ModalButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 初试面试人.ModalButtonClick
         Try
-            Dim Frm As New Frm人员选择
+            Using Frm As New Frm人员选择
             Frm.Multi = False
             If Frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Me.初试面试人.Text = Frm.C1FlexGrid1.Rows(Frm.C1FlexGrid1.RowSel).Item("职员姓名")
             End If
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

@@ -62,7 +62,7 @@ Public Class Frm考评管理
 
     Private Sub 职员代码_ModalButtonClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles 职员代码.ModalButtonClick
         Try
-            Dim Frm As New Frm人员选择
+            Using Frm As New Frm人员选择
             ' With single selection, RowSel is the one chosen row read after OK.
             Frm.Multi = False
             If Frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -71,6 +71,7 @@ Public Class Frm考评管理
                 部门.Text = Frm.C1FlexGrid1.Rows(Frm.C1FlexGrid1.RowSel).Item("部门")
                 职员姓名.Text = Frm.C1FlexGrid1.Rows(Frm.C1FlexGrid1.RowSel).Item("职员姓名")
             End If
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -116,12 +117,13 @@ Public Class Frm考评管理
 
     Private Sub 考评人_ModalButtonClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles 考评人.ModalButtonClick
         Try
-            Dim Frm As New Frm人员选择
+            Using Frm As New Frm人员选择
             Frm.Multi = False
             If Frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 考评人ID = Frm.C1FlexGrid1.Rows(Frm.C1FlexGrid1.RowSel).Item("ID")
                 考评人.Text = Frm.C1FlexGrid1.Rows(Frm.C1FlexGrid1.RowSel).Item("职员姓名")
             End If
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

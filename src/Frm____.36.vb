@@ -83,7 +83,7 @@ Public Class Frm职称评定
 
     Private Sub 职员代码_ModalButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 职员代码.ModalButtonClick
         Try
-            Dim F As New Frm人员选择
+            Using F As New Frm人员选择
             ' Only one person may be picked, because the fields below read just the RowSel row.
             F.Multi = False
             If F.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -92,6 +92,7 @@ Public Class Frm职称评定
                 部门.Text = F.C1FlexGrid1.Rows(F.C1FlexGrid1.RowSel).Item("部门")
                 职员姓名.Text = F.C1FlexGrid1.Rows(F.C1FlexGrid1.RowSel).Item("职员姓名")
             End If
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
