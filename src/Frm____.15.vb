@@ -209,7 +209,7 @@ Public Class Frm人员选择
             Dim Mydv As DataView
             Dim mynode As TreeNode
             Mydv = New DataView(DSTree.Tables(0))
-            Mydv.RowFilter = "上级代码 ='" & ParentID & "'"
+            Mydv.RowFilter = "上级代码 ='" & ParentID.Replace("'", "''") & "'"
             For Each rs As DataRowView In Mydv
                 If pNode Is Nothing Then
                     mynode = TreeView1.Nodes(0).Nodes.Add(Nothing, rs("部门名称"), 1, 2)

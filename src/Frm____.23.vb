@@ -172,7 +172,7 @@ Partial Public Class Frm工资报表
                         Dim dv As New DataView
                         dv.Table = Dv1.ToTable()
                         ' Limits the ledger to the employee at RowSel.
-                        dv.RowFilter = "职员代码='" + Dv1.Item(RowSel)("职员代码") + "'"
+                        dv.RowFilter = "职员代码='" + Dv1.Item(RowSel)("职员代码").ToString.Replace("'", "''") + "'"
                         DvTable = dv.ToTable()
                         C1FlexGrid1.DataSource = DvTable
                         MyRow = DvTable.NewRow

@@ -11,7 +11,7 @@ Public Class Frm树型项目
             ' Me.Text names both the table and its columns, e.g. "部门" gives table 部门 with columns
             ' 部门代码 and 部门名称. Root rows are found by an empty parent code, which Round writes for
             ' every root.
-            DV.RowFilter = "上级代码 ='" & ParentID & "'"
+            DV.RowFilter = "上级代码 ='" & ParentID.Replace("'", "''") & "'"
             For Each dr As DataRowView In DV
                 Dim ptNode As TreeNode
                 If pNode Is Nothing Then
