@@ -173,30 +173,33 @@ Public Class Frm过滤
     End Sub
 
     Private Sub Planname_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Planname.DropDown
+        Dim dr As OleDb.OleDbDataReader = Nothing
         Try
             Me.Planname.Items.Clear()
 
 
             Dim cmd As New OleDb.OleDbCommand("SELECT 方案名称 FROM 过滤方案 where 所属窗体=?", FrmLogin.SystemCon)
             cmd.Parameters.AddWithValue("@所属窗体", Me.Text)
-            Dim dr As OleDb.OleDbDataReader = cmd.ExecuteReader
+            dr = cmd.ExecuteReader
             Do While dr.Read
                 Me.Planname.Items.Add(dr("方案名称"))
             Loop
             dr.Close()
         Catch ex As Exception
+            If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
             MsgBox(ex.Message)
         End Try
     End Sub
 
     Private Sub Planname_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Planname.SelectedIndexChanged
+        Dim dr As OleDb.OleDbDataReader = Nothing
         Try
             BtnDel.Enabled = True
             btnallclear_Click(sender, e)
             Dim cmd As New OleDb.OleDbCommand("SELECT 过滤条件 FROM 过滤方案 WHERE 所属窗体=? AND 方案名称=?", FrmLogin.SystemCon)
             cmd.Parameters.AddWithValue("@所属窗体", Me.Text)
             cmd.Parameters.AddWithValue("@方案名称", Me.Planname.Text)
-            Dim dr As OleDb.OleDbDataReader = cmd.ExecuteReader
+            dr = cmd.ExecuteReader
             Do While dr.Read
                 Dim i As Short = 0
                 For Each s As String In dr("过滤条件").Split(ControlChars.Tab)
@@ -212,6 +215,7 @@ Public Class Frm过滤
             Loop
             dr.Close()
         Catch ex As Exception
+            If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
             MsgBox(ex.Message)
         End Try
 

@@ -42,6 +42,7 @@ Public Class Frm人员变动
       End If
       End Using
     Catch ex As Exception
+      If Myreader IsNot Nothing AndAlso Not Myreader.IsClosed Then Myreader.Close()
       MsgBox(ex.Message)
     End Try
   End Sub
@@ -113,6 +114,7 @@ Public Class Frm人员变动
       Loop
       Myreader.Close()
     Catch ex As Exception
+      If Myreader IsNot Nothing AndAlso Not Myreader.IsClosed Then Myreader.Close()
       MsgBox(ex.Message)
     End Try
   End Sub
@@ -127,6 +129,7 @@ Public Class Frm人员变动
       Loop
       Myreader.Close()
     Catch ex As Exception
+      If Myreader IsNot Nothing AndAlso Not Myreader.IsClosed Then Myreader.Close()
       MsgBox(ex.Message)
     End Try
   End Sub

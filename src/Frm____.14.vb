@@ -106,6 +106,7 @@ Public Class Frm人员奖惩
             Loop
             Myreader.Close()
         Catch ex As Exception
+            If Myreader IsNot Nothing AndAlso Not Myreader.IsClosed Then Myreader.Close()
             MsgBox(ex.Message)
         End Try
     End Sub

@@ -293,6 +293,7 @@ Public Class Frm人员选择
                 Me.C1FlexGrid1.Cols("选中").Visible = False
             End If
         Catch ex As Exception
+            If Me.Myreader IsNot Nothing AndAlso Not Me.Myreader.IsClosed Then Me.Myreader.Close()
             MsgBox(ex.Message)
         End Try
     End Sub

@@ -71,6 +71,7 @@ Public Class Frm人才录用
             C1FlexGrid1.Row = -1
             AddHandler C1FlexGrid1.RowColChange, AddressOf C1FlexGrid1_RowColChange
         Catch ex As Exception
+            If Myreader IsNot Nothing AndAlso Not Myreader.IsClosed Then Myreader.Close()
             MsgBox(ex.Message)
         End Try
     End Sub

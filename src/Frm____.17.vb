@@ -5,6 +5,7 @@ Public Class Frm合同管理
     Dim Myreader As OleDb.OleDbDataReader
     Friend ID As String
     Private Sub Frm合同管理_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        Dim Greader As OleDbDataReader = Nothing
         Try
             If ID <> "" Then
                 Cmd = New OleDbCommand("SELECT 合同管理.ID,合同管理.人事档案ID,合同管理.合同编号,合同管理.合同类型,合同管理.签订日期,合同管理.生效日期,合同管理.终止日期,合同管理.合同状态,合同管理.备注,人事档案.职员代码 AS 职员代码,人事档案.职员姓名 AS 职员姓名,人事档案.部门 AS 部门 FROM 人事档案 INNER JOIN 合同管理 ON 人事档案.ID=合同管理.人事档案ID WHERE 合同管理.ID=?", FrmLogin.SystemCon)
@@ -15,7 +16,7 @@ Public Class Frm合同管理
                     C1FlexGrid1.Rows(C1FlexGrid1.Rows.Count - 1).Item("人事档案ID") = Myreader("人事档案ID")
                     Dim Cmd As New OleDbCommand("SELECT 职员代码,职员姓名,部门 FROM 人事档案 WHERE ID=?", FrmLogin.SystemCon)
                     Cmd.Parameters.AddWithValue("?", Myreader("人事档案ID").ToString)
-                    Dim Greader = Cmd.ExecuteReader
+                    Greader = Cmd.ExecuteReader
                     While Greader.Read
                         C1FlexGrid1.Rows(C1FlexGrid1.Rows.Count - 1).Item("职员代码") = Greader("职员代码")
                         C1FlexGrid1.Rows(C1FlexGrid1.Rows.Count - 1).Item("职员姓名") = Greader("职员姓名")
@@ -60,6 +61,7 @@ Public Class Frm合同管理
             End If
         Catch ex As Exception
             If Myreader IsNot Nothing AndAlso Not Myreader.IsClosed Then Myreader.Close()
+            If Greader IsNot Nothing AndAlso Not Greader.IsClosed Then Greader.Close()
             MsgBox(ex.Message)
         End Try
     End Sub
@@ -107,6 +109,7 @@ Public Class Frm合同管理
             End While
             Myreader.Close()
         Catch ex As Exception
+            If Myreader IsNot Nothing AndAlso Not Myreader.IsClosed Then Myreader.Close()
             MsgBox(ex.Message)
         End Try
     End Sub

@@ -57,6 +57,7 @@ Public Class Frm培训管理
             End Using
 
         Catch ex As Exception
+            If Myreader IsNot Nothing AndAlso Not Myreader.IsClosed Then Myreader.Close()
             MsgBox(ex.Message)
         End Try
     End Sub

@@ -208,6 +208,7 @@ Public Class Frm工资录入
             End Select
             FrmMdi.Msg.Text = "记录总数：" & C1FlexGrid1.Rows.Count - 1
         Catch ex As Exception
+            If Myreader IsNot Nothing AndAlso Not Myreader.IsClosed Then Myreader.Close()
             MsgBox(ex.Message)
         End Try
     End Sub
@@ -723,6 +724,7 @@ Public Class Frm工资录入
                     FrmGZSJLR_Load(sender, e)
             End Select
         Catch ex As Exception
+            If Myreader IsNot Nothing AndAlso Not Myreader.IsClosed Then Myreader.Close()
             MsgBox(ex.Message)
         End Try
     End Sub

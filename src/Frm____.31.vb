@@ -71,6 +71,7 @@ Public Class Frm招聘面试
             C1FlexGrid1.Row = -1
             AddHandler C1FlexGrid1.RowColChange, AddressOf C1FlexGrid1_RowColChange
         Catch ex As Exception
+            If Myreader IsNot Nothing AndAlso Not Myreader.IsClosed Then Myreader.Close()
             MsgBox(ex.Message)
             RemoveHandler C1FlexGrid1.RowColChange, AddressOf C1FlexGrid1_RowColChange
             AddHandler C1FlexGrid1.RowColChange, AddressOf C1FlexGrid1_RowColChange
