@@ -84,13 +84,13 @@ Public Class Frm人员变动
           Me.C1FlexGrid1.Rows(Me.C1FlexGrid1.Rows.Count - 1).Item("工资等级") = Myreader.Item("变动前工资等级")
           ' The shared fields are set on every row read, so the last row wins.
           Me.变动后部门.Value = Myreader.Item("变动后部门")
-          Me.变动后岗位.Text = Myreader.Item("变动后岗位")
-          Me.变动后工资等级.Text = Myreader.Item("变动后工资等级")
+          Me.变动后岗位.Text = Myreader.Item("变动后岗位").ToString
+          Me.变动后工资等级.Text = Myreader.Item("变动后工资等级").ToString
           ' ToString turns a handler missing from the LEFT JOIN into empty text.
           Me.经办人.Text = Myreader.Item("经办人").ToString
           Me.经办人ID = Myreader.Item("经办人ID")
           Me.变动日期.Value = Myreader.Item("变动日期")
-          Me.变动说明.Text = Myreader.Item("变动说明")
+          Me.变动说明.Text = Myreader.Item("变动说明").ToString
         Loop
         Myreader.Close()
         ' Edit mode saves only the one existing record, so adding or removing rows would have no

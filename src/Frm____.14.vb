@@ -19,14 +19,14 @@ Public Class Frm人员奖惩
                 Myreader = Cmd.ExecuteReader()
                 Do While Myreader.Read()
                     人事档案ID = Myreader("人事档案ID")
-                    职员代码.Text = Myreader("职员代码")
-                    职员姓名.Text = Myreader("职员姓名")
-                    部门.Text = Myreader("部门")
-                    奖惩类型.Text = Myreader("奖惩类型")
-                    奖惩内容.Text = Myreader("奖惩内容")
-                    奖惩级别.Text = Myreader("奖惩级别")
-                    奖惩原因.Text = Myreader("奖惩原因")
-                    撤消原因.Text = Myreader("撤消原因")
+                    职员代码.Text = Myreader("职员代码").ToString
+                    职员姓名.Text = Myreader("职员姓名").ToString
+                    部门.Text = Myreader("部门").ToString
+                    奖惩类型.Text = Myreader("奖惩类型").ToString
+                    奖惩内容.Text = Myreader("奖惩内容").ToString
+                    奖惩级别.Text = Myreader("奖惩级别").ToString
+                    奖惩原因.Text = Myreader("奖惩原因").ToString
+                    撤消原因.Text = Myreader("撤消原因").ToString
                     批准人ID = Myreader("批准人ID")
                     If Not IsDBNull(Myreader("批准人")) Then
                         批准人.Text = Myreader("批准人")
@@ -34,7 +34,7 @@ Public Class Frm人员奖惩
                     If Not IsDBNull(Myreader("批准部门")) Then
                         批准部门.Text = Myreader("批准部门")
                     End If
-                    状态.Text = Myreader("状态")
+                    状态.Text = Myreader("状态").ToString
                     If Not IsDBNull(Myreader("奖励金额")) Then
                         奖励金额.Value = Myreader("奖励金额")
                     End If

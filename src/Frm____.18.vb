@@ -80,14 +80,14 @@ Public Class Frm培训管理
                     C1FlexGrid1.Rows(C1FlexGrid1.Rows.Count - 1)("备注") = Myreader("备注")
                     C1FlexGrid1.Rows(C1FlexGrid1.Rows.Count - 1)("成绩") = Myreader("成绩")
                     C1FlexGrid1.Rows(C1FlexGrid1.Rows.Count - 1)("培训费用") = Myreader("培训费用")
-                    培训名称.Text = Myreader("培训名称")
-                    培训内容.Text = Myreader("培训内容")
-                    培训对象.Text = Myreader("培训对象")
+                    培训名称.Text = Myreader("培训名称").ToString
+                    培训内容.Text = Myreader("培训内容").ToString
+                    培训对象.Text = Myreader("培训对象").ToString
                     If IsDBNull(Myreader("开始时间")) Then 开始时间.Text = "" Else 开始时间.Value = Myreader("开始时间")
                     If IsDBNull(Myreader("结束时间")) Then 结束时间.Text = "" Else 结束时间.Value = Myreader("结束时间")
-                    培训单位.Text = Myreader("培训单位")
-                    培训讲师.Text = Myreader("培训讲师")
-                    培训地点.Text = Myreader("培训地点")
+                    培训单位.Text = Myreader("培训单位").ToString
+                    培训讲师.Text = Myreader("培训讲师").ToString
+                    培训地点.Text = Myreader("培训地点").ToString
                 End While
                 Myreader.Close()
 

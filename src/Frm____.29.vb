@@ -89,9 +89,9 @@ Public Class Frm招聘甄选
                 Myreader = Cmd.ExecuteReader()
                 ' If several records match, the last one read fills the labels.
                 While Myreader.Read
-                    初试日期.Text = Myreader("初试日期")
-                    初试面试人.Text = Myreader("初试面试人")
-                    初试意见.Text = Myreader("初试意见")
+                    初试日期.Text = Myreader("初试日期") & ""
+                    初试面试人.Text = Myreader("初试面试人").ToString
+                    初试意见.Text = Myreader("初试意见").ToString
                 End While
                 Myreader.Close()
 
