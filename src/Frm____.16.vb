@@ -73,6 +73,8 @@ Public Class Frm人才录用
         Catch ex As Exception
             If Myreader IsNot Nothing AndAlso Not Myreader.IsClosed Then Myreader.Close()
             MsgBox(ex.Message)
+            RemoveHandler C1FlexGrid1.RowColChange, AddressOf C1FlexGrid1_RowColChange
+            AddHandler C1FlexGrid1.RowColChange, AddressOf C1FlexGrid1_RowColChange
         End Try
     End Sub
     Private Sub C1FlexGrid1_RowColChange(ByVal sender As Object, ByVal e As System.EventArgs)
