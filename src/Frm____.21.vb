@@ -219,6 +219,7 @@ Public Class Frm工资录入
         Dim j As Int16
         Dim DisplayType As String
         Dim Max As Int16
+        Dim tr As OleDbTransaction = Nothing
         If Find Then ClearFind()
         C1FlexGrid1.Focus()
         Select Case Me.Text
@@ -226,6 +227,8 @@ Public Class Frm工资录入
                 FrmMdi.ProgressBar1.Visible = True
                 MyTable.AcceptChanges()
                 Max = MyTable.Rows.Count - 1
+                Try
+                tr = FrmLogin.SystemCon.BeginTransaction()
                 For i = 0 To Max
                     FrmMdi.ProgressBar1.Value = (100 * i) / MyTable.Rows.Count
                     StrSql = ""
@@ -255,12 +258,17 @@ Public Class Frm工资录入
                             End Select
                         End If
                     Next
-                    cmd = New OleDbCommand("UPDATE 工资表 SET " & StrSql.TrimEnd(",") & " WHERE ID=" & MyTable.Rows(i)("ID").ToString, FrmLogin.SystemCon)
+                    cmd = New OleDbCommand("UPDATE 工资表 SET " & StrSql.TrimEnd(",") & " WHERE ID=" & MyTable.Rows(i)("ID").ToString, FrmLogin.SystemCon, tr)
                     For Each StrParam As Object In StrParams
                         cmd.Parameters.AddWithValue("?", StrParam)
                     Next
                     cmd.ExecuteNonQuery()
                 Next
+                tr.Commit()
+                Catch ex As Exception
+                    If tr IsNot Nothing AndAlso tr.Connection IsNot Nothing Then tr.Rollback()
+                    Throw
+                End Try
                 FrmMdi.ProgressBar1.Visible = False
             Case "计件工资"
                 MyTable.AcceptChanges()
