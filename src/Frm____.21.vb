@@ -693,6 +693,7 @@ Public Class Frm工资录入
                 For j = FindColIndex To C1FlexGrid1.Cols.Count - 1
                     If ((C1FlexGrid1.GetDataDisplay(i, j) = StrTmp And NewFind.R精确匹配.Checked) Or (C1FlexGrid1.GetDataDisplay(i, j).IndexOf(StrTmp) <> -1 And Not NewFind.R精确匹配.Checked)) And C1FlexGrid1.Cols(j).AllowEditing Or ((C1FlexGrid1.GetDataDisplay(i, j) = NewFind.R查找内容.Text And NewFind.R精确匹配.Checked) Or (C1FlexGrid1.GetDataDisplay(i, j).IndexOf(NewFind.R查找内容.Text) <> -1 And Not NewFind.R精确匹配.Checked)) And C1FlexGrid1.Cols(j).AllowEditing Then
                         C1FlexGrid1(i, j) = NewFind.R替换内容.Text
+                        HasChange = True
                         If NewFind.R突出显示.Checked Then Me.C1FlexGrid1.SetCellStyle(i, j, cs)
                         FindColIndex = j + 1
                         FindRowIndex = i
