@@ -99,6 +99,7 @@ Public Class Frm人员变动
         Me.BtnDel.Enabled = False
       End If
     Catch ex As Exception
+      If Myreader IsNot Nothing AndAlso Not Myreader.IsClosed Then Myreader.Close()
       MsgBox(ex.Message)
     End Try
   End Sub

@@ -88,9 +88,9 @@ Public Class Frm人才录用
                 Cmd.Parameters.AddWithValue("@人才储备ID", C1FlexGrid1.Rows(C1FlexGrid1.RowSel)("人才储备ID"))
                 Myreader = Cmd.ExecuteReader()
                 While Myreader.Read
-                    甄选日期.Text = Myreader("甄选日期")
-                    甄选面试人.Text = Myreader("甄选面试人")
-                    甄选意见.Text = Myreader("甄选意见")
+                    甄选日期.Text = Myreader("甄选日期") & ""
+                    甄选面试人.Text = Myreader("甄选面试人").ToString
+                    甄选意见.Text = Myreader("甄选意见").ToString
                 End While
                 Myreader.Close()
                 录用日期.Value = C1FlexGrid1.Rows(C1FlexGrid1.RowSel)("录用日期")

@@ -924,6 +924,7 @@ Public Class Frm工资录入
                 HasChange = True
             End If
         Catch ex As Exception
+            If Myreader IsNot Nothing AndAlso Not Myreader.IsClosed Then Myreader.Close()
             MsgBox(ex.Message)
         End Try
     End Sub
