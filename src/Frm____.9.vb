@@ -104,7 +104,7 @@ Partial Public Class Frm人事报表
     Private Sub Sub_Tree(ByVal n As TreeNode)
         Try
             If n.SelectedImageIndex = 2 Then
-                Sub_TreeNode = Sub_TreeNode & "部门='" & n.Text & "' OR "
+                Sub_TreeNode = Sub_TreeNode & "部门='" & n.Text.Replace("'", "''") & "' OR "
             End If
             For Each x As TreeNode In n.Nodes
                 Sub_Tree(x)
@@ -127,7 +127,7 @@ Partial Public Class Frm人事报表
                     If ComboBox1.Text = "<全部类别人员>" Then
                         Str1 = "人员类别 LIKE '%'"
                     Else
-                        Str1 = "人员类别='" & ComboBox1.Text & "'"
+                        Str1 = "人员类别='" & ComboBox1.Text.Replace("'", "''") & "'"
                     End If
                     ' The first true case wins. The Nothing check must stay first, or the later
                     ' cases would dereference a missing node.
@@ -149,7 +149,7 @@ Partial Public Class Frm人事报表
                                 Str2 = "部门=''"
                             End If
                         Case TreeView1.SelectedNode.SelectedImageIndex = 2
-                            Str2 = "部门='" & TreeView1.SelectedNode.Text & "'"
+                            Str2 = "部门='" & TreeView1.SelectedNode.Text.Replace("'", "''") & "'"
                         Case Else
                             Str2 = "部门 LIKE '%'"
                     End Select
@@ -167,7 +167,7 @@ Partial Public Class Frm人事报表
                                         ' result. Example: input "zs" is compared with the first 2
                                         ' characters.
                                         If Me.FindTextBox.Text.ToUpper = strPY.Substring(0, Len(Me.FindTextBox.Text)) Then
-                                            Str3 = Str3 & "职员姓名='" & Me.C1FlexGrid1.Rows(i).Item("职员姓名").ToString & "' OR "
+                                            Str3 = Str3 & "职员姓名='" & Me.C1FlexGrid1.Rows(i).Item("职员姓名").ToString.Replace("'", "''") & "' OR "
                                         End If
                                     End If
                                 End If
@@ -202,7 +202,7 @@ Partial Public Class Frm人事报表
                                 strPY = Frm人员选择.getPY(Me.C1FlexGrid1.Rows(i).Item("职员姓名"))
                                 If Me.FindTextBox.Text.Length <= strPY.Length Then
                                     If Me.FindTextBox.Text.ToUpper = strPY.Substring(0, Len(Me.FindTextBox.Text)) Then
-                                        Str3 = Str3 & "职员姓名='" & Me.C1FlexGrid1.Rows(i).Item("职员姓名").ToString & "' OR "
+                                        Str3 = Str3 & "职员姓名='" & Me.C1FlexGrid1.Rows(i).Item("职员姓名").ToString.Replace("'", "''") & "' OR "
                                     End If
                                 End If
                             Next
@@ -213,7 +213,7 @@ Partial Public Class Frm人事报表
                                 Str4 = "职员姓名=''"
                             End If
                         Else
-                            Str4 = "职员姓名 Like '%" & Me.FindTextBox.Text & "%'"
+                            Str4 = "职员姓名 Like '%" & Me.FindTextBox.Text.Replace("'", "''") & "%'"
                         End If
                     End If
                     ' Talent records are filtered by name only; category and department are not
