@@ -130,7 +130,7 @@ Partial Public Class Frm个人信息
                     Cmd = New OleDbCommand("UPDATE 人事档案 SET 相片=? WHERE ID=" & Frm人事报表.Dv1(Frm人事报表.C1FlexGrid1.Row - 1)("ID").ToString, FrmLogin.SystemCon)
                     Dim MyStream1 As New MemoryStream
                     PictureBox1.BackgroundImage.Save(MyStream1, ImageFormat.Jpeg)
-                    Dim MyBuff1() As Byte = MyStream1.GetBuffer
+                    Dim MyBuff1() As Byte = MyStream1.ToArray
                     MyStream1.Close()
                     Cmd.Parameters.Add(New OleDbParameter("相片", OleDbType.VarBinary, MyBuff1.Length, "相片")).Value = MyBuff1
                     Cmd.ExecuteNonQuery()
