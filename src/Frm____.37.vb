@@ -50,6 +50,7 @@ Public Class Frm证照管理
             openfile.RestoreDirectory = True
             openfile.Filter = "JPEG(*.jpg)|*.jpg|All files (*.*)|*.*"
             If openfile.ShowDialog() = Windows.Forms.DialogResult.OK And openfile.FileName.Length > 0 Then
+                If PictureBox1.BackgroundImage IsNot Nothing Then PictureBox1.BackgroundImage.Dispose()
                 PictureBox1.BackgroundImage = Image.FromFile(openfile.FileName)
                 图片路径.Text = openfile.FileName
             End If

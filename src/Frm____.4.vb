@@ -109,6 +109,7 @@ Partial Public Class Frm个人信息
                 C1FlexGrid1.Clear(ClearFlags.Content, 0, 1, C1FlexGrid1.Rows.Count - 1, 1)
                 C1FlexGrid1.Clear(ClearFlags.Content, 0, 3, C1FlexGrid1.Rows.Count - 1, 3)
                 C1FlexGrid1.Clear(ClearFlags.Content, 0, 5, C1FlexGrid1.Rows.Count - 1, 5)
+                If PictureBox1.BackgroundImage IsNot Nothing Then PictureBox1.BackgroundImage.Dispose()
                 PictureBox1.BackgroundImage = Nothing
             Else
                 For p As Short = 0 To 2

@@ -353,6 +353,7 @@ Partial Public Class Frm人事报表
     ''' </summary>
     Private Sub C1FlexGrid1_SelChange(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
+            If PictureBox1.BackgroundImage IsNot Nothing Then PictureBox1.BackgroundImage.Dispose()
             PictureBox1.BackgroundImage = Nothing
             If C1FlexGrid1.Row > 0 Then
                 Cmd = New OleDbCommand("SELECT 相片 FROM 人事档案 WHERE ID=?", FrmLogin.SystemCon)
