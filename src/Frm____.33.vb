@@ -88,13 +88,14 @@ Public Class Frm物品管理
 
     Private Sub 职员代码_ModalButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 职员代码.ModalButtonClick
         Try
-            Dim Frm As New Frm人员选择
+            Using Frm As New Frm人员选择
             Frm.Multi = False
             If Frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                 人事档案ID = Frm.C1FlexGrid1.Rows(Frm.C1FlexGrid1.RowSel)("ID")
                 职员代码.Text = Frm.C1FlexGrid1.Rows(Frm.C1FlexGrid1.RowSel)("职员代码")
                 职员姓名.Text = Frm.C1FlexGrid1.Rows(Frm.C1FlexGrid1.RowSel)("职员姓名")
             End If
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

@@ -61,7 +61,7 @@ Public Class Frm证照管理
 
     Private Sub 职员代码_ModalButtonClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles 职员代码.ModalButtonClick
         Try
-            Dim person As New Frm人员选择
+            Using person As New Frm人员选择
             person.Multi = False
             If person.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 '载入信息
@@ -70,6 +70,7 @@ Public Class Frm证照管理
                 部门.Text = person.C1FlexGrid1.Rows(person.C1FlexGrid1.RowSel).Item("部门")
                 职员姓名.Text = person.C1FlexGrid1.Rows(person.C1FlexGrid1.RowSel).Item("职员姓名")
             End If
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
