@@ -249,7 +249,8 @@ Public Class PersonnelTests
                     Assert.True(Gui.Login())
                     Dim L = Open("人事档案")
                     AddPeople(L, {"001", "张三", "正式员工", "财务部"}, {"002", "李四", "试用员工", "生产部"})
-                    L.C1FlexGrid1.Row = 1
+                    ' A range dragged from 002 up to 001: the row the selection ends on, 001, is the one named and deleted.
+                    L.C1FlexGrid1.Row = 2 : L.C1FlexGrid1.RowSel = 1
                     Gui.Answers.Enqueue(DialogResult.OK) : Gui.Answers.Enqueue(DialogResult.No)
                     L.删除.PerformClick()
                     Assert.Equal(2L, CLng(Gui.Sql("SELECT COUNT(*) FROM 人事档案")))
