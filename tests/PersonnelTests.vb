@@ -513,11 +513,19 @@ Public Class PersonnelTests
                 End Sub)
     End Sub
 
-    ' P18: two articles issued to one employee, the 总价 worked out; one edited, one deleted.
+    ' P18: two articles issued to one employee, the 总价 worked out; one edited, one deleted. Articles with
+    ' no employee picked are refused, and a 数量 edited just before 确定 gives the new 总价.
     <Fact>
     Public Sub P18_ArticlesAddEditDelete()
         Gui.Run(Sub()
                     Dim L = TwoPeople("物品管理")
+                    Dialog(Of Frm物品管理)(L.新增, Sub(f)
+                                                     f.BtnAdd.PerformClick()
+                                                     f.C1FlexGrid1(1, "物品名称") = "工服" : f.C1FlexGrid1(1, "数量") = 1 : f.C1FlexGrid1(1, "单价") = 50.0
+                                                     f.BtnOK.PerformClick()
+                                                     If f.Visible Then f.Close()
+                                                 End Sub)
+                    Assert.Equal(0L, CLng(Gui.Sql("SELECT COUNT(*) FROM 物品管理")))
                     Dialog(Of Frm物品管理)(L.新增, Sub(f)
                                                      Pick(f.职员代码, 2)
                                                      For r As Integer = 1 To 2
@@ -531,10 +539,11 @@ Public Class PersonnelTests
                     Assert.Equal(150.0, CDbl(Gui.Sql("SELECT SUM(总价) FROM 物品管理 WHERE 人事档案ID=2")))
                     L.C1FlexGrid1.Row = 1
                     Dialog(Of Frm物品管理)(L.修改, Sub(f)
-                                                     f.C1FlexGrid1(1, "备注") = "已还"
+                                                     f.C1FlexGrid1(1, "备注") = "已还" : f.C1FlexGrid1(1, "数量") = 3
                                                      f.BtnOK.PerformClick()
                                                  End Sub)
                     Assert.Equal("已还", Gui.Sql("SELECT 备注 FROM 物品管理 WHERE ID=?", L.Dv1(0)("ID")))
+                    Assert.Equal(150.0, CDbl(Gui.Sql("SELECT 总价 FROM 物品管理 WHERE ID=?", L.Dv1(0)("ID"))))
                     DeleteRow(L, 2)
                     Assert.Equal(1L, CLng(Gui.Sql("SELECT COUNT(*) FROM 物品管理")))
                 End Sub)
