@@ -123,6 +123,10 @@ Public Class Frm人员奖惩
                 撤消日期值 = 撤消日期.Value.ToShortDateString()
             End If
             If ID = "" Then
+                If 人事档案ID = 0 Then
+                    MsgBox("请选择职员！", MsgBoxStyle.Exclamation)
+                    Exit Sub
+                End If
                 Cmd = New OleDbCommand("INSERT INTO 人员奖惩(人事档案ID,奖惩类型,奖惩内容,奖惩级别,奖惩原因,奖惩日期,奖励金额,罚款金额,撤消日期,撤消原因,批准人ID,状态) VALUES (?,?,?,?,?,?,?,?,?,?,?,?)", FrmLogin.SystemCon)
             Else
                 Cmd = New OleDbCommand("UPDATE 人员奖惩 SET 人事档案ID=?,奖惩类型=?,奖惩内容=?,奖惩级别=?,奖惩原因=?,奖惩日期=?,奖励金额=?,罚款金额=?,撤消日期=?,撤消原因=?,批准人ID=?,状态=? WHERE ID=?", FrmLogin.SystemCon)

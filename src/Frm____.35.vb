@@ -86,6 +86,10 @@ Public Class Frm考评管理
                 日期 = 时间.Date
             End If
             If ID = "" Then
+                If 人事档案ID = 0 Then
+                    MsgBox("请选择职员！", MsgBoxStyle.Exclamation)
+                    Exit Sub
+                End If
                 Cmd = New OleDbCommand("INSERT INTO 考评管理(人事档案ID,考评项目,考评内容,考评结果,考评等级,考评分数,考评状态,考评人ID,考评日期,备注) VALUES (?,?,?,?,?,?,?,?,?,?)", FrmLogin.SystemCon)
             Else
                 Cmd = New OleDbCommand("UPDATE 考评管理 SET 人事档案ID=?,考评项目=?,考评内容=?,考评结果=?,考评等级=?,考评分数=?,考评状态=?,考评人ID=?,考评日期=?,备注=? WHERE ID=?", FrmLogin.SystemCon)

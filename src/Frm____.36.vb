@@ -109,6 +109,10 @@ Public Class Frm职称评定
             If 职称外语取得日期.Checked Then 职称外语取得日期赋值 = 职称外语取得日期.Value.Date
             If 职称电脑取得日期.Checked Then 职称电脑取得日期赋值 = 职称电脑取得日期.Value.Date
             If ID = "" Then
+                If 人事档案ID = 0 Then
+                    MsgBox("请选择职员！", MsgBoxStyle.Exclamation)
+                    Exit Sub
+                End If
                 Cmd = New OleDbCommand("INSERT INTO 职称评定(人事档案ID,取得日期,取得方式,职称,聘用岗位,职称外语,职称外语取得日期,职称电脑,职称电脑取得日期,聘用部门,聘用起始日期,聘用终止日期,备注) VALUES (?,?,?,?,?,?,?,?,?,?,?,?,?)", FrmLogin.SystemCon)
             Else
                 Cmd = New OleDbCommand("UPDATE 职称评定 SET 人事档案ID=?,取得日期=?,取得方式=?,职称=?,聘用岗位=?,职称外语=?,职称外语取得日期=?,职称电脑=?,职称电脑取得日期=?,聘用部门=?,聘用起始日期=?,聘用终止日期=?,备注=? WHERE ID=?", FrmLogin.SystemCon)
