@@ -1,6 +1,6 @@
 Imports fentalix
 
-' The personnel analysis reports (P19) from FrmMain's 人事管理 topic bar, and their chart window Frm图表.
+' The personnel analysis reports from FrmMain's 人事管理 topic bar, and their chart window Frm图表.
 Public Class AnalysisTests
     Private Shared Function Open(ByVal Name As String) As Frm人事分析表
         ReportTests.Link(fentalix.My.MyProject.Forms.FrmMain.人事管理, Name)

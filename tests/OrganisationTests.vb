@@ -1,7 +1,7 @@
 Imports System.IO
 Imports fentalix
 
-' The organisation jobs (O1-O5): the department tree and the basic-data lists, from FrmMain's 组织机构 links.
+' The organisation jobs: the department tree and the basic-data lists, from FrmMain's 组织机构 links.
 Public Class OrganisationTests
     Private Shared ReadOnly Property F As fentalix.My.MyProject.MyForms
         Get
@@ -19,9 +19,9 @@ Public Class OrganisationTests
         t.BtnAdd.PerformClick()
     End Sub
 
-    ' O1: 部门管理 adds, renames, moves up and deletes (with its children) departments, saved at once.
+    ' 部门管理 adds, renames, moves up and deletes (with its children) departments, saved at once.
     <Fact>
-    Public Sub O1_DepartmentTreeAddRenameMoveDelete()
+    Public Sub DepartmentTreeAddRenameMoveDelete()
         Gui.Run(Sub()
                     SystemTests.Start()
                     Dim Parent As Object = Nothing, Renamed As Object = Nothing
@@ -50,9 +50,9 @@ Public Class OrganisationTests
                 End Sub)
     End Sub
 
-    ' O1: the department dialog refuses an empty or taken code and an empty or taken name.
+    ' The department dialog refuses an empty or taken code and an empty or taken name.
     <Fact>
-    Public Sub O1_DepartmentDialogRefusesEmptyAndTakenCodesAndNames()
+    Public Sub DepartmentDialogRefusesEmptyAndTakenCodesAndNames()
         Gui.Run(Sub()
                     SystemTests.Start()
                     Gui.Sql("INSERT INTO 部门(部门代码,部门名称,上级代码,节点位置) VALUES ('01','总部','',0)")
@@ -75,9 +75,9 @@ Public Class OrganisationTests
                 End Sub)
     End Sub
 
-    ' O2: 基础资料 adds a value to a list and saves the list in its order.
+    ' 基础资料 adds a value to a list and saves the list in its order.
     <Fact>
-    Public Sub O2_ListValueIsAddedAndSaved()
+    Public Sub ListValueIsAddedAndSaved()
         Gui.Run(Sub()
                     SystemTests.Start()
                     Dim Before As Integer = CInt(Gui.Sql("SELECT COUNT(*) FROM 基础资料 WHERE 选项卡='人员类别'"))
@@ -93,9 +93,9 @@ Public Class OrganisationTests
                 End Sub)
     End Sub
 
-    ' O3: a category is added (an empty name refused), renamed with its values, and deleted.
+    ' A category is added (an empty name refused), renamed with its values, and deleted.
     <Fact>
-    Public Sub O3_CategoryAddRenameDelete_RefusesEmptyName()
+    Public Sub CategoryAddRenameDelete_RefusesEmptyName()
         Gui.Run(Sub()
                     SystemTests.Start()
                     Dim Counts As New List(Of Integer)
@@ -117,9 +117,9 @@ Public Class OrganisationTests
                 End Sub)
     End Sub
 
-    ' O4, O5: a list exported to .xls imports back (appended), and saves.
+    ' A list exported to .xls imports back (appended), and saves.
     <Fact>
-    Public Sub O4_O5_ExportedListImportsBack()
+    Public Sub ExportedListImportsBack()
         Gui.Run(Sub()
                     SystemTests.Start()
                     Dim Before As Integer = CInt(Gui.Sql("SELECT COUNT(*) FROM 基础资料 WHERE 选项卡='人员类别'"))

@@ -1,6 +1,6 @@
 Imports fentalix
 
-' The personnel jobs (P1-P18) and the list tools (G1-G7) in Frm人事报表, from FrmMain's links.
+' The personnel jobs and the list tools in Frm人事报表, from FrmMain's links.
 Public Class PersonnelTests
     ' Opens the list window in a mode through FrmMain's link of that name (a fresh window).
     Friend Shared Function Open(ByVal Mode As String) As Frm人事报表
@@ -59,9 +59,9 @@ Public Class PersonnelTests
         Gui.Sql("INSERT INTO 部门(部门代码,部门名称,上级代码) VALUES ('01','总部',''),('0101','财务部','01'),('0102','生产部','01')")
     End Sub
 
-    ' P1: the department tree, 人员类别 and the pinyin/name search filter the list; the photo follows the row.
+    ' The department tree, 人员类别 and the pinyin/name search filter the list; the photo follows the row.
     <Fact>
-    Public Sub P1_FilterByTreeCategoryAndSearch()
+    Public Sub FilterByTreeCategoryAndSearch()
         Gui.Run(Sub()
                     Assert.True(Gui.Login())
                     Depts()
@@ -90,9 +90,9 @@ Public Class PersonnelTests
                 End Sub)
     End Sub
 
-    ' P2: two employees added, with their 工资表 rows; a missing name and a taken 职员代码 are refused.
+    ' Two employees added, with their 工资表 rows; a missing name and a taken 职员代码 are refused.
     <Fact>
-    Public Sub P2_AddEmployees_RefusesMissingFieldAndDuplicateCode()
+    Public Sub AddEmployees_RefusesMissingFieldAndDuplicateCode()
         Gui.Run(Sub()
                     Assert.True(Gui.Login())
                     Dim L = Open("人事档案")
@@ -104,10 +104,10 @@ Public Class PersonnelTests
                 End Sub)
     End Sub
 
-    ' P2: the 部门 cell's in-cell picker (set by the record's cell click): the department picked in its tree
+    ' The 部门 cell's in-cell picker (set by the record's cell click): the department picked in its tree
     ' is the cell's value at once, and 保存 files it in 人事档案.部门.
     <Fact>
-    Public Sub P2_DepartmentPickedInTheCellIsSaved()
+    Public Sub DepartmentPickedInTheCellIsSaved()
         Gui.Run(Sub()
                     Assert.True(Gui.Login())
                     Depts()
@@ -131,9 +131,9 @@ Public Class PersonnelTests
                 End Sub)
     End Sub
 
-    ' P2: characters typed on the record's 职员代码 cell, as the keyboard sends them, start its edit and go in.
+    ' Characters typed on the record's 职员代码 cell, as the keyboard sends them, start its edit and go in.
     <Fact>
-    Public Sub P2_TypingOnACellEditsIt()
+    Public Sub TypingOnACellEditsIt()
         Gui.Run(Sub()
                     Assert.True(Gui.Login())
                     Dim Got As String = Nothing
@@ -155,9 +155,9 @@ Public Class PersonnelTests
                 End Sub)
     End Sub
 
-    ' P3/P5: editing a field, a work-history row, a relation and the photo; the formula cell follows an edit.
+    ' Editing a field, a work-history row, a relation and the photo; the formula cell follows an edit.
     <Fact>
-    Public Sub P3_EditEmployeeWithHistoryRelationsPhotoAndFormula()
+    Public Sub EditEmployeeWithHistoryRelationsPhotoAndFormula()
         Gui.Run(Sub()
                     Assert.True(Gui.Login())
                     Gui.Sql("UPDATE 账套设置 SET 人事项目公式='[合同年限]=2+1'")
@@ -195,9 +195,9 @@ Public Class PersonnelTests
                 End Sub)
     End Sub
 
-    ' P4: the record's history tabs read the employee's rows.
+    ' The record's history tabs read the employee's rows.
     <Fact>
-    Public Sub P4_HistoryTabsShowTheEmployeesRows()
+    Public Sub HistoryTabsShowTheEmployeesRows()
         Gui.Run(Sub()
                     Assert.True(Gui.Login())
                     Dim L = Open("人事档案")
@@ -242,9 +242,9 @@ Public Class PersonnelTests
                 End Sub)
     End Sub
 
-    ' P6: 删除 removes the selected employee after the confirm and the 工资表 warning (answered No once).
+    ' 删除 removes the selected employee after the confirm and the 工资表 warning (answered No once).
     <Fact>
-    Public Sub P6_DeleteEmployee_NoAtThePayrollWarningKeepsIt()
+    Public Sub DeleteEmployee_NoAtThePayrollWarningKeepsIt()
         Gui.Run(Sub()
                     Assert.True(Gui.Login())
                     Dim L = Open("人事档案")
@@ -261,9 +261,9 @@ Public Class PersonnelTests
                 End Sub)
     End Sub
 
-    ' P11: a transfer for two people picked in Frm人员选择, the new department from the DropDownForm tree.
+    ' A transfer for two people picked in Frm人员选择, the new department from the DropDownForm tree.
     <Fact>
-    Public Sub P11_TransferTwoPeopleWithDepartmentPicker()
+    Public Sub TransferTwoPeopleWithDepartmentPicker()
         Gui.Run(Sub()
                     Assert.True(Gui.Login())
                     Depts()
@@ -289,9 +289,9 @@ Public Class PersonnelTests
                 End Sub)
     End Sub
 
-    ' G5: 排序 in 人事档案 saves the chosen order and sorts the list by it.
+    ' 排序 in 人事档案 saves the chosen order and sorts the list by it.
     <Fact>
-    Public Sub G5_SortTheListDescendingByCode()
+    Public Sub SortTheListDescendingByCode()
         Gui.Run(Sub()
                     Assert.True(Gui.Login())
                     Dim L = Open("人事档案")
@@ -337,9 +337,9 @@ Public Class PersonnelTests
         L.删除.PerformClick()
     End Sub
 
-    ' P12: a reward for each of two employees picked in Frm人员选择, one edited, one deleted.
+    ' A reward for each of two employees picked in Frm人员选择, one edited, one deleted.
     <Fact>
-    Public Sub P12_RewardsAddEditDelete()
+    Public Sub RewardsAddEditDelete()
         Gui.Run(Sub()
                     Dim L = TwoPeople("人员奖惩")
                     For r As Integer = 1 To 2
@@ -363,9 +363,9 @@ Public Class PersonnelTests
                     Assert.Equal(1, L.Dv1.Count)
                 End Sub)
     End Sub
-    ' P13: a title for each of two employees, the 聘用部门 from the department picker; one edited, one deleted.
+    ' A title for each of two employees, the 聘用部门 from the department picker; one edited, one deleted.
     <Fact>
-    Public Sub P13_TitlesAddEditDelete()
+    Public Sub TitlesAddEditDelete()
         Gui.Run(Sub()
                     Dim L = TwoPeople("职称评定")
                     Depts()
@@ -393,9 +393,9 @@ Public Class PersonnelTests
                 End Sub)
     End Sub
 
-    ' P14: one course for two people picked at once (费用合计 row summed); an empty 培训名称 is refused first.
+    ' One course for two people picked at once (费用合计 row summed); an empty 培训名称 is refused first.
     <Fact>
-    Public Sub P14_TrainingForTwoPeople_RefusesEmptyName()
+    Public Sub TrainingForTwoPeople_RefusesEmptyName()
         Gui.Run(Sub()
                     Dim L = TwoPeople("培训管理")
                     Dim Total As Object = Nothing
@@ -433,9 +433,9 @@ Public Class PersonnelTests
                 End Sub)
     End Sub
 
-    ' P15: an appraisal for each of two employees with the 考评人 picker; one edited, one deleted.
+    ' An appraisal for each of two employees with the 考评人 picker; one edited, one deleted.
     <Fact>
-    Public Sub P15_AppraisalsAddEditDelete()
+    Public Sub AppraisalsAddEditDelete()
         Gui.Run(Sub()
                     Dim L = TwoPeople("考评管理")
                     For r As Integer = 1 To 2
@@ -458,9 +458,9 @@ Public Class PersonnelTests
                 End Sub)
     End Sub
 
-    ' P16: contracts for two people picked at once; the term reaches 人事档案; one edited, one deleted.
+    ' Contracts for two people picked at once; the term reaches 人事档案; one edited, one deleted.
     <Fact>
-    Public Sub P16_ContractsForTwoPeopleUpdateTheFile()
+    Public Sub ContractsForTwoPeopleUpdateTheFile()
         Gui.Run(Sub()
                     Dim L = TwoPeople("合同管理")
                     Dialog(Of Frm合同管理)(L.新增, Sub(f)
@@ -488,9 +488,9 @@ Public Class PersonnelTests
                 End Sub)
     End Sub
 
-    ' P17: a certificate for each of two employees; one edited, one deleted.
+    ' A certificate for each of two employees; one edited, one deleted.
     <Fact>
-    Public Sub P17_CertificatesAddEditDelete()
+    Public Sub CertificatesAddEditDelete()
         Gui.Run(Sub()
                     Dim L = TwoPeople("证照管理")
                     For r As Integer = 1 To 2
@@ -513,10 +513,10 @@ Public Class PersonnelTests
                 End Sub)
     End Sub
 
-    ' P18: two articles issued to one employee, the 总价 worked out; one edited, one deleted. Articles with
+    ' Two articles issued to one employee, the 总价 worked out; one edited, one deleted. Articles with
     ' no employee picked are refused, and a 数量 edited just before 确定 gives the new 总价.
     <Fact>
-    Public Sub P18_ArticlesAddEditDelete()
+    Public Sub ArticlesAddEditDelete()
         Gui.Run(Sub()
                     Dim L = TwoPeople("物品管理")
                     Dialog(Of Frm物品管理)(L.新增, Sub(f)

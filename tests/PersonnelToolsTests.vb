@@ -1,6 +1,6 @@
 Imports fentalix
 
-' Import, formulas and custom fields of 人事档案 (P7-P10) and the list tools of Frm人事报表 (G1-G4, G6, G7).
+' Import, formulas and custom fields of 人事档案 and the list tools of Frm人事报表.
 Public Class PersonnelToolsTests
     Friend Shared Function TwoPeople() As Frm人事报表
         Assert.True(Gui.Login())
@@ -9,9 +9,9 @@ Public Class PersonnelToolsTests
         Return L
     End Function
 
-    ' P9/P8: the formula written in Frm工资公式 from the record's 人事项目公式 is applied to every row by 公式.
+    ' The formula written in Frm工资公式 from the record's 人事项目公式 is applied to every row by 公式.
     <Fact>
-    Public Sub P8_P9_FormulaEditedFromTheRecordUpdatesEveryRow()
+    Public Sub FormulaEditedFromTheRecordUpdatesEveryRow()
         Gui.Run(Sub()
                     Dim L = TwoPeople()
                     L.C1FlexGrid1.Row = 1
@@ -48,9 +48,9 @@ Public Class PersonnelToolsTests
         f.BtnNew.PerformClick()
     End Sub
 
-    ' P10: two custom fields added (a taken name refused), one renamed keeping its data, one dropped; the list shows them.
+    ' Two custom fields added (a taken name refused), one renamed keeping its data, one dropped; the list shows them.
     <Fact>
-    Public Sub P10_CustomFieldsAddRenameDrop_RefusesTakenName()
+    Public Sub CustomFieldsAddRenameDrop_RefusesTakenName()
         Gui.Run(Sub()
                     Assert.True(Gui.Login())
                     Gui.Sql("INSERT INTO 人事档案(职员代码,职员姓名) VALUES ('001','张三')")
@@ -85,9 +85,9 @@ Public Class PersonnelToolsTests
         L.导入.PerformClick()
     End Sub
 
-    ' G7/P7: the list exported to .xls is imported into a new account; a second import adds no duplicates.
+    ' The list exported to .xls is imported into a new account; a second import adds no duplicates.
     <Fact>
-    Public Sub G7_P7_ExportedSheetImportsIntoANewAccount()
+    Public Sub ExportedSheetImportsIntoANewAccount()
         Gui.Run(Sub()
                     Dim L = TwoPeople()
                     Dim File As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName() & ".xls")
@@ -106,9 +106,9 @@ Public Class PersonnelToolsTests
                     Assert.Equal(2, L.Dv1.Count)
                 End Sub)
     End Sub
-    ' P7: 确定 without a sheet is refused; a sheet whose 出生年月 is not a date imports nothing.
+    ' 确定 without a sheet is refused; a sheet whose 出生年月 is not a date imports nothing.
     <Fact>
-    Public Sub P7_ImportRefusesNoSheetAndABadDate()
+    Public Sub ImportRefusesNoSheetAndABadDate()
         Gui.Run(Sub()
                     Assert.True(Gui.Login())
                     Dim Book As New C1.C1Excel.C1XLBook
@@ -139,9 +139,9 @@ Public Class PersonnelToolsTests
                             End Sub)
     End Sub
 
-    ' G1: 列属性 hides a column and moves another first; saved, and the list is laid out again with each field in its column.
+    ' 列属性 hides a column and moves another first; saved, and the list is laid out again with each field in its column.
     <Fact>
-    Public Sub G1_ColumnPropertiesHideAndMove()
+    Public Sub ColumnPropertiesHideAndMove()
         Gui.Run(Sub()
                     Dim L = TwoPeople()
                     Gui.OnShow(Of Frm列属性)(Sub(f)
@@ -166,9 +166,9 @@ Public Class PersonnelToolsTests
                 End Sub)
     End Sub
 
-    ' G2/G4: 冻结列 takes the count typed in its box; 刷新 shows a row written meanwhile.
+    ' 冻结列 takes the count typed in its box; 刷新 shows a row written meanwhile.
     <Fact>
-    Public Sub G2_G4_FreezeColumnsAndRefresh()
+    Public Sub FreezeColumnsAndRefresh()
         Gui.Run(Sub()
                     Dim L = TwoPeople()
                     Typed("2")
@@ -180,9 +180,9 @@ Public Class PersonnelToolsTests
                 End Sub)
     End Sub
 
-    ' G3: 查找全部 marks the cells holding the text; 查找下一个 marks one at a time.
+    ' 查找全部 marks the cells holding the text; 查找下一个 marks one at a time.
     <Fact>
-    Public Sub G3_FindAllAndNext()
+    Public Sub FindAllAndNext()
         Gui.Run(Sub()
                     Dim L = TwoPeople()
                     Dim Marked As Func(Of Integer) = Function()
@@ -209,10 +209,10 @@ Public Class PersonnelToolsTests
                 End Sub)
     End Sub
 
-    ' G6: a filter picked as a user picks (a drop-down list raises no TextChanged under Mono) narrows the list
+    ' A filter picked as a user picks (a drop-down list raises no TextChanged under Mono) narrows the list
     ' and is saved as a scheme that loads again; a non-number for 合同年限 is refused; 全部清除 disables the boxes.
     <Fact>
-    Public Sub G6_FilterAndSaveScheme_RefusesNonNumber()
+    Public Sub FilterAndSaveScheme_RefusesNonNumber()
         Gui.Run(Sub()
                     Dim L = TwoPeople()
                     Dim Stays, Picked, Cleared As Boolean

@@ -1,6 +1,6 @@
 Imports fentalix
 
-' The recruitment jobs (R1-R7): plans and the talent pool in Frm人事报表, interview, selection and hiring dialogs.
+' The recruitment jobs: plans and the talent pool in Frm人事报表, interview, selection and hiring dialogs.
 Public Class RecruitmentTests
     Private Shared Sub Dbl(ByVal c As Control)
         GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
@@ -12,10 +12,10 @@ Public Class RecruitmentTests
         Next
     End Sub
 
-    ' R6: completing a plan in 人才录用 moves the hired candidate into 人事档案, not the one not hired; an empty
+    ' Completing a plan in 人才录用 moves the hired candidate into 人事档案, not the one not hired; an empty
     ' 录用部门 is refused first.
     <Fact>
-    Public Sub R6_CompletePlanMovesHiresToPersonnel_RefusesEmptyDepartment()
+    Public Sub CompletePlanMovesHiresToPersonnel_RefusesEmptyDepartment()
         Gui.Run(Sub()
                     Assert.True(Gui.Login())
                     Gui.Sql("INSERT INTO 招聘计划(计划编号,计划名称) VALUES ('JH01','春季招聘')")
@@ -72,9 +72,9 @@ Public Class RecruitmentTests
         If Stage IsNot Nothing Then Gui.Sql("INSERT INTO 招聘面试(计划编号,待聘岗位,人才储备ID,初试日期,初试结果,甄选日期,甄选结果,甄选面试人,甄选意见) VALUES ('JH01','职员',1,#2024-03-01#,'通过',#2024-03-05#,?,'',''),('JH01','职员',2,#2024-03-01#,'通过',#2024-03-05#,?,'','')", Stage, Stage)
     End Sub
 
-    ' R1: two plans with posts; a taken 计划编号 is refused; one plan renamed, one deleted.
+    ' Two plans with posts; a taken 计划编号 is refused; one plan renamed, one deleted.
     <Fact>
-    Public Sub R1_PlansAddEditDelete_RefusesTakenNumber()
+    Public Sub PlansAddEditDelete_RefusesTakenNumber()
         Gui.Run(Sub()
                     Assert.True(Gui.Login())
                     Dim L = PersonnelTests.Open("招聘计划")
@@ -107,9 +107,9 @@ Public Class RecruitmentTests
                 End Sub)
     End Sub
 
-    ' R2: two people in the talent pool, one edited and one deleted; a missing 性别 is refused.
+    ' Two people in the talent pool, one edited and one deleted; a missing 性别 is refused.
     <Fact>
-    Public Sub R2_TalentPoolAddEditDelete_RefusesMissingField()
+    Public Sub TalentPoolAddEditDelete_RefusesMissingField()
         Gui.Run(Sub()
                     Assert.True(Gui.Login())
                     Dim L = PersonnelTests.Open("人才储备")
@@ -138,9 +138,9 @@ Public Class RecruitmentTests
                 End Sub)
     End Sub
 
-    ' R3: both candidates added to the post from the pool and passed at the first interview.
+    ' Both candidates added to the post from the pool and passed at the first interview.
     <Fact>
-    Public Sub R3_InterviewTwoCandidates()
+    Public Sub InterviewTwoCandidates()
         Gui.Run(Sub()
                     Seed(Nothing)
                     Gui.OnShow(Of Frm招聘面试)(Sub(f)
@@ -161,10 +161,10 @@ Public Class RecruitmentTests
                 End Sub)
     End Sub
 
-    ' R4: the candidates who passed the first interview (甄选 columns still NULL) are passed at the selection;
+    ' The candidates who passed the first interview (甄选 columns still NULL) are passed at the selection;
     ' each selected row shows its own empty result, not the previous row's.
     <Fact>
-    Public Sub R4_SelectionOfThePassedCandidates()
+    Public Sub SelectionOfThePassedCandidates()
         Gui.Run(Sub()
                     Seed(Nothing)
                     Gui.Sql("INSERT INTO 招聘面试(计划编号,待聘岗位,人才储备ID,初试日期,初试结果,初试面试人,初试意见) VALUES ('JH01','职员',1,#2024-03-01#,'通过','',''),('JH01','职员',2,#2024-03-01#,'通过','','')")
@@ -182,9 +182,9 @@ Public Class RecruitmentTests
                 End Sub)
     End Sub
 
-    ' R5: of the two selected candidates one is hired into 财务部, the other not.
+    ' Of the two selected candidates one is hired into 财务部, the other not.
     <Fact>
-    Public Sub R5_HireOneOfTwo()
+    Public Sub HireOneOfTwo()
         Gui.Run(Sub()
                     Seed("通过")
                     Gui.OnShow(Of Frm人才录用)(Sub(f)
@@ -203,9 +203,9 @@ Public Class RecruitmentTests
                 End Sub)
     End Sub
 
-    ' R7: the recruitment topic bar opens 基础资料 on 招聘来源; two values added and saved.
+    ' The recruitment topic bar opens 基础资料 on 招聘来源; two values added and saved.
     <Fact>
-    Public Sub R7_RecruitmentLookupListSaved()
+    Public Sub RecruitmentLookupListSaved()
         Gui.Run(Sub()
                     Assert.True(Gui.Login())
                     Dim Before As Long = CLng(Gui.Sql("SELECT COUNT(*) FROM 基础资料 WHERE 选项卡='招聘来源'"))

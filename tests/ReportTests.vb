@@ -1,6 +1,6 @@
 Imports fentalix
 
-' The eight payroll reports of Frm工资报表 (W14-W23), opened from FrmMain's 工资报表 links.
+' The eight payroll reports of Frm工资报表, opened from FrmMain's 工资报表 links.
 Public Class ReportTests
     ' Clicks the link of that text on one of FrmMain's topic bars.
     Friend Shared Sub Link(ByVal Bar As Control, ByVal Text As String)
@@ -41,9 +41,9 @@ Public Class ReportTests
         Return String.Join(",", L)
     End Function
 
-    ' W14, W23: the payslips of this period, e-mailed to each employee with an address.
+    ' The payslips of this period, e-mailed to each employee with an address.
     <Fact>
-    Public Sub W14_PayslipsAreMailedToEachAddress()
+    Public Sub PayslipsAreMailedToEachAddress()
         Gui.Run(Sub()
                     Assert.True(Gui.Login())
                     Staff()
@@ -69,9 +69,9 @@ Public Class ReportTests
                 End Sub)
     End Sub
 
-    ' W15, W22: the 合计 row, the 小计 row after each department, and the preview then printed to the PDF printer.
+    ' The 合计 row, the 小计 row after each department, and the preview then printed to the PDF printer.
     <Fact>
-    Public Sub W15_PayrollSheetTotalsSubtotalsAndPrint()
+    Public Sub PayrollSheetTotalsSubtotalsAndPrint()
         Gui.Run(Sub()
                     Assert.True(Gui.Login())
                     Staff()
@@ -95,9 +95,9 @@ Public Class ReportTests
                 End Sub)
     End Sub
 
-    ' W16: one row per department with its head count and sums, and the 合  计 row.
+    ' One row per department with its head count and sums, and the 合  计 row.
     <Fact>
-    Public Sub W16_SummaryByDepartment()
+    Public Sub SummaryByDepartment()
         Gui.Run(Sub()
                     Assert.True(Gui.Login())
                     Staff()
@@ -111,9 +111,9 @@ Public Class ReportTests
                 End Sub)
     End Sub
 
-    ' W17: a row per month of the range and 合  计; 项目 turns it into a row per item.
+    ' A row per month of the range and 合  计; 项目 turns it into a row per item.
     <Fact>
-    Public Sub W17_StatisticsByMonthAndByItem()
+    Public Sub StatisticsByMonthAndByItem()
         Gui.Run(Sub()
                     Assert.True(Gui.Login())
                     Staff()
@@ -127,9 +127,9 @@ Public Class ReportTests
                 End Sub)
     End Sub
 
-    ' W18: without notes the settings open; the notes entered there split each department's pay.
+    ' Without notes the settings open; the notes entered there split each department's pay.
     <Fact>
-    Public Sub W18_CashNotesSetThenSplit()
+    Public Sub CashNotesSetThenSplit()
         Gui.Run(Sub()
                     Assert.True(Gui.Login())
                     Staff()
@@ -147,9 +147,9 @@ Public Class ReportTests
                 End Sub)
     End Sub
 
-    ' W19: the bank list, filtered, and its file built from the chosen columns.
+    ' The bank list, filtered, and its file built from the chosen columns.
     <Fact>
-    Public Sub W19_BankListAndBankFile()
+    Public Sub BankListAndBankFile()
         Gui.Run(Sub()
                     Assert.True(Gui.Login())
                     Staff()
@@ -180,9 +180,9 @@ Public Class ReportTests
                 End Sub)
     End Sub
 
-    ' W20: one employee's months with 合    计 and 平均工资; 最后 goes to the last one.
+    ' One employee's months with 合    计 and 平均工资; 最后 goes to the last one.
     <Fact>
-    Public Sub W20_LedgerOfOneEmployee()
+    Public Sub LedgerOfOneEmployee()
         Gui.Run(Sub()
                     Assert.True(Gui.Login())
                     Staff()
@@ -196,9 +196,9 @@ Public Class ReportTests
                 End Sub)
     End Sub
 
-    ' W21: each employee's months followed by his 合    计 and 平均工资 rows, in the saved order.
+    ' Each employee's months followed by his 合    计 and 平均工资 rows, in the saved order.
     <Fact>
-    Public Sub W21_LedgerSummaryBlocks()
+    Public Sub LedgerSummaryBlocks()
         Gui.Run(Sub()
                     Assert.True(Gui.Login())
                     Staff()

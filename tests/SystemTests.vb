@@ -1,7 +1,7 @@
 Imports System.IO
 Imports fentalix
 
-' The account and system jobs (S3-S19) and 文件 → 打开账套, from FrmMain's 系统 links and menus.
+' The account and system jobs and 文件 → 打开账套, from FrmMain's 系统 links and menus.
 Public Class SystemTests
     ' The program's default forms are per thread: read them on the UI thread.
     Private Shared ReadOnly Property F As fentalix.My.MyProject.MyForms
@@ -29,9 +29,9 @@ Public Class SystemTests
         Return Text.Encoding.Unicode.GetString(Gui.Sql("SELECT 用户密码 FROM 用户管理 WHERE 用户名称=?", User))
     End Function
 
-    ' S3: an overdue backup is offered on 退出; Cancel on the exit question keeps the program open.
+    ' An overdue backup is offered on 退出; Cancel on the exit question keeps the program open.
     <Fact>
-    Public Sub S3_ExitOffersAnOverdueBackupAndCancelKeepsTheProgram()
+    Public Sub ExitOffersAnOverdueBackupAndCancelKeepsTheProgram()
         Gui.Run(Sub()
                     Start()
                     Gui.Sql("UPDATE 账套设置 SET 退出提醒备份=TRUE, 最后备份日期=?", Date.Today.AddDays(-40))
@@ -48,9 +48,9 @@ Public Class SystemTests
                 End Sub)
     End Sub
 
-    ' S4: 新建账套 copies the account to the new file, empties its lists and switches to it.
+    ' 新建账套 copies the account to the new file, empties its lists and switches to it.
     <Fact>
-    Public Sub S4_NewAccountIsCreatedEmptyAndOpened()
+    Public Sub NewAccountIsCreatedEmptyAndOpened()
         Gui.Run(Sub()
                     Start()
                     Gui.Sql("INSERT INTO 部门(部门代码,部门名称,上级代码) VALUES ('01','总部','')")
@@ -68,9 +68,9 @@ Public Class SystemTests
                 End Sub)
     End Sub
 
-    ' S5: 账套设置 refuses an empty 单位名称, then saves the name into the account and the status bar.
+    ' 账套设置 refuses an empty 单位名称, then saves the name into the account and the status bar.
     <Fact>
-    Public Sub S5_SettingsRefuseAnEmptyNameThenSave()
+    Public Sub SettingsRefuseAnEmptyNameThenSave()
         Gui.Run(Sub()
                     Start()
                     Dim Refused As Boolean
@@ -90,9 +90,9 @@ Public Class SystemTests
                 End Sub)
     End Sub
 
-    ' S6, S7: 账套备份 writes the .HIB and the date; 账套恢复 unpacks it beside the .HIB and opens it.
+    ' 账套备份 writes the .HIB and the date; 账套恢复 unpacks it beside the .HIB and opens it.
     <Fact>
-    Public Sub S6_S7_BackupThenRestoreIntoAnotherFolder()
+    Public Sub BackupThenRestoreIntoAnotherFolder()
         Gui.Run(Sub()
                     Start()
                     Dim Sub1 As String = Directory.CreateDirectory(Path.Combine(Dir(), "备份")).FullName
@@ -109,9 +109,9 @@ Public Class SystemTests
                 End Sub)
     End Sub
 
-    ' S8: 账套整理 compacts the open account and reopens it with its data.
+    ' 账套整理 compacts the open account and reopens it with its data.
     <Fact>
-    Public Sub S8_CompactKeepsTheDataAndReopens()
+    Public Sub CompactKeepsTheDataAndReopens()
         Gui.Run(Sub()
                     Start()
                     Gui.Sql("DELETE * FROM 列属性 WHERE 所属窗体<>'人事档案'")
@@ -124,9 +124,9 @@ Public Class SystemTests
                 End Sub)
     End Sub
 
-    ' S9: 用户管理 adds two users, renames one and deletes the other, with their 用户权限 columns.
+    ' 用户管理 adds two users, renames one and deletes the other, with their 用户权限 columns.
     <Fact>
-    Public Sub S9_UsersAddRenameDelete()
+    Public Sub UsersAddRenameDelete()
         Gui.Run(Sub()
                     Start()
                     Gui.OnShow(Of Frm用户管理)(Sub(u) u.BeginInvoke(Sub()
@@ -156,9 +156,9 @@ Public Class SystemTests
                 End Sub)
     End Sub
 
-    ' S9: the user dialog refuses an empty name and a name already there.
+    ' The user dialog refuses an empty name and a name already there.
     <Fact>
-    Public Sub S9_UserDialogRefusesEmptyAndDuplicateNames()
+    Public Sub UserDialogRefusesEmptyAndDuplicateNames()
         Gui.Run(Sub()
                     Start()
                     Dim Open As New List(Of Boolean)
@@ -180,10 +180,10 @@ Public Class SystemTests
                 End Sub)
     End Sub
 
-    ' S10 and 文件 → 打开账套: rights cleared in 权限设置 block that user's entry after logging in as that user,
+    ' 文件 → 打开账套: rights cleared in 权限设置 block that user's entry after logging in as that user,
     ' picked from the login's user box.
     <Fact>
-    Public Sub S10_RightsAreEnforcedAtTheUsersLogin()
+    Public Sub RightsAreEnforcedAtTheUsersLogin()
         Gui.Run(Sub()
                     Start()
                     Gui.Sql("INSERT INTO 用户管理(用户名称,用户密码) VALUES ('张三',?)", New Byte() {})
@@ -232,9 +232,9 @@ Public Class SystemTests
                 End Sub)
     End Sub
 
-    ' S11: 修改密码 refuses a wrong old password and keeps the old one; the right one changes it.
+    ' 修改密码 refuses a wrong old password and keeps the old one; the right one changes it.
     <Fact>
-    Public Sub S11_PasswordChangeNeedsTheOldPassword()
+    Public Sub PasswordChangeNeedsTheOldPassword()
         Gui.Run(Sub()
                     Start()
                     Dim AfterWrong As String = Nothing
@@ -252,10 +252,10 @@ Public Class SystemTests
                 End Sub)
     End Sub
 
-    ' S12, S13: 人事提醒 adds, edits and deletes reminders, counts and lists the people each finds, and
+    ' 人事提醒 adds, edits and deletes reminders, counts and lists the people each finds, and
     ' refuses a formula that does not run; the checkbox sets 自动运行提醒.
     <Fact>
-    Public Sub S12_S13_RemindersFindPeopleAndAreMaintained()
+    Public Sub RemindersFindPeopleAndAreMaintained()
         Gui.Run(Sub()
                     Start()
                     Gui.Sql("INSERT INTO 人事档案(职员代码,职员姓名,性别) VALUES ('001','张三','男'),('002','李四','女'),('003','王五','男')")
@@ -295,9 +295,9 @@ Public Class SystemTests
                 End Sub)
     End Sub
 
-    ' S19: 帮助 → 关于 shows the program's title from the main window.
+    ' 帮助 → 关于 shows the program's title from the main window.
     <Fact>
-    Public Sub S19_AboutShowsTheProgramTitle()
+    Public Sub AboutShowsTheProgramTitle()
         Gui.Run(Sub()
                     Start()
                     Dim Title As String = Nothing
