@@ -48,7 +48,7 @@ Namespace AxMSScriptControl
                 LastError.Line = ex.Line
                 LastError.Text = If(ex.Line >= 1 AndAlso ex.Line <= Lines.Length, Lines(ex.Line - 1), "")
                 LastError.Description = ex.Message
-                LastError.Number = MSScriptControl.ScriptError.NumberOf(ex.Message)
+                LastError.Number = ex.HResult
                 Throw New COMException(ex.Message, ex)
             End Try
         End Function
@@ -69,27 +69,11 @@ Namespace MSScriptControl
         ''' <summary>The source line the error is on.</summary>
         Public Property Text As String = ""
         Public Property Description As String = ""
-        ''' <summary>The VBScript error number (0 when there is no error).</summary>
+        ''' <summary>The error's number (0 when there is no error).</summary>
         Public Property Number As Integer
 
         Public Sub Clear()
             Line = 0 : Text = "" : Description = "" : Number = 0
         End Sub
-
-        ''' <summary>The VBScript number of an error message the engine raises.</summary>
-        Friend Shared Function NumberOf(ByVal Message As String) As Integer
-            Select Case Message.Split(":"c)(0)
-                Case "无效的过程调用或参数" : Return 5
-                Case "溢出" : Return 6
-                Case "被零除" : Return 11
-                Case "类型不匹配" : Return 13
-                Case "缺少标识符" : Return 1010
-                Case "缺少表达式" : Return 1023
-                Case "语句未结束" : Return 1025
-                Case "无效字符" : Return 1032
-                Case "未结束的字符串常量" : Return 1033
-                Case Else : Return 1002
-            End Select
-        End Function
     End Class
 End Namespace

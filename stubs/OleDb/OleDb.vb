@@ -132,7 +132,6 @@ Namespace Global.System.Data.OleDb
     End Class
 
     Public Class OleDbTransaction
-        Implements IDisposable
         Private Con As OleDbConnection
 
         Friend Sub New(ByVal connection As OleDbConnection)
@@ -166,10 +165,6 @@ Namespace Global.System.Data.OleDb
                 c.CommandText = sql
                 c.ExecuteNonQuery()
             End Using
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            If Con IsNot Nothing AndAlso Con.Pending Is Me Then Rollback()
         End Sub
     End Class
 
