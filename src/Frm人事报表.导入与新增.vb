@@ -91,7 +91,7 @@ Partial Public Class Frm人事报表
                             ColSelect += "NULL AS " + frm.C1FlexGrid1.Rows(S).Item("表格列名").ToString + ","
                         ElseIf True2 = IsNothing(frm.Flex.Rows(A).Item(frm.C1FlexGrid1.Rows(S).Item("工作表列名"))) Then
                             ColSelect += "NULL AS " + frm.C1FlexGrid1.Rows(S).Item("表格列名").ToString + ","
-                        ElseIf True2 = (frm.C1FlexGrid1.Rows(S).Item("工作表列名") = "职员代码") Then
+                        ElseIf True2 = (frm.C1FlexGrid1.Rows(S).Item("表格列名") = "职员代码") Then
                             ColSelect += "? AS " + frm.C1FlexGrid1.Rows(S).Item("表格列名").ToString + ","
                             ColValues.Add(ImportValue(frm.Flex.Rows(A).Item(frm.C1FlexGrid1.Rows(S).Item("工作表列名")).ToString))
                             职员代码 = frm.Flex.Rows(A).Item(frm.C1FlexGrid1.Rows(S).Item("工作表列名")).ToString

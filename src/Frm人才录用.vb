@@ -95,8 +95,8 @@ Public Class Frm人才录用
                 Myreader.Close()
                 录用日期.Value = C1FlexGrid1.Rows(C1FlexGrid1.RowSel)("录用日期")
                 录用部门.Value = C1FlexGrid1.Rows(C1FlexGrid1.RowSel)("录用部门")
-                录用岗位.Text = C1FlexGrid1.Rows(C1FlexGrid1.RowSel)("录用岗位")
-                人员类别.Text = C1FlexGrid1.Rows(C1FlexGrid1.RowSel)("人员类别")
+                录用岗位.Text = C1FlexGrid1.Rows(C1FlexGrid1.RowSel)("录用岗位") & ""
+                人员类别.Text = C1FlexGrid1.Rows(C1FlexGrid1.RowSel)("人员类别") & ""
                 ' When the flag is null, the radio buttons keep whatever the previous row left in
                 ' them.
                 If Not IsDBNull(C1FlexGrid1.Rows(C1FlexGrid1.RowSel)("是否录用")) Then

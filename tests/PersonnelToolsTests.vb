@@ -104,6 +104,21 @@ Public Class PersonnelToolsTests
                     Assert.Equal(#5/1/1990#, CDate(Gui.Sql("SELECT 出生年月 FROM 人事档案 WHERE 职员代码='002'")))
                     Assert.Equal(2L, CLng(Gui.Sql("SELECT COUNT(*) FROM 工资表")))
                     Assert.Equal(2, L.Dv1.Count)
+                    ' A sheet whose 工号 column is mapped by hand to 职员代码 is keyed by it too.
+                    Dim Book As New C1.C1Excel.C1XLBook
+                    Book.Sheets(0)(0, 0).Value = "工号" : Book.Sheets(0)(0, 1).Value = "职员姓名"
+                    Book.Sheets(0)(1, 0).Value = "A1" : Book.Sheets(0)(1, 1).Value = "王五"
+                    Book.Save(File)
+                    For k As Integer = 1 To 2
+                        Gui.OnShow(Of Frm导入)(Sub(f)
+                                                   Gui.OnFile(File)
+                                                   f.BtnOpen.PerformClick()
+                                                   f.C1FlexGrid1(f.C1FlexGrid1.FindRow("职员代码", 1, 0, True, True, True), 1) = "工号"
+                                                   f.BtnOK.PerformClick()
+                                               End Sub)
+                        L.导入.PerformClick()
+                    Next
+                    Assert.Equal(1L, CLng(Gui.Sql("SELECT COUNT(*) FROM 人事档案 WHERE 职员代码='A1'")))
                 End Sub)
     End Sub
     ' 确定 without a sheet is refused; a sheet whose 出生年月 is not a date imports nothing.

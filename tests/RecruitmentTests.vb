@@ -187,9 +187,13 @@ Public Class RecruitmentTests
     Public Sub HireOneOfTwo()
         Gui.Run(Sub()
                     Seed("通过")
+                    ' A row whose 录用岗位 and 人员类别 are still empty in the database loads its 不录用 flag.
+                    Gui.Sql("UPDATE 招聘面试 SET 录用岗位=NULL,人员类别=NULL")
+                    Dim Loaded As Boolean
                     Gui.OnShow(Of Frm人才录用)(Sub(f)
                                                    PickPlan(f.计划编号, f.待聘岗位)
                                                    f.C1FlexGrid1.Row = 1
+                                                   Loaded = f.不录用.Checked
                                                    f.不录用.Checked = True : f.录用.Checked = True
                                                    Leave(f.录用部门, "财务部")
                                                    f.C1FlexGrid1.Row = 2
@@ -200,6 +204,7 @@ Public Class RecruitmentTests
                     Assert.True(CBool(Gui.Sql("SELECT 是否录用 FROM 招聘面试 WHERE 人才储备ID=1")))
                     Assert.Equal("财务部", Gui.Sql("SELECT 录用部门 FROM 招聘面试 WHERE 人才储备ID=1"))
                     Assert.False(CBool(Gui.Sql("SELECT 是否录用 FROM 招聘面试 WHERE 人才储备ID=2")))
+                    Assert.True(Loaded)
                 End Sub)
     End Sub
 
