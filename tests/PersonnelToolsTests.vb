@@ -75,11 +75,13 @@ Public Class PersonnelToolsTests
                     Assert.False(L.MyTable.Columns.Contains("车位"))
                 End Sub)
     End Sub
-    ' Imports the sheet File into 人事档案 through 导入 → Frm导入 (打开... and 确定).
-    Friend Shared Sub Import(ByVal L As Frm人事报表, ByVal File As String)
+    ' Imports the sheet File into 人事档案 through 导入 → Frm导入 (打开... and 确定), with 职员代码 mapped by hand
+    ' to the sheet column Key when one is given.
+    Friend Shared Sub Import(ByVal L As Frm人事报表, ByVal File As String, Optional ByVal Key As String = Nothing)
         Gui.OnShow(Of Frm导入)(Sub(f)
                                    Gui.OnFile(File)
                                    f.BtnOpen.PerformClick()
+                                   If Key IsNot Nothing Then f.C1FlexGrid1(f.C1FlexGrid1.FindRow("职员代码", 1, 0, True, True, True), 1) = Key
                                    f.BtnOK.PerformClick()
                                End Sub)
         L.导入.PerformClick()
@@ -109,15 +111,8 @@ Public Class PersonnelToolsTests
                     Book.Sheets(0)(0, 0).Value = "工号" : Book.Sheets(0)(0, 1).Value = "职员姓名"
                     Book.Sheets(0)(1, 0).Value = "A1" : Book.Sheets(0)(1, 1).Value = "王五"
                     Book.Save(File)
-                    For k As Integer = 1 To 2
-                        Gui.OnShow(Of Frm导入)(Sub(f)
-                                                   Gui.OnFile(File)
-                                                   f.BtnOpen.PerformClick()
-                                                   f.C1FlexGrid1(f.C1FlexGrid1.FindRow("职员代码", 1, 0, True, True, True), 1) = "工号"
-                                                   f.BtnOK.PerformClick()
-                                               End Sub)
-                        L.导入.PerformClick()
-                    Next
+                    Import(L, File, "工号")
+                    Import(L, File, "工号")
                     Assert.Equal(1L, CLng(Gui.Sql("SELECT COUNT(*) FROM 人事档案 WHERE 职员代码='A1'")))
                 End Sub)
     End Sub
